@@ -1,0 +1,324 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_TKTmodifile
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_TKTmodifile))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.DCY = New System.Windows.Forms.Label
+        Me.DCX = New System.Windows.Forms.Label
+        Me.TLX = New System.Windows.Forms.Label
+        Me.TLY = New System.Windows.Forms.Label
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.DK = New System.Windows.Forms.ComboBox
+        Me.Kthep = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.SCK = New System.Windows.Forms.TextBox
+        Me.SH = New System.Windows.Forms.TextBox
+        Me.SL = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox
+        Me.L5 = New System.Windows.Forms.TextBox
+        Me.L4 = New System.Windows.Forms.TextBox
+        Me.L3 = New System.Windows.Forms.TextBox
+        Me.L2 = New System.Windows.Forms.TextBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.L1 = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.PictureBox1)
+        Me.GroupBox1.Controls.Add(Me.DCY)
+        Me.GroupBox1.Controls.Add(Me.DCX)
+        Me.GroupBox1.Controls.Add(Me.TLX)
+        Me.GroupBox1.Controls.Add(Me.TLY)
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.PictureBox1, "PictureBox1")
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.TabStop = False
+        '
+        'DCY
+        '
+        resources.ApplyResources(Me.DCY, "DCY")
+        Me.DCY.ForeColor = System.Drawing.Color.Red
+        Me.DCY.Name = "DCY"
+        '
+        'DCX
+        '
+        resources.ApplyResources(Me.DCX, "DCX")
+        Me.DCX.ForeColor = System.Drawing.Color.Red
+        Me.DCX.Name = "DCX"
+        '
+        'TLX
+        '
+        resources.ApplyResources(Me.TLX, "TLX")
+        Me.TLX.ForeColor = System.Drawing.Color.Red
+        Me.TLX.Name = "TLX"
+        '
+        'TLY
+        '
+        resources.ApplyResources(Me.TLY, "TLY")
+        Me.TLY.ForeColor = System.Drawing.Color.Red
+        Me.TLY.Name = "TLY"
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.Button3)
+        Me.GroupBox2.Controls.Add(Me.DK)
+        Me.GroupBox2.Controls.Add(Me.Kthep)
+        Me.GroupBox2.Controls.Add(Me.Label8)
+        Me.GroupBox2.Controls.Add(Me.Label3)
+        Me.GroupBox2.Controls.Add(Me.Label10)
+        Me.GroupBox2.Controls.Add(Me.Label2)
+        Me.GroupBox2.Controls.Add(Me.SCK)
+        Me.GroupBox2.Controls.Add(Me.SH)
+        Me.GroupBox2.Controls.Add(Me.SL)
+        Me.GroupBox2.Controls.Add(Me.Label1)
+        resources.ApplyResources(Me.GroupBox2, "GroupBox2")
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabStop = False
+        '
+        'Button3
+        '
+        resources.ApplyResources(Me.Button3, "Button3")
+        Me.Button3.Name = "Button3"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'DK
+        '
+        Me.DK.ForeColor = System.Drawing.Color.Red
+        Me.DK.FormattingEnabled = True
+        Me.DK.Items.AddRange(New Object() {resources.GetString("DK.Items"), resources.GetString("DK.Items1"), resources.GetString("DK.Items2"), resources.GetString("DK.Items3"), resources.GetString("DK.Items4"), resources.GetString("DK.Items5"), resources.GetString("DK.Items6"), resources.GetString("DK.Items7"), resources.GetString("DK.Items8"), resources.GetString("DK.Items9"), resources.GetString("DK.Items10"), resources.GetString("DK.Items11"), resources.GetString("DK.Items12"), resources.GetString("DK.Items13"), resources.GetString("DK.Items14")})
+        resources.ApplyResources(Me.DK, "DK")
+        Me.DK.Name = "DK"
+        '
+        'Kthep
+        '
+        resources.ApplyResources(Me.Kthep, "Kthep")
+        Me.Kthep.ForeColor = System.Drawing.Color.Red
+        Me.Kthep.Name = "Kthep"
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.Name = "Label8"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'Label10
+        '
+        resources.ApplyResources(Me.Label10, "Label10")
+        Me.Label10.Name = "Label10"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'SCK
+        '
+        Me.SCK.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.SCK, "SCK")
+        Me.SCK.Name = "SCK"
+        '
+        'SH
+        '
+        Me.SH.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.SH, "SH")
+        Me.SH.Name = "SH"
+        '
+        'SL
+        '
+        Me.SL.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.SL, "SL")
+        Me.SL.Name = "SL"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.L5)
+        Me.GroupBox3.Controls.Add(Me.L4)
+        Me.GroupBox3.Controls.Add(Me.L3)
+        Me.GroupBox3.Controls.Add(Me.L2)
+        Me.GroupBox3.Controls.Add(Me.Label9)
+        Me.GroupBox3.Controls.Add(Me.L1)
+        Me.GroupBox3.Controls.Add(Me.Label7)
+        Me.GroupBox3.Controls.Add(Me.Label6)
+        Me.GroupBox3.Controls.Add(Me.Label4)
+        Me.GroupBox3.Controls.Add(Me.Label5)
+        resources.ApplyResources(Me.GroupBox3, "GroupBox3")
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.TabStop = False
+        '
+        'L5
+        '
+        Me.L5.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.L5, "L5")
+        Me.L5.Name = "L5"
+        '
+        'L4
+        '
+        Me.L4.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.L4, "L4")
+        Me.L4.Name = "L4"
+        '
+        'L3
+        '
+        Me.L3.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.L3, "L3")
+        Me.L3.Name = "L3"
+        '
+        'L2
+        '
+        Me.L2.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.L2, "L2")
+        Me.L2.Name = "L2"
+        '
+        'Label9
+        '
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.Name = "Label9"
+        '
+        'L1
+        '
+        Me.L1.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.L1, "L1")
+        Me.L1.Name = "L1"
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.Name = "Label7"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.Name = "Label6"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'Button1
+        '
+        resources.ApplyResources(Me.Button1, "Button1")
+        Me.Button1.Name = "Button1"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        resources.ApplyResources(Me.Button2, "Button2")
+        Me.Button2.Name = "Button2"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Frm_TKTmodifile
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Controls.Add(Me.Button1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm_TKTmodifile"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents L4 As System.Windows.Forms.TextBox
+    Friend WithEvents L3 As System.Windows.Forms.TextBox
+    Friend WithEvents L2 As System.Windows.Forms.TextBox
+    Friend WithEvents L1 As System.Windows.Forms.TextBox
+    Friend WithEvents DK As System.Windows.Forms.ComboBox
+    Friend WithEvents SCK As System.Windows.Forms.TextBox
+    Friend WithEvents SL As System.Windows.Forms.TextBox
+    Friend WithEvents Kthep As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents L5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TLX As System.Windows.Forms.Label
+    Friend WithEvents TLY As System.Windows.Forms.Label
+    Friend WithEvents DCX As System.Windows.Forms.Label
+    Friend WithEvents DCY As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents SH As System.Windows.Forms.TextBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+
+End Class
