@@ -69,7 +69,7 @@ Partial Public Class Form1
             Veline(Color.Red, 3, Xbar_4, Ybar_4, Xbar_3, Ybar_3, False)
             Veline(Color.Red, 3, Xbar_3, Ybar_3, Xbar_1, Ybar_1, False)
 
-            Dim bk As Integer = SOnguyen(SOnguyen(cuongdoBL.Text) / 2 * TiLe * 1.2) 'Tính bán kính bulong Độ tự do giả sử là 20px
+            Dim bk As Integer = SOnguyen(SOnguyen(DKBL.Text) / 2 * TiLe * 1.2) 'Tính bán kính bulong Độ tự do giả sử là 20px
 
             ' Bolt coordinates are offset from the rectangle corner by the edge distances. Screen
             ' y grows downward, so Y values are subtracted.
@@ -88,14 +88,14 @@ Partial Public Class Form1
                 Next i
             Else
                 'BL 1
-                Xbar = Xbar_2 + SOnguyen(SOnguyen(YY1.Text) * TiLe) + SOnguyen(DG1.Rows(0).Cells(1).Value * TiLe)
-                Ybar = Ybar_2 - SOnguyen(SOnguyen(XX1.Text) * TiLe) - SOnguyen(DG1.Rows(0).Cells(2).Value * TiLe)
+                Xbar = Xbar_2 + SOnguyen(SOnguyen(XX1.Text) * TiLe) + SOnguyen(DG1.Rows(0).Cells(1).Value * TiLe)
+                Ybar = Ybar_2 - SOnguyen(SOnguyen(YY1.Text) * TiLe) - SOnguyen(DG1.Rows(0).Cells(2).Value * TiLe)
                 Veduongtron(Color.Magenta, 2, Xbar, Ybar, bk) 'Vẽ hình tròn đánh dấu BL hàng 1
                 Tenbulong(Color.Magenta, 2, Xbar, Ybar, (1), TiLe) 'Vẽ vòng tròn đánh dấu vị trí bulong và chú thích số trong vòng tròn 
                 'BL khác
                 For i As Integer = 1 To DG1.RowCount - 2
-                    Xbar = Xbar_2 + SOnguyen(SOnguyen(YY1.Text) * TiLe) + SOnguyen(DG1.Rows(i).Cells(1).Value * TiLe)
-                    Ybar = Ybar_2 - SOnguyen(SOnguyen(XX1.Text) * TiLe) - SOnguyen(DG1.Rows(i).Cells(2).Value * TiLe)
+                    Xbar = Xbar_2 + SOnguyen(SOnguyen(XX1.Text) * TiLe) + SOnguyen(DG1.Rows(i).Cells(1).Value * TiLe)
+                    Ybar = Ybar_2 - SOnguyen(SOnguyen(YY1.Text) * TiLe) - SOnguyen(DG1.Rows(i).Cells(2).Value * TiLe)
                     Veduongtron(Color.Magenta, 2, Xbar, Ybar, bk) 'Vẽ hình tròn đánh dấu vị trí bulong
                     Tenbulong(Color.Magenta, 2, Xbar, Ybar, (i + 1), TiLe) 'Vẽ vòng tròn đánh dấu vị trí bulong và chú thích số trong vòng tròn 
                 Next i
@@ -135,7 +135,7 @@ Partial Public Class Form1
             ' Column 0 is rewritten with 1-based bolt numbers after any edit, so the numbers stay
             ' consecutive when rows are added or removed.
             For i As Integer = 0 To DG1.RowCount - 2
-                DG1.Rows(i).Cells(0).Value = i + 1
+                If Not Equals(DG1.Rows(i).Cells(0).Value, i + 1) Then DG1.Rows(i).Cells(0).Value = i + 1
             Next
 
             Call Dohoa()
@@ -347,5 +347,118 @@ Partial Public Class Form1
             HSAT1.ForeColor = Color.Red
         End If
 
+    End Sub
+
+    Sub TinhBLcat()
+        DG3.Rows.Clear()
+        DG4.Rows.Clear()
+        Dim n, Qxi, Qyi, Xc, Yc, Lx, Ly, Ip, QxM, QyM, Qmax As Double
+        n = DG1.RowCount - 1
+        Qxi = Math.Round(CDbl(QX.Text) / n, 2)
+        Qyi = Math.Round(CDbl(QY.Text) / n, 2)
+        ' Lxi and Lyi are measured from the centre of the bolt group.
+        Xc = 0
+        Yc = 0
+        For i As Integer = 0 To DG1.RowCount - 2
+            Xc += DG1.Rows(i).Cells(1).Value / n
+            Yc += DG1.Rows(i).Cells(2).Value / n
+        Next
+        Ip = 0
+        For i As Integer = 0 To DG1.RowCount - 2
+            Lx = DG1.Rows(i).Cells(1).Value - Xc
+            Ly = DG1.Rows(i).Cells(2).Value - Yc
+            Ip += Lx * Lx + Ly * Ly
+            DG4.Rows.Add(i + 1, DG1.Rows(i).Cells(1).Value, DG1.Rows(i).Cells(2).Value, Lx, Lx * Lx, Ly, Ly * Ly)
+        Next
+        For i As Integer = 0 To DG1.RowCount - 2
+            Lx = DG4.Rows(i).Cells(3).Value
+            Ly = DG4.Rows(i).Cells(5).Value
+            ' MZZ turns every bolt about the centre, shared by Lxi² + Lyi²: two bolts at x = ±100
+            ' with MZZ = 10 give 10 / 20000 × 100 × 1000 = 50 across the line of bolts.
+            If Ip = 0 Then
+                QxM = 0
+                QyM = 0
+            Else
+                QxM = Math.Round(-CDbl(MZZ.Text) / Ip * Ly * 1000, 2)
+                QyM = Math.Round(CDbl(MZZ.Text) / Ip * Lx * 1000, 2)
+            End If
+            DG3.Rows.Add(i + 1, DG1.Rows(i).Cells(1).Value, DG1.Rows(i).Cells(2).Value, Qxi, Qyi, QxM, QyM, Math.Round(Math.Sqrt((Qxi + QxM) ^ 2 + (Qyi + QyM) ^ 2), 2))
+        Next
+        ''''' Tính Qmax
+        Qmax = 0
+        For i As Integer = 0 To DG3.RowCount - 2
+            If Qmax < CDbl(DG3.Rows(i).Cells(7).Value) Then
+                Qmax = DG3.Rows(i).Cells(7).Value
+            End If
+        Next
+        ' Bearing of a bolt on the plate, the same in x and y: d (mm) × t (mm) × Rem (daN/cm2)
+        ' / 10000 in kN. The bolt's capacity is the smaller of bearing and shear [Nc].
+        NBLX.Text = Math.Round(DKBL.Text * BM1.Text * RM.Text / 10000, 3)
+        NBLY.Text = NBLX.Text
+        Qcheck.Text = Math.Min(CDbl(NC.Text), CDbl(NBLX.Text))
+        Me.Qmax.Text = Qmax
+        If Qmax < Qcheck.Text Then
+            SS2.Text = "≤"
+            SS2.ForeColor = Color.Green
+            HSAT2.Text = Math.Round(Qcheck.Text / Qmax, 2)
+            HSAT2.ForeColor = Color.Green
+        Else
+            SS2.Text = ">"
+            SS2.ForeColor = Color.Red
+            HSAT2.Text = Math.Round(Qcheck.Text / Qmax, 2)
+            HSAT2.ForeColor = Color.Red
+        End If
+
+    End Sub
+
+    Sub Exel_Click()
+        Try
+            Dim saveFile As New SaveFileDialog
+            saveFile.Filter = "Bolts (*.xls)|*.xls| All Files|*.*"
+            saveFile.ShowDialog()
+            Dim filename As String = saveFile.FileName
+            If filename = "" Then
+                Return
+            End If
+            XuatExcel(filename)
+            MsgBox("Đã xuất xong dữ liệu !", vbInformation, "BELVATRO-Bulong")
+            Process.Start("explorer.exe", filename)
+        Catch ex As Exception
+            MsgBox("Vui lòng kiểm tra lại !", vbInformation, "BELVATRO-Bulong")
+        End Try
+    End Sub
+
+    ' Copies the template to strFileSaveAs and writes the inputs and both checks into the copy.
+    Sub XuatExcel(strFileSaveAs As String)
+        IO.File.Copy("C:\BELVATRO-Soft\EXEL\Bulong.xls", strFileSaveAs, True)
+        Dim cifile As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim objApp As Object = CreateObject("Excel.Application")
+        Dim objBook As Object = objApp.Workbooks.Open(strFileSaveAs)
+        Dim objSheet As Object = objBook.Worksheets(1)
+
+        'INPUT INFOR and results: column D from row 3, in the order of the template's labels
+        Dim o() As Object = {LoaiBL.Text, cuongdoBL.Text, DKBL.Text, Banma.Text, BM1.Text, RM.Text, RC.Text, RK.Text, abl.Text, athbl.Text, NK.Text, NC.Text,
+                             NN.Text, MXX.Text, MYY.Text, MZZ.Text, QX.Text, QY.Text, XX1.Text, XX2.Text, YY1.Text, YY2.Text,
+                             Nmax.Text, SS1.Text, NKCheck.Text, HSAT1.Text, Qmax.Text, SS2.Text, Qcheck.Text, HSAT2.Text, NBLX.Text, NBLY.Text}
+        For i As Integer = 0 To o.Length - 1
+            objSheet.Range("D" & 3 + i).Value = o(i)
+        Next
+        ' Bolt tables from row 37: DG2 (tension) in columns B to H, DG3 (shear) in columns J to Q
+        For i As Integer = 0 To DG2.RowCount - 2
+            For j As Integer = 0 To 6
+                objSheet.Cells(37 + i, 2 + j).Value = DG2.Rows(i).Cells(j).Value
+            Next
+        Next
+        For i As Integer = 0 To DG3.RowCount - 2
+            For j As Integer = 0 To 7
+                objSheet.Cells(37 + i, 10 + j).Value = DG3.Rows(i).Cells(j).Value
+            Next
+        Next
+
+        objBook.Save()
+        objBook.Close()
+        objApp.Quit()
+        Threading.Thread.CurrentThread.CurrentCulture = cifile
     End Sub
 End Class

@@ -85,7 +85,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub HướngDẫnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HướngDẫnToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("https://video.example/huong-dan")
+        Try
+            System.Diagnostics.Process.Start("https://video.example/huong-dan")
+        Catch ex As Exception
+        End Try
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keydata As System.Windows.Forms.Keys) As Boolean
@@ -103,6 +106,13 @@ Partial Public Class Form1
     End Function
 
     Private Sub Form1_Move(sender As Object, e As EventArgs) Handles Me.Move
+        Try
+            Dohoa()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Panel1_Click(sender As Object, e As EventArgs) Handles Panel1.Click
         Try
             Dohoa()
         Catch ex As Exception
