@@ -29,7 +29,7 @@ Partial Class Frm_HD3
         'PictureBox1
         '
         Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PictureBox1.Image = Global._3T_PROKON_V2.My.Resources.Resources.HD3
+        Me.PictureBox1.Image = My.Resources.Resources.HD3
         Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(364, 568)

@@ -80,6 +80,20 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property HD1() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("HD1", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property HD2() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("HD2", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property HD3() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("HD3", resourceCulture)
