@@ -74,7 +74,7 @@ Public Class Form1
                 Case "2"
                     ' The local a hides the a text box here and is the full span, with the load at
                     ' L from one end.
-                    a = L.Text + TL2.Text
+                    a = CDbl(L.Text) + CDbl(TL2.Text)
                     Mam.Text = 0
                     Md.Text = Math.Round((P.Text * L.Text * TL2.Text) / a, 3)
                 Case "3"
@@ -94,7 +94,7 @@ Public Class Form1
                     Mam.Text = Math.Round(Math.Abs(q.Text * L.Text ^ 2) / 12, 3)
                     Md.Text = Math.Round(Math.Abs(q.Text * L.Text ^ 2) / 24, 3)
                 Case "6"
-                    tong = L.Text + TL2.Text
+                    tong = CDbl(L.Text) + CDbl(TL2.Text)
                     ' With the point load at L and TL2 from the fixed ends, Mam takes the larger
                     ' end moment P·a²·b/l².
                     If CDbl(L.Text) > CDbl(TL2.Text) Then
