@@ -28,7 +28,7 @@ Partial Public Class Form1
         Select Case Cotthep.Text
 
             ' Design steel strength Rs in MPa per grade.
-            Case "CB-240" : RS.Text = 210
+            Case "CB-240T" : RS.Text = 210
             Case "CB-300V" : RS.Text = 260
             Case "CB-400V" : RS.Text = 350
             Case "CB-500V" : RS.Text = 435
@@ -81,6 +81,8 @@ Partial Public Class Form1
         la_M1.Text = M.Text : la_b1.Text = B.Text : La_h01.Text = h01 : la_am1.Text = Math.Round(A_m1, 3)
         La_xim1.Text = Math.Round(Kim1, 3) : la_ar.Text = Math.Round(amr, 3) : La_Asyc1.Text = A_SYC1
 
+        ' With "T.T.D" there is no area to compare, so the section does not pass.
+        If TypeOf A_SYC1 Is String Then la_uyc.Text = A_SYC1 : la_KL.Text = "K. Đạt" : la_hsat.Text = 0 : Exit Sub
         ' Required steel as a percentage of b·h0.
         la_uyc.Text = Math.Round(((A_SYC1) / (Bval) / (h01)) * 100, 2)
         If A_SYC1 <= CDbl(Atk.Text) Then
@@ -271,7 +273,7 @@ Tomau:
             ' After the first dialog save, the title is changed at the end of that branch, so
             ' later saves skip the dialog.
             If Text <> "BELVATRO-Beam" Then
-                Dim dir As String = Microsoft.VisualBasic.Right(Text, Microsoft.VisualBasic.Len(Text) - 9)
+                Dim dir As String = Microsoft.VisualBasic.Right(Text, Microsoft.VisualBasic.Len(Text) - 15)
                 Dim file As New System.IO.StreamWriter(dir)
                 file.Write(data)
                 file.Close()
