@@ -11,7 +11,7 @@ Public Class Form1
     Private rk As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run\", True)
     Private path As String = Process.GetCurrentProcess.MainModule.FileName
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, ToolStripTextBox1.Click
         Dim f As New TraDientich
         f.Show()
     End Sub
@@ -23,7 +23,7 @@ Public Class Form1
         Dim sh As Integer = (Screen.PrimaryScreen.WorkingArea.Height - 290)
         Me.Location = New Point(sw, sh)
 
-        If rk.GetValue("My App") = ("BELVATRO-Soft") Then
+        If rk.GetValue("My App Soft") Is Nothing Then
             Khoidong.Checked = False
         Else
             Khoidong.Checked = True
@@ -72,11 +72,11 @@ Public Class Form1
         Me.Show()
         Me.WindowState = FormWindowState.Normal
     End Sub
-    Private Sub ShowToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ShowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowToolStripMenuItem.Click
         Me.Show()
         Me.WindowState = FormWindowState.Normal
     End Sub
-    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
     Private Sub Khoidong_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -195,7 +195,7 @@ Public Class Form1
         Frmpost.Show()
     End Sub
 
-    Private Sub BotlsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BotlsToolStripMenuItem.Click
+    Private Sub BotlsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BotlsToolStripMenuItem.Click, BoltToolStripMenuItem.Click
 
         ' Process.Start throws when the file is missing, which triggers the update prompt.
         Try
@@ -209,7 +209,7 @@ Public Class Form1
         Call Laythongtinupdate
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click, WinloadToolStripMenuItem.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-WindLoad.exe")
         Catch ex As Exception
@@ -217,7 +217,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click, EQLoadToolStripMenuItem.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-EQLoad.exe")
         Catch ex As Exception
@@ -225,7 +225,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click, ToolStripMenuItem4.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-Prokoncolumns.exe")
         Catch ex As Exception
@@ -233,7 +233,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click, ProkonWallToolStripMenuItem.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-ProkonWall.exe")
         Catch ex As Exception
@@ -241,7 +241,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click, SlabsSAFEToolStripMenuItem.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-Slabs.exe")
         Catch ex As Exception
@@ -257,7 +257,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub QiuckCal_Click(sender As Object, e As EventArgs) Handles QiuckCal.Click
+    Private Sub QiuckCal_Click(sender As Object, e As EventArgs) Handles QiuckCal.Click, ToolStripMenuItem3.Click
         Try
             Process.Start("C:\BELVATRO-Soft\BELVATRO-QuickCal.exe")
         Catch ex As Exception
