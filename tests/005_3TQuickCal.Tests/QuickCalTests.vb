@@ -55,10 +55,17 @@ Public Class QuickCalTests
     End Function
 
     <Fact>
-    Public Sub PictureBox1OpensTheChooserWherePic1PicksScheme1()
+    Public Sub PictureBox1OpensTheChooserOfEightWherePic1PicksScheme1()
         f.Mam.Text = "7"
-        Dim caption = Answer(Sub() Click(f.PictureBox1), Sub(w) Click(CType(w, Form_dam).Pic1))
+        Dim inside As Integer
+        Dim caption = Answer(Sub() Click(f.PictureBox1),
+                             Sub(w)
+                                 inside = Enumerable.Range(1, 8).Select(Function(n) w.Controls.Find("Pic" & n, True).Single()).
+                                     Count(Function(c) w.ClientRectangle.Contains(w.RectangleToClient(c.RectangleToScreen(c.ClientRectangle))))
+                                 Click(CType(w, Form_dam).Pic1)
+                             End Sub)
         Assert.Equal("Nhập dầm", caption)
+        Assert.Equal(8, inside)
         Assert.Equal("1", f.Type.Text)
         Assert.True(f.q.Visible)
         Assert.False(f.P.Visible)
