@@ -191,18 +191,18 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub ButGT_Click(sender As Object, e As EventArgs)
+    Private Sub ButGT_Click(sender As Object, e As EventArgs) Handles ButGT.Click
 
         Dim frm As New Form3
         frm.ShowDialog()
     End Sub
 
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Process.Start("https://videos.example/huong-dan-su-dung")
     End Sub
 
-    Private Sub DiệnTruyềnTảiGióTầng1ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DiệnTruyềnTảiGióTầng1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiệnTruyềnTảiGióTầng1ToolStripMenuItem.Click
         Dim frm As New fwintang1
         ' The two check boxes are set as opposites from the saved FullTang1 setting.
         If My.Settings.FullTang1 = False Then
@@ -217,13 +217,13 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         import974()
         TIML()
         TTdaodong()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         import2016()
         ' Thieu may already have been set during import2016. In that case the missing-table checks
         ' are skipped.
@@ -274,6 +274,140 @@ Partial Public Class Form1
         End If
 
     End Sub
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        import2018()
+        If Thieu = True Then Exit Sub
+        TIML()
+        TTdaodong()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the seven tables of an Etabs 2013-2017 .mdb into their grids as import2018 does, checks
+    ''' the units and fills DG_Start with the storeys above the base. Thieu ends True when no file
+    ''' was chosen, the units are wrong or a table failed to load.
+    ''' </summary>
+    Sub import2016()
+        Thieu = False
+        ETABS.Text = "2016"
+        If DGStory.Rows.Count > 0 Then
+            If MsgBox(" Bạn có muốn xóa hết dữ liệu cũ ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "BELVATRO-Windload") = vbNo Then
+                Thieu = True
+                Exit Sub
+            End If
+            Del_all()
+        End If
+        Dim OpenFile As New OpenFileDialog()
+        OpenFile.Filter = " Etabs 2013-2017 Output (*.mdb)|*.mdb| All Files|*.*"
+        OpenFile.ShowDialog()
+        If OpenFile.FileName = "" Then
+            Thieu = True
+            Exit Sub
+        End If
+        Dim Table_array() As String = {"", "Story Data", "Program Control", "Joint Coordinates", "Joint Assignments - Summary", "Diaphragm Center of Mass Displacements", "Centers of Mass and Rigidity", "Modal Participation Factors"}
+        Dim Grid_array() As DataGridView = {Nothing, DGStory, DGDV, DGPOINTC, DGPONTS, DGBuild, DGCentermass, DGMoldal}
+        Try
+            conn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & OpenFile.FileName & ";")
+            conn.Open()
+            For i = 1 To 7
+                T_count.Text = i
+                Dim da As New OleDbDataAdapter("SELECT * FROM [" + Table_array(i) + "]", conn)
+                Dim dt As New DataTable(Table_array(i))
+                da.Fill(dt)
+                Grid_array(i).DataSource = dt
+            Next
+            conn.Close()
+            If DGDV.Rows(0).Cells(4).Value <> "kN, m, C" Then
+                Del_all()
+                MsgBox("Kiểm tra lại đơn vị (Đổi về KN-m) !", MsgBoxStyle.Information, "BELVATRO-WindLoad")
+                Thieu = True
+                Exit Sub
+            End If
+            MsgBox("Import dữ liệu thành công !", MsgBoxStyle.Information, "BELVATRO-WindLoad")
+            ' The last story row is the base, and the grid's new-entry row follows it.
+            For j = 0 To DGStory.RowCount - 3
+                DG_Start.Rows.Add(DGStory.Rows(j).Cells(0).Value, DGStory.Rows(j).Cells(1).Value)
+            Next
+        Catch ex As Exception
+            MsgBox(" Thiếu bảng "" " + Table_array(Int(T_count.Text)) + " "" , kiểm tra lại nhé! ", MsgBoxStyle.Critical, "BELVATRO-WindLoad")
+            conn.Close()
+            Del_all()
+            Thieu = True
+            Exit Sub
+        End Try
+        Me.Text = "BELVATRO-Soft| WindLoad - [" & OpenFile.FileName & "]"
+    End Sub
+
+    ''' <summary>
+    ''' Province: ComboBox2 lists its districts from TKW, and the first one is chosen.
+    ''' </summary>
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ComboBox2.Items.Clear()
+        For i = 1 To UBound(TKW)
+            If TKW(i).thanhpho = ComboBox1.Text Then ComboBox2.Items.Add(TKW(i).huyen)
+        Next
+        ComboBox2.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' District: its zone from TKW, and W0 (daN/m²) of that zone, TCVN 2737-1995 table 4.
+    ''' </summary>
+    Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
+        For i = 1 To UBound(TKW)
+            If TKW(i).thanhpho = ComboBox1.Text And TKW(i).huyen = ComboBox2.Text Then vunggio.Text = TKW(i).vunggio
+        Next
+        Select Case vunggio.Text
+            Case "I.A" : aplucgio.Text = 55
+            Case "II.A" : aplucgio.Text = 83
+            Case "II.B" : aplucgio.Text = 95
+            Case "III.A" : aplucgio.Text = 110
+            Case "III.B" : aplucgio.Text = 125
+            Case "IV.B" : aplucgio.Text = 155
+            Case "V.B" : aplucgio.Text = 185
+        End Select
+    End Sub
+
+    Private Sub Tinhtoan_Click(sender As Object, e As EventArgs) Handles Tinhtoan.Click
+        ' Selecting tab 1 runs Tinhgiotinh through TabControl1_SelectedIndexChanged.
+        If TabControl1.SelectedIndex = 1 Then Tinhgiotinh() Else TabControl1.SelectedIndex = 1
+    End Sub
+
+    Private Sub Exel_Click(sender As Object, e As EventArgs) Handles Exel.Click
+        ' The open tab picks the sheet: the site and modes, the static wind (per height or per
+        ' diaphragm), or the dynamic wind.
+        Select Case TabControl1.SelectedIndex
+            Case 0
+                ExportTMC()
+            Case 1
+                If RadioButton1.Checked Then ExportGT1() Else ExportGT2()
+            Case 2
+                ExportGD()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' A click on a storey row puts its name and height into Story_Te and H_te for Sua and Xoa.
+    ''' </summary>
+    Private Sub DG_Start_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DG_Start.CellClick
+        If e.RowIndex < 0 Then Exit Sub
+        Selectedrow = e.RowIndex
+        Story_Te.Text = DG_Start.Rows(Selectedrow).Cells(0).Value
+        H_te.Text = DG_Start.Rows(Selectedrow).Cells(1).Value
+    End Sub
+
+    Private Sub But1_Click(sender As Object, e As EventArgs) Handles But1.Click
+        DG_Start.Rows.Add(Story_Te.Text, H_te.Text)
+    End Sub
+
+    Private Sub Sua_Click(sender As Object, e As EventArgs) Handles Sua.Click
+        DG_Start.Rows(Selectedrow).Cells(0).Value = Story_Te.Text
+        DG_Start.Rows(Selectedrow).Cells(1).Value = H_te.Text
+    End Sub
+
+    Private Sub Xoa_Click(sender As Object, e As EventArgs) Handles Xoa.Click
+        ' The grid's last row is its new-entry row, which cannot be removed.
+        If Selectedrow < DG_Start.RowCount - 1 Then DG_Start.Rows.RemoveAt(Selectedrow)
+    End Sub
+
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
         ' The static wind load is recalculated every time tab 1 is selected, so it reflects the
         ' inputs at that moment.

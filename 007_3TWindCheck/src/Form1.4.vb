@@ -131,11 +131,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Opens an older .mdb output. It first tries the Jet 4.0 provider with all seven tables. If
-    ''' anything fails it jumps to Dead1 and retries with the ACE provider. ETABS.Text is left as it
-    ''' was.
+    ''' anything fails it jumps to Dead1 and retries with the ACE provider. ETABS.Text becomes
+    ''' "9.7.4", which TIML, TTdaodong and Timuxuy read.
     ''' </summary>
-    Sub Openmdb()
+    Sub import974()
         Dim Form_Nhanvat As New Form1
+        ETABS.Text = "9.7.4"
         Dim Table_array(7) As String
         Table_array(1) = "Story Data"
         Table_array(2) = "Control Parameters"
@@ -211,7 +212,9 @@ Partial Public Class Form1
 ' The retry reads only the first four tables: stories, control, coordinates and point assignments.
 ' The last three grids keep whatever the first attempt left in them.
 Dead1:
-        ' A second failure goes to Dead2, which only shows a message.
+        ' A second failure goes to Dead2, which only shows a message. The first error is
+        ' cleared first, or the new handler would not take effect.
+        On Error GoTo -1
         On Error GoTo Dead2
         If connocpath <> "" Then
             Dim table_name As String

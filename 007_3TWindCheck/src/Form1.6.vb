@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' text in column 0, cells 0 and 1 in columns 1 and 2, and the reciprocal of column 2 in column
     ''' 3.
     ''' </summary>
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
         Dim bs As New Form2
         Dim m, n, don As Integer
         Dim rowadd, ad As Integer
@@ -185,12 +185,11 @@ Partial Public Class Form1
                     ElseIf x = DG2.RowCount - 2 Then
 
                         If d1 = False Then
-                            ' Both FullTang1 settings add Gtdmai / 2 here and round the height sum
-                            ' to 2 places. The setting only changes whether this row's height
-                            ' counts in full.
+                            ' FullTang1 decides whether this row's own height and Gtdmai count in
+                            ' full or by half, as in DG3.
                             Gtd = Math.Round(CDbl(DG2.Rows(x - 1).Cells(2).Value) / 2 + CDbl(DG2.Rows(x).Cells(2).Value) / 2, 2) + Gtdmai / 2
                         Else
-                            Gtd = Math.Round(CDbl(DG2.Rows(x - 1).Cells(2).Value) / 2 + CDbl(DG2.Rows(x).Cells(2).Value), 2) + Gtdmai / 2
+                            Gtd = Math.Round(CDbl(DG2.Rows(x - 1).Cells(2).Value) / 2 + CDbl(DG2.Rows(x).Cells(2).Value), 2) + Gtdmai
                         End If
                         DG2.Rows(x).Cells(5).Value = Math.Round((CDbl(DG2.Rows(x).Cells(4).Value) * aplucgio.Text * 0.8 * Gtd * 0.01), 2)
                         DG2.Rows(x).Cells(6).Value = Math.Round((CDbl(DG2.Rows(x).Cells(4).Value) * aplucgio.Text * 0.6 * Gtd * 0.01), 2)

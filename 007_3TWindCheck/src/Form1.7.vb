@@ -60,19 +60,19 @@ DenCcmphiy1:
                             ' the whole bangtang are taken: L2 = 1.8 + 4.2 + 1.5 = 7.5.
                             L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                         End If
-                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(1).Cells(2).Value), 2)
+                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
                     Else
                         ' A middle storey carries half the height of the storey above plus half
                         ' its own, multiplied by the width in column 2.
                         DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
                     End If
                 ElseIf Cp = 0 Then
-                    DGGD.Rows(Cp).Cells(5).Value = Math.Round(CDbl(DG_Start.Rows(Cp).Cells(2).Value) / 2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
+                    DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2 + Parapet.Text) * DG_Start.Rows(Cp).Cells(3).Value, 2)
                 ElseIf Cp = DG2.RowCount - 2 Then
                     If Dautang = False Then
-                        L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
+                        L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
                     Else
-                        L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
+                        L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                     End If
                     DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
                 Else
@@ -102,19 +102,19 @@ DenCcmphiy2:
                         Else
                             L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                         End If
-                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(1).Cells(2).Value), 2)
+                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
 
                     Else
                         DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
                     End If
                 Else
                     If Cp = 0 Then
-                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(CDbl(DG_Start.Rows(Cp).Cells(2).Value) / 2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
+                        DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2 + Parapet.Text) * DG_Start.Rows(Cp).Cells(3).Value, 2)
                     ElseIf Cp = DG2.RowCount - 2 Then
                         If Dautang = False Then
-                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
+                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
                         Else
-                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
+                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                         End If
                         DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
                     Else
@@ -132,7 +132,7 @@ DenCcmphiy2:
                 End If
             Next
 DenCcmphiy3:
-            For Cp = 0 To DGStory.RowCount - 3
+            For Cp = 0 To DGStory.RowCount - 2
                 DGGD.Rows.Add(CStr(Cp + 1))
                 DGGD.Rows(Cp).Cells(1).Value = DG2.Rows(Cp).Cells(1).Value
                 DGGD.Rows(Cp).Cells(2).Value = DGCentermass.Rows(Cp).Cells(1).Value
@@ -148,18 +148,18 @@ DenCcmphiy3:
                         Else
                             L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                         End If
-                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(1).Cells(2).Value), 2)
+                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
                     Else
                         DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) * CDbl(DG_Start.Rows(Cp).Cells(2).Value), 2)
                     End If
                 Else
                     If Cp = 0 Then
-                        DGGD.Rows(Cp).Cells(5).Value = Math.Round(CDbl(DG_Start.Rows(Cp).Cells(2).Value) / 2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
+                        DGGD.Rows(Cp).Cells(5).Value = Math.Round((CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2 + Parapet.Text) * DG_Start.Rows(Cp).Cells(3).Value, 2)
                     ElseIf Cp = DG2.RowCount - 2 Then
                         If Dautang = False Then
-                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
+                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value) / 2) + bangtang / 2
                         Else
-                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(2).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
+                            L2 = (CDbl(DG_Start.Rows(Cp - 1).Cells(1).Value) / 2 + CDbl(DG_Start.Rows(Cp).Cells(1).Value)) + bangtang
                         End If
                         DGGD.Rows(Cp).Cells(5).Value = Math.Round(L2 * CDbl(DG_Start.Rows(Cp).Cells(3).Value), 2)
                     Else
@@ -170,7 +170,7 @@ DenCcmphiy3:
         End If
 
     End Sub
-    Private Sub Phuong_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Phuong_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Phuong.SelectedIndexChanged
 
         DGPHIY.Rows.Clear()
         DangDD.Items.Clear()
@@ -207,7 +207,7 @@ DenCcmphiy3:
     ''' The steps run in a fixed order: the static load first, then the dynamic table, then the mode
     ''' and coefficient steps that follow it.
     ''' </summary>
-    Private Sub Mode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Mode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DangDD.SelectedIndexChanged
         Try
             RadioButton2.Checked = True
             Tinhgiotinh()

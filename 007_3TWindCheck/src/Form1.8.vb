@@ -210,21 +210,21 @@ Partial Public Class Form1
         DGTuongquan.Rows(6).Cells(4).Value = 0.59
         DGTuongquan.Rows(7).Cells(4).Value = 0.5
 
-        DGTuongquan.Rows(1).Cells(5).Value = 0.83
-        DGTuongquan.Rows(2).Cells(5).Value = 0.8
-        DGTuongquan.Rows(3).Cells(5).Value = 0.77
-        DGTuongquan.Rows(4).Cells(5).Value = 0.73
-        DGTuongquan.Rows(5).Cells(5).Value = 0.67
-        DGTuongquan.Rows(6).Cells(5).Value = 0.59
-        DGTuongquan.Rows(7).Cells(5).Value = 0.5
+        DGTuongquan.Rows(1).Cells(5).Value = 0.76
+        DGTuongquan.Rows(2).Cells(5).Value = 0.73
+        DGTuongquan.Rows(3).Cells(5).Value = 0.71
+        DGTuongquan.Rows(4).Cells(5).Value = 0.68
+        DGTuongquan.Rows(5).Cells(5).Value = 0.63
+        DGTuongquan.Rows(6).Cells(5).Value = 0.56
+        DGTuongquan.Rows(7).Cells(5).Value = 0.47
 
-        DGTuongquan.Rows(1).Cells(6).Value = 0.83
-        DGTuongquan.Rows(2).Cells(6).Value = 0.8
-        DGTuongquan.Rows(3).Cells(6).Value = 0.77
-        DGTuongquan.Rows(4).Cells(6).Value = 0.73
-        DGTuongquan.Rows(5).Cells(6).Value = 0.67
-        DGTuongquan.Rows(6).Cells(6).Value = 0.59
-        DGTuongquan.Rows(7).Cells(6).Value = 0.5
+        DGTuongquan.Rows(1).Cells(6).Value = 0.67
+        DGTuongquan.Rows(2).Cells(6).Value = 0.65
+        DGTuongquan.Rows(3).Cells(6).Value = 0.64
+        DGTuongquan.Rows(4).Cells(6).Value = 0.61
+        DGTuongquan.Rows(5).Cells(6).Value = 0.57
+        DGTuongquan.Rows(6).Cells(6).Value = 0.51
+        DGTuongquan.Rows(7).Cells(6).Value = 0.44
 
         DGTuongquan.Rows(1).Cells(7).Value = 0.56
         DGTuongquan.Rows(2).Cells(7).Value = 0.54

@@ -19,30 +19,30 @@ Partial Public Class Form1
             ' RowCount - 1 for the same reason. With only that empty row, this is 0/0 and gives
             ' NaN.
             For i = 0 To DG_Start.RowCount - 2
-                Y1 = Y1 + CDouble(DG_Start.Rows(i).Cells(2).Value)
-                X1 = X1 + CDouble(DG_Start.Rows(i).Cells(3).Value)
-                GtriH = GtriH + CDouble(DG_Start.Rows(i).Cells(1).Value)
+                Y1 = Y1 + CDbl(DG_Start.Rows(i).Cells(2).Value)
+                X1 = X1 + CDbl(DG_Start.Rows(i).Cells(3).Value)
+                GtriH = GtriH + CDbl(DG_Start.Rows(i).Cells(1).Value)
             Next
             GTTBY = Math.Round(Y1 / (DG_Start.RowCount - 1), 2)
             GTTBX = Math.Round(X1 / (DG_Start.RowCount - 1), 2)
             '--------------Tính hệ số khí động KKG---------------------------
             If Phuong.Text = "Phương X" Then
-                For j = 0 To 5
+                For j = 0 To 6
                     ' A product of zero or less means GtriH lies between the two breakpoints,
                     ' endpoints included. The first matching pair wins.
-                    If (GtriH - CDouble(DGTuongquan.Rows(0).Cells(j).Value)) * (GtriH - CDouble(DGTuongquan.Rows(0).Cells(j + 1).Value)) <= 0 Then
+                    If (GtriH - CDbl(DGTuongquan.Rows(0).Cells(j).Value)) * (GtriH - CDbl(DGTuongquan.Rows(0).Cells(j + 1).Value)) <= 0 Then
                         For i = 0 To 6
-                            If (GTTBX - CDouble(DGTuongquan.Rows(i).Cells(0).Value)) * (GTTBX - CDouble(DGTuongquan.Rows(i + 1).Cells(0).Value)) <= 0 Then
+                            If (GTTBX - CDbl(DGTuongquan.Rows(i).Cells(0).Value)) * (GTTBX - CDbl(DGTuongquan.Rows(i + 1).Cells(0).Value)) <= 0 Then
                                 'Dòng trên
-                                Dim z1 As Double = CDouble(DGTuongquan.Rows(0).Cells(j).Value)
-                                Dim z2 As Double = CDouble(DGTuongquan.Rows(0).Cells(j + 1).Value)
-                                Dim x1_a As Double = CDouble(DGTuongquan.Rows(i).Cells(0).Value)
-                                Dim x2_a As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(0).Value)
+                                Dim z1 As Double = CDbl(DGTuongquan.Rows(0).Cells(j).Value)
+                                Dim z2 As Double = CDbl(DGTuongquan.Rows(0).Cells(j + 1).Value)
+                                Dim x1_a As Double = CDbl(DGTuongquan.Rows(i).Cells(0).Value)
+                                Dim x2_a As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(0).Value)
                                 'Giá trị hệ số 1
-                                Dim a11 As Double = CDouble(DGTuongquan.Rows(i).Cells(j).Value)
-                                Dim a12 As Double = CDouble(DGTuongquan.Rows(i).Cells(j + 1).Value)
-                                Dim a21 As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(j).Value)
-                                Dim a22 As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(j + 1).Value)
+                                Dim a11 As Double = CDbl(DGTuongquan.Rows(i).Cells(j).Value)
+                                Dim a12 As Double = CDbl(DGTuongquan.Rows(i).Cells(j + 1).Value)
+                                Dim a21 As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(j).Value)
+                                Dim a22 As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(j + 1).Value)
                                 'giá trị a1 và a2
                                 Dim a1 As Double = a11 - (a11 - a12) / (z2 - z1) * (GtriH - z1)
                                 Dim a2 As Double = a21 - (a21 - a22) / (z2 - z1) * (GtriH - z1)
@@ -58,20 +58,20 @@ Partial Public Class Form1
                 Next
             Else
                 ' Same lookup as the X branch, but it uses GTTBY as the row key.
-                For j = 0 To 5
-                    If (GtriH - CDouble(DGTuongquan.Rows(0).Cells(j).Value)) * (GtriH - CDouble(DGTuongquan.Rows(0).Cells(j + 1).Value)) <= 0 Then
+                For j = 0 To 6
+                    If (GtriH - CDbl(DGTuongquan.Rows(0).Cells(j).Value)) * (GtriH - CDbl(DGTuongquan.Rows(0).Cells(j + 1).Value)) <= 0 Then
                         For i = 0 To 6
-                            If (GTTBY - CDouble(DGTuongquan.Rows(i).Cells(0).Value)) * (GTTBY - CDouble(DGTuongquan.Rows(i + 1).Cells(0).Value)) <= 0 Then
+                            If (GTTBY - CDbl(DGTuongquan.Rows(i).Cells(0).Value)) * (GTTBY - CDbl(DGTuongquan.Rows(i + 1).Cells(0).Value)) <= 0 Then
                                 'Dòng trên
-                                Dim z1 As Double = CDouble(DGTuongquan.Rows(0).Cells(j).Value)
-                                Dim z2 As Double = CDouble(DGTuongquan.Rows(0).Cells(j + 1).Value)
-                                Dim x1_a As Double = CDouble(DGTuongquan.Rows(i).Cells(0).Value)
-                                Dim x2_a As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(0).Value)
+                                Dim z1 As Double = CDbl(DGTuongquan.Rows(0).Cells(j).Value)
+                                Dim z2 As Double = CDbl(DGTuongquan.Rows(0).Cells(j + 1).Value)
+                                Dim x1_a As Double = CDbl(DGTuongquan.Rows(i).Cells(0).Value)
+                                Dim x2_a As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(0).Value)
                                 'Giá trị hệ số 1
-                                Dim a11 As Double = CDouble(DGTuongquan.Rows(i).Cells(j).Value)
-                                Dim a12 As Double = CDouble(DGTuongquan.Rows(i).Cells(j + 1).Value)
-                                Dim a21 As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(j).Value)
-                                Dim a22 As Double = CDouble(DGTuongquan.Rows(i + 1).Cells(j + 1).Value)
+                                Dim a11 As Double = CDbl(DGTuongquan.Rows(i).Cells(j).Value)
+                                Dim a12 As Double = CDbl(DGTuongquan.Rows(i).Cells(j + 1).Value)
+                                Dim a21 As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(j).Value)
+                                Dim a22 As Double = CDbl(DGTuongquan.Rows(i + 1).Cells(j + 1).Value)
                                 'giá trị a1 và a2
                                 Dim a1 As Double = a11 - (a11 - a12) / (z2 - z1) * (GtriH - z1)
                                 Dim a2 As Double = a21 - (a21 - a22) / (z2 - z1) * (GtriH - z1)
@@ -137,17 +137,18 @@ Partial Public Class Form1
             End If
         Next
     End Sub
-    Private Sub ThôngTinToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ThôngTinToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ThôngTinToolStripMenuItem.Click
         Dim frmtg As New Frm_Tacgia
         frmtg.ShowDialog()
     End Sub
 
-    Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
         Me.Close()
     End Sub
 
-    Private Sub OpenmdbToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OpenmdbToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenmdbToolStripMenuItem.Click
         Del_all()
+        import974()
         TIML()
         TTdaodong()
     End Sub
@@ -201,7 +202,7 @@ Partial Public Class Form1
                 ' no filled rows, dg stays 0.
                 dg = i + 27
             Next
-            Funcition_Wind.Delete_Row(ws, dg, 79)
+            Funcition_Wind.Delete_Row(ws, dg + 1, 79)
             '----------------------------------------------------------------------------
             wb.Save()
             wb.Close()
@@ -265,7 +266,7 @@ Partial Public Class Form1
                 Funcition_Wind.Set_Range_Value(ws, "L", 27 + i, DG2.Rows(i).Cells(10).Value)
                 dg = i + 27
             Next
-            Funcition_Wind.Delete_Row(ws, dg, 79)
+            Funcition_Wind.Delete_Row(ws, dg + 1, 79)
             '----------------------------------------------------------------------------
             wb.Save()
             wb.Close()

@@ -129,6 +129,8 @@ Public Module Funcition_Wind
                 Exit For
             End If
         Next
+        ' Above the last row the curve is read at its end value.
+        If e > HSDL(10).es Then HesoDL = HSDL(10).cs
     End Function
     Structure DLHSK
         Dim z As Integer
@@ -137,6 +139,105 @@ Public Module Funcition_Wind
         Dim kC As Double
     End Structure
     Public HSK() As DLHSK
+    ''' <summary>
+    ''' TCVN 2737-1995 table 5: k(z) for terrain A, B and C, rows 1 to 17 with z ascending.
+    ''' </summary>
+    Public Sub Dulieu_K()
+        ReDim HSK(17)
+        HSK(1).z = 3
+        HSK(1).kA = 1.0
+        HSK(1).kB = 0.8
+        HSK(1).kC = 0.47
+        HSK(2).z = 5
+        HSK(2).kA = 1.07
+        HSK(2).kB = 0.88
+        HSK(2).kC = 0.54
+        HSK(3).z = 10
+        HSK(3).kA = 1.18
+        HSK(3).kB = 1.0
+        HSK(3).kC = 0.66
+        HSK(4).z = 15
+        HSK(4).kA = 1.24
+        HSK(4).kB = 1.08
+        HSK(4).kC = 0.74
+        HSK(5).z = 20
+        HSK(5).kA = 1.29
+        HSK(5).kB = 1.13
+        HSK(5).kC = 0.8
+        HSK(6).z = 30
+        HSK(6).kA = 1.37
+        HSK(6).kB = 1.22
+        HSK(6).kC = 0.89
+        HSK(7).z = 40
+        HSK(7).kA = 1.43
+        HSK(7).kB = 1.28
+        HSK(7).kC = 0.97
+        HSK(8).z = 50
+        HSK(8).kA = 1.47
+        HSK(8).kB = 1.34
+        HSK(8).kC = 1.03
+        HSK(9).z = 60
+        HSK(9).kA = 1.51
+        HSK(9).kB = 1.38
+        HSK(9).kC = 1.08
+        HSK(10).z = 80
+        HSK(10).kA = 1.57
+        HSK(10).kB = 1.45
+        HSK(10).kC = 1.18
+        HSK(11).z = 100
+        HSK(11).kA = 1.62
+        HSK(11).kB = 1.51
+        HSK(11).kC = 1.25
+        HSK(12).z = 150
+        HSK(12).kA = 1.72
+        HSK(12).kB = 1.63
+        HSK(12).kC = 1.4
+        HSK(13).z = 200
+        HSK(13).kA = 1.79
+        HSK(13).kB = 1.71
+        HSK(13).kC = 1.52
+        HSK(14).z = 250
+        HSK(14).kA = 1.84
+        HSK(14).kB = 1.78
+        HSK(14).kC = 1.62
+        HSK(15).z = 300
+        HSK(15).kA = 1.84
+        HSK(15).kB = 1.84
+        HSK(15).kC = 1.7
+        HSK(16).z = 350
+        HSK(16).kA = 1.84
+        HSK(16).kB = 1.84
+        HSK(16).kC = 1.78
+        HSK(17).z = 480
+        HSK(17).kA = 1.84
+        HSK(17).kB = 1.84
+        HSK(17).kC = 1.84
+    End Sub
+    Public Function hesok(DiaHinh As String, Docao As Double) As Double
+        'Tìm hệ số k theo chiều cao( Docao) địa hình( DiaHinh), nội suy như HesoCi
+        Dulieu_K()
+        Dim k As Integer
+        If Docao <= HSK(1).z Then
+            k = 2
+            Docao = HSK(1).z
+        ElseIf Docao >= HSK(17).z Then
+            k = 17
+            Docao = HSK(17).z
+        Else
+            k = 2
+            Do While Docao > HSK(k).z
+                k += 1
+            Loop
+        End If
+        Select Case Trim(DiaHinh)
+            Case "A"
+                hesok = HSK(k - 1).kA + (Docao - HSK(k - 1).z) * (HSK(k).kA - HSK(k - 1).kA) / (HSK(k).z - HSK(k - 1).z)
+            Case "B"
+                hesok = HSK(k - 1).kB + (Docao - HSK(k - 1).z) * (HSK(k).kB - HSK(k - 1).kB) / (HSK(k).z - HSK(k - 1).z)
+            Case "C"
+                hesok = HSK(k - 1).kC + (Docao - HSK(k - 1).z) * (HSK(k).kC - HSK(k - 1).kC) / (HSK(k).z - HSK(k - 1).z)
+        End Select
+    End Function
     Public Function HesoCi(DiaHinh As String, Docao As Double) As Double
         'Tìm hệ số Ci theo chiều cao( Docao) địa hình( DiaHinh) tương ứng
         Dulieu_C()
