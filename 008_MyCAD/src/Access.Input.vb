@@ -14,7 +14,7 @@ Public Class MyInput        ' Thuộc nhóm Nhập Input
     ''' When status is not OK, no Return runs, so the default Point3d (0,0,0) comes back. Callers
     ''' must test status, not the point.
     ''' </summary>
-    Public Shared Function GetPoint3d(thongbao As String, ByRef status As PromptStatus) As Geometry.Point3d
+    Public Shared Function GetPoint3d(thongbao As String, Optional ByRef status As PromptStatus = PromptStatus.None) As Geometry.Point3d
         ' vbLf puts the prompt on a new command-line line.
         Dim prPoint As PromptPointResult = acEd.GetPoint(vbLf & thongbao)
         status = prPoint.Status     'valueByRef

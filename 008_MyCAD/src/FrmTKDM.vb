@@ -9,6 +9,7 @@ Imports Autodesk.AutoCAD.Geometry
 ''' handler's Finally.
 ''' </summary>
 Public Class FrmTKDM
+    Public ssetObj As Autodesk.AutoCAD.EditorInput.SelectionSet
 
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label5.Click, Label4.Click, Label2.Click, Label1.Click
 

@@ -10,6 +10,26 @@ Public Class Frm_AddZamil
         AddHandler Button1.Click, AddressOf Button1_Click
     End Sub
 
+    ''' <summary>
+    ''' Gắn thuộc tính: the member name, its part (flange or web) and width or thickness go onto
+    ''' the picked objects as XData, and are kept for the next time the form opens.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Settings.ZamilTCK = Te_CK.Text
+        My.Settings.ZamilCBBindex = ComboBox1.SelectedIndex
+        My.Settings.ZamilT = Te_beday.Text
+        My.Settings.Save()
+        Me.Hide()
+        Dim status As PromptStatus
+        Dim sset As SelectionSet = ChonDT("Chọn đối tượng gắn thuộc tính", status)
+        If status = PromptStatus.OK Then
+            For Each id As ObjectId In sset.GetObjectIds
+                SetXDataLINE(Nothing, id, Te_CK.Text & "$" & ComboBox1.Text & "$" & Te_beday.Text)
+            Next
+        End If
+        Me.Close()
+    End Sub
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub

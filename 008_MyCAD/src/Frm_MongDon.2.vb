@@ -392,10 +392,6 @@ Partial Public Class Frm_MongDon
         Return Point
     End Function
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        DOhoaMD()
-    End Sub
-
     ''' <summary>
     ''' Sketch lines are not kept across repaints, so the plan is rebuilt on every form paint.
     ''' </summary>

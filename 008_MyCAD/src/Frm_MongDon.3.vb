@@ -132,5 +132,10 @@ Partial Public Class Frm_MongDon
         Dim X As Double
         Dim Y As Double
     End Structure
+    Public TDD() As Toadothep
+    Public DH1() As Dohoa
+    Public DH2() As Dohoa
+    Public XGmax As Single = 400
+    Public YGmax As Single = 400
 #End Region
 End Class

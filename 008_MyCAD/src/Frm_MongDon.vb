@@ -202,7 +202,7 @@ Partial Public Class Frm_MongDon
 
             '________________________________db thep mong
             SetLayer3(La_dim, La_dim_mau, True)
-            SetActive("TT 1-1-25")
+            MyDimStyle.SetActive("TT 1-1-25")
             ReDim BangTitlems(2)
             BangTitlems(0) = "1"
             ' %%c draws the diameter symbol, so the label reads as diameter dkx at spacing kctx.
@@ -571,7 +571,7 @@ Partial Public Class Frm_MongDon
 
             '_______________________________________vẽ dim mặt bằng móng  ____________________________________________
             SetLayer3(La_dim, La_dim_mau, True)
-            SetActive("TT 1-1-25")
+            MyDimStyle.SetActive("TT 1-1-25")
 
             'Móng
             Vtris1 = New Point3d(tdx - 250, tdy + 100, 0)

@@ -220,6 +220,30 @@ Public Class Frm_Printer_new
 
     End Sub
 
+    ''' <summary>
+    ''' Frame: the picked title-block frame gives the block name (Khungten) and its attribute tags
+    ''' (ComboBox1), by which the sheets are then listed and ordered.
+    ''' </summary>
+    Private Sub Laykhung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Hide()
+        Dim status As PromptStatus
+        Dim id As ObjectId = GetEntity("Chọn khung tên", status)
+        If status = PromptStatus.OK Then
+            acTrans_open()
+            Dim br As BlockReference = TryCast(acTrans.GetObject(id, OpenMode.ForRead), BlockReference)
+            If br IsNot Nothing Then
+                Dim rec As BlockTableRecord = acTrans.GetObject(br.DynamicBlockTableRecord, OpenMode.ForRead)
+                Me.Khungten.Text = rec.Name
+                Me.ComboBox1.Items.Clear()
+                For Each attId As ObjectId In br.AttributeCollection
+                    Me.ComboBox1.Items.Add(CType(acTrans.GetObject(attId, OpenMode.ForRead), AttributeReference).Tag)
+                Next
+            End If
+            acTrans_close()
+        End If
+        Me.Show()
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'Lay ID ban Ve hien hanh
         Dim dtb As Autodesk.AutoCAD.DatabaseServices.Database

@@ -60,24 +60,6 @@ Public Class Frm_Prokon
         Next
     End Sub
     
-    Private Sub But_change_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TextBox2.Text = "" Then Exit Sub
-        If TextBox1.Text = "" Then
-            For i As Integer = 0 To DG_1.RowCount - 1
-                If DG_1.Item(0, i).Value = "b" Then
-                    DG_1.Item(1, i).Value = TextBox2.Text
-                End If
-            Next
-        Else
-            For i As Integer = 0 To DG_1.RowCount - 1
-                If DG_1.Item(0, i).Value = "b" And DG_1.Item(1, i).Value = TextBox1.Text Then
-                    DG_1.Item(1, i).Value = TextBox2.Text
-                End If
-            Next
-        End If
-        Call Fill_Value()
-
-    End Sub
     Sub CopyDataGridViewToClipboard(ByRef dgv As DataGridView)
         'Header Text
         Dim dataString As String = ""

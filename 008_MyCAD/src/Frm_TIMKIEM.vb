@@ -245,7 +245,7 @@ Public Class FRM_TIMKIEM
                     Next
                 End Using
             End Using
-        Catch ex As Exception
+        Catch ex As System.Exception
 
         End Try
     End Sub
@@ -284,7 +284,7 @@ Public Class FRM_TIMKIEM
                     acEd.SetImpliedSelection(ObjId)
                 End Using
             End Using
-        Catch ex As Exception
+        Catch ex As System.Exception
 
         End Try
     End Sub

@@ -48,7 +48,7 @@ Public Class Frm_TKCK
                 MyEntity.ChenBL(acBlkTblRec, True, MTu, DatBang1, "TKCK_B1", Ty_Le, La_Block)
             Next
             Me.Close()
-        Catch ex As Exception
+        Catch ex As System.Exception
         Finally
             acEd.WriteMessage(vbLf & "BELVATRO-Pham Minh Duc: Thanks for using ^^")
             acTrans_close()
@@ -56,7 +56,7 @@ Public Class Frm_TKCK
     End Sub
     Private Sub SapXep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SapXep.Click
         Try
-            Dim ClipbdTxt = System.Windows.Clipboard.GetText 'LẤY DÒNG DỮ LIỆU COPY TỪ EXCEL
+            Dim ClipbdTxt = System.Windows.Forms.Clipboard.GetText 'LẤY DÒNG DỮ LIỆU COPY TỪ EXCEL
             Dim t8 As String = ClipbdTxt.Replace(vbLf, "") 'XÓA KÝ TỰ XUỐNG DÒNG TRONG DOAN VAN BẢN
 
             ' Spreadsheet copies end with a line break, so the last element is empty and Length -
@@ -76,7 +76,7 @@ Public Class Frm_TKCK
                 j += 1
                 i = 0
             Next
-        Catch ex As Exception
+        Catch ex As System.Exception
         End Try
     End Sub
 

@@ -2,66 +2,6 @@ Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.DatabaseServices
 Public Class Frm_dinhvicoc
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Close()
-    End Sub
-
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-
-            Dim i As Integer
-            Dim ptChen As Point3d
-            If _3T_Sec.Updatenew.KTKO() = False Then
-                If _3T_Sec.Updatenew.KIEMTRAUPDATE() = False Then
-                    Dim frmKiemTra As New _3T_Sec.frmk
-                    frmKiemTra.ShowDialog()
-                    Exit Sub
-                End If
-            End If
-1:
-            LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
-            Me.Hide()
-            Dim strchen(6) As String
-            Dim width As Double = 6
-            Dim acBlkTbl As BlockTableRecord = BlockTable_open()
-
-
-            'cursor vẽ bảng
-            Dim ptS As Point3d
-            ptS = GetPoint3d("Hãy chọn điểm vẽ bảng")
-            ' A pick of exactly (0,0) is taken as a cancel, so a table cannot be drawn at the
-            ' origin.
-            If ptS.X = 0 And ptS.Y = 0 Then Exit Sub
-            ChenBL(acBlkTbl, False, strchen, ptS, "DVC_TD", width, La_Block)
-            ' The last grid row is the new-row placeholder, so it is skipped.
-            For i = 0 To DG_coc.RowCount - 2
-
-                strchen(0) = DG_coc.Rows(i).Cells(0).Value
-                ' The size column is always left blank in the drawn table.
-                strchen(1) = ""
-                strchen(2) = DG_coc.Rows(i).Cells(2).Value
-                strchen(3) = DG_coc.Rows(i).Cells(3).Value
-
-                ' The header block sits at the picked point and the first body row sits 200*width
-                ' below it, then 100*width per row. With width 6 and i = 2, Y = ptS.Y - 1200 -
-                ' 1200 = ptS.Y - 2400.
-                ptChen = New Point3d(ptS.X, ptS.Y - 200 * width - i * 100 * width, 0)
-                ChenBL(acBlkTbl, True, strchen, ptChen, "DVC_B", width, La_Block)
-
-
-            Next
-            Me.Close()
-
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
-            SentMessage(ex.Message)
-        Finally
-            acEd.WriteMessage(vbLf & "BELVATRO-Trần Minh Khoa: Thanks for using ^^")
-            ' Finally also runs on every Exit Sub inside the Try, including the cancelled pick and
-            ' the failed licence check.
-            acTrans_close()
-        End Try
-    End Sub
-
     Private Sub Frm_dinhvicoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting Text raises TextChanged, which fills DG_coc with the saved precision.
         T_Thapphan.Text = My.Settings.CocSoTP.ToString

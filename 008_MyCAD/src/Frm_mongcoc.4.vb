@@ -20,7 +20,7 @@ Partial Public Class Frm_mongcoc
     End Function
 #End Region
 #Region "cac ham ve"
-    Sub Veline(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByRef X2 As Integer, ByRef Y2 As Integer, ByVal xoa As Boolean) 'X1, Y1 to X2, Y2 
+    Sub Veline(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByRef X2 As Integer, ByRef Y2 As Integer, Optional ByVal xoa As Boolean = False) 'X1, Y1 to X2, Y2 
         Dim pen1 As New Pen(mau, beday)
         ' CreateGraphics output is not kept, so a repaint of the panel erases it.
         Dim bm As Graphics = Panel1.CreateGraphics
@@ -64,7 +64,7 @@ Partial Public Class Frm_mongcoc
         bm.DrawRectangle(pen1, rectangle)
         bm.Dispose()
     End Sub
-    Sub Vecoc(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef DK As Double, ByVal xoa As Boolean) 'coc tron co dau tru
+    Sub Vecoc(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef DK As Double, Optional ByVal xoa As Boolean = False) 'coc tron co dau tru
         Dim pen1 As New Pen(mau, beday)
         Dim brush1 As Brush = New System.Drawing.SolidBrush(mau)
         Dim bm As Graphics = Panel1.CreateGraphics
@@ -87,7 +87,7 @@ Partial Public Class Frm_mongcoc
         bm.DrawLine(New Pen(Color.Blue, 1), point4, point5)
         bm.Dispose()
     End Sub
-    Sub Vecot(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef B As Double, ByRef H As Double, ByVal xoa As Boolean) 'hinh chu nhat
+    Sub Vecot(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef B As Double, ByRef H As Double, Optional ByVal xoa As Boolean = False) 'hinh chu nhat
         Dim brush1 As Brush = New System.Drawing.SolidBrush(mau)
         Dim bm As Graphics = Panel1.CreateGraphics
         bm.TranslateTransform(100, 100)

@@ -2,7 +2,7 @@ Imports Autodesk.AutoCAD
 Imports Autodesk.AutoCAD.DatabaseServices
 Public Class MyGiaodiem     'Thuộc nhóm Giao điểm
 
-    Public Shared Function Entity_Entity(ent1 As Entity, ent2 As Entity, Optional kieugiao As Intersect = Intersect.ExtendNone) As Geometry.Point3dCollection
+    Public Shared Function Entity_Entity(ent1 As Entity, ent2 As Entity, Optional kieugiao As Intersect = Intersect.OnBothOperands) As Geometry.Point3dCollection
         Try
             acTrans_open()
             Dim listDiem As New Geometry.Point3dCollection
@@ -16,7 +16,7 @@ Public Class MyGiaodiem     'Thuộc nhóm Giao điểm
         End Try
     End Function
 
-    Public Shared Function Id_Id(ident1 As ObjectId, ident2 As ObjectId, Optional kieugiao As Intersect = Intersect.ExtendNone) As Geometry.Point3dCollection
+    Public Shared Function Id_Id(ident1 As ObjectId, ident2 As ObjectId, Optional kieugiao As Intersect = Intersect.OnBothOperands) As Geometry.Point3dCollection
         Try
             ' Both ids are opened for read through acTrans. Nothing here commits it.
             acTrans_open()

@@ -12,6 +12,9 @@ Public Module MyFunction
     Public Function Radian_do(ByVal gocradian As Double) As Double 'Chuyen tu radian sang do
         Return gocradian * 180 / Math.PI 'Value trả về
     End Function
+    Public Function IntegerPart(ByVal so As Double) As Double 'Phan nguyen cua so
+        Return Fix(so) 'Value trả về
+    End Function
 
     Public Function Angle2Point(diem1 As Geometry.Point2d, diem2 As Geometry.Point2d) As Double   'Tính góc 2 điểm  2D 
         Return diem1.GetVectorTo(diem2).Angle 'Value trả về
@@ -65,5 +68,13 @@ Public Module MyFunction
         TrenPhai
         DuoiTrai
         DuoiPhai
+        X_tuantuchieu = Tren
+        X_nguocchieu = Duoi
+        Y_tuantuchieu = Trai
+        Y_nguocchieu = Phai
+        Xien_X_nguocchieu = TrenTrai
+        Xien_X_tuantuchieu = TrenPhai
+        Xien_Y_nguocchieu = DuoiTrai
+        Xien_Y_tuantuchieu = DuoiPhai
     End Enum
 End Module

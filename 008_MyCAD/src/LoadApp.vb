@@ -5,8 +5,7 @@ Imports Autodesk.AutoCAD.ApplicationServices
 Imports Microsoft.Win32
 Imports Autodesk.AutoCAD.EditorInput
 
-<Assembly: CommandClass(GetType(MyCAD.LoadApp))>
-<Assembly: ExtensionApplication(GetType(MyCAD.LoadApp))>
+<Assembly: ExtensionApplication(GetType(MyCAD))>
 Public Class LoadApp
 
     ''' <summary>

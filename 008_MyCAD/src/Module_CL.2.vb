@@ -18,12 +18,12 @@ Partial Public Module Module_CL
             ' Open the Block table for read
             Dim acBlkTbl As BlockTable
             acBlkTbl = AcTrans.GetObject(acCurDb.BlockTableId, _
-                                         OpenMode.ForRead)
+                                         Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
 
             ' Open the Block table record Model space for write
             Dim acBlkTblRec As BlockTableRecord
             acBlkTblRec = AcTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), _
-                                            OpenMode.ForWrite)
+                                            Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
 
             Dim acPoly As Polyline
             acPoly = New Polyline()

@@ -15,7 +15,7 @@ Public Module Module_Giangmong
     End Sub
     <CommandMethod("BELVATRO-VEGIANGMONG2")> _
     Public Sub Vegiangmong2()
-        Dim frm_MT As New Frm_Giangmong2
+        Dim frm_MT As New Frm_Giangmong
         Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(frm_MT)
     End Sub
     Public Sub Modul_suathepMC(ByVal acSSPrompt As PromptSelectionResult)

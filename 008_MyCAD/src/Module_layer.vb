@@ -11,7 +11,7 @@ Imports System.Runtime.InteropServices
 Module Module_layer
 
     <CommandMethod("BELVATRO-SETUP")> _
-    Public Sub Setlayer()
+    Public Sub Setuplayer()
         Dim dbname, laycolor, mota As String
         Dim frm As New Frm_Layer
 

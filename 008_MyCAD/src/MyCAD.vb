@@ -67,7 +67,7 @@ Public Class MyCAD
         Dim CrAssembly As Assembly
         CrAssembly = System.Reflection.Assembly.GetExecutingAssembly()
         _ThisName = CrAssembly.GetName().Name
-        _ThisPath = CrAssembly.Location
+        _ThisPath = System.IO.Path.GetDirectoryName(CrAssembly.Location)
         ' This is the per-product root under which LoadApp finds the Applications key in HKCU.
         _RegistyRootKey = HostApplicationServices.Current.RegistryProductRootKey
         Module_System.subAddMenu()

@@ -36,7 +36,7 @@ Partial Public Class MyEntity
       SetLayer3(La_dim, La_dim_mau, True)
       ' The dimensions below take the layer and style set here, so this switch must come before
       ' them.
-      SetActive("TT 1-1-25")
+      MyDimStyle.SetActive("TT 1-1-25")
 
       pBL1 = New Point3d(x1, y1 - H - 120, 0)
       pBL2 = New Point3d(x1 + B, y1 - H - 120, 0)
@@ -160,7 +160,7 @@ Partial Public Class MyEntity
     VedaiC_Down(rec, x1, y1 + 45, x1 + B, y1 + 45, abv, "", True)
 
     SetLayer3(La_dim, La_dim_mau, True)
-    SetActive("TT 1-1-25")
+    MyDimStyle.SetActive("TT 1-1-25")
 
     pBL1 = New Point3d(x1, y1 - 120, 0)
     pBL2 = New Point3d(x1 + B, y1 - 120, 0)
@@ -246,7 +246,7 @@ Partial Public Class MyEntity
     EntityBeam.DaiCDunglanhto(rec, New Point3d(x1 + B / 2, y1 + H - 10 - abv, 0), New Point3d(x1 + B / 2, y1 + 10 + abv, 0), "")
 
     SetLayer3(La_dim, La_dim_mau, True)
-    SetActive("TT 1-1-25")
+    MyDimStyle.SetActive("TT 1-1-25")
 
     pBL1 = New Point3d(x1, y1 - 120, 0)
     pBL2 = New Point3d(x1 + B, y1 - 120, 0)

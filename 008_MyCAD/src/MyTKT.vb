@@ -944,7 +944,7 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
         tItem(0) = SoHieu
         tItem(4) = DuongKinh
         tItem(6) = SL1
-        SoCK = So_ck
+        Dim SoCK As Double = So_ck
         tItem(7) = Val(tItem(6)) * SoCK
         ' From 10 up, except 12.7, Int(Cdai / 11700 − 0.499) laps of BU × DuongKinh are added. For
         ' example, Cdai 20000, DuongKinh 20 and BU 40 give Int(1.709 − 0.499) = 1 lap, so 20800.
@@ -1288,7 +1288,7 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
         tItem(0) = SoHieu
         tItem(4) = DuongKinh
         tItem(6) = SL1
-        SoCK = SCK
+        Dim SoCK As Integer = SCK
         tItem(7) = Val(tItem(6)) * SoCK
         ' Same lap rule as Function_TK1.
         If DuongKinh >= 10 And DuongKinh <> 12.7 Then
