@@ -8,6 +8,7 @@ Public Class BeamTests
 
     Private ReadOnly D As New Dialogs
     Private ReadOnly F As New Form1
+    Private ReadOnly Before As String = Directory.GetCurrentDirectory()
     Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "beam" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub New()
@@ -21,6 +22,7 @@ Public Class BeamTests
         F.Close()
         D.Dispose()
         Directory.Delete(Dir, True)
+        Directory.SetCurrentDirectory(Before)
     End Sub
 
     Private Function Row(i As Integer) As String()
