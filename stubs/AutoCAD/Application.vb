@@ -29,7 +29,7 @@ Namespace Autodesk.AutoCAD.ApplicationServices
             End If
         End Sub
         Public Shared Sub ShowAlertDialog(message As String)
-            CommandLine.Write(vbLf & "[alert] " & message & vbLf)
+            CommandLine.WriteLine("[alert] " & message)
         End Sub
         Public Shared Sub ShowModelessDialog(form As Form)
             form.Show()
@@ -84,8 +84,16 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         ''' <summary>Waits for the next typed line (Nothing at the end); the host keeps windows alive meanwhile.</summary>
         Friend Shared ReadTyped As Func(Of String) = AddressOf Console.ReadLine
 
+        Private Shared atLineStart As Boolean = True
         Friend Shared Sub Write(text As String)
+            If atLineStart AndAlso text.StartsWith(vbLf) Then text = text.Substring(1)
+            If text = "" Then Return
             Console.Write(text)
+            atLineStart = text.EndsWith(vbLf)
+        End Sub
+        ''' <summary>Writes a whole line, beginning a new one first where needed.</summary>
+        Friend Shared Sub WriteLine(text As String)
+            Write(If(atLineStart, "", vbLf) & text & vbLf)
         End Sub
 
         ''' <summary>Space, Return and ";" each end one entry; "^C" cancels nothing here and is dropped.</summary>
@@ -104,14 +112,15 @@ Namespace Autodesk.AutoCAD.ApplicationServices
 
         ''' <summary>Shows the prompt and returns the answer: sent input first, then a typed line.</summary>
         Friend Shared Function Ask(prompt As String) As String
-            Write(prompt.TrimStart(ChrW(10), ChrW(13)) & " ")
+            Write(If(atLineStart, "", vbLf) & prompt.TrimStart(ChrW(10), ChrW(13)) & " ")
             Dim answer As String
             If Pending.Count > 0 Then
                 answer = Pending.Dequeue()
                 Write(answer & vbLf)
             Else
                 answer = ReadTyped()
-                If answer IsNot Nothing AndAlso Console.IsInputRedirected Then Write(answer & vbLf)
+                If answer IsNot Nothing AndAlso Console.IsInputRedirected Then Write(answer)
+                Write(vbLf)
             End If
             Return answer
         End Function

@@ -1,0 +1,238 @@
+' The host program standing in for AutoCAD (not rebuilt): loads a plug-in dll, starts it as AutoCAD
+' does (ExtensionApplication's Initialize; CommandMethod commands of the CommandClass types, or of
+' all its types when it names none), prints the menu bar it built, then runs commands typed on
+' standard input, menu picks ("MENU menu/submenu/item") and what SendStringToExecute sent. Prompts
+' are answered by the next input lines (see stubs/AutoCAD/Editor.vb). After each command it prints
+' what the drawing gained (entities with handle, type, layer, points, text, block and attributes;
+' blocks; layers) and what changed under HKCU\<product root>\Applications.
+'   mono acad.exe <plug-in.dll> [drawing in the stand-in's text form]
+Imports System.Reflection
+Imports System.Collections.Concurrent
+Imports Microsoft.Win32
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Interop
+Imports Autodesk.AutoCAD.Runtime
+
+Module Host
+    Private ReadOnly typed As New BlockingCollection(Of String)
+    Private ReadOnly commands As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly instances As New Dictionary(Of Type, Object)
+    Private ReadOnly seen As New HashSet(Of DBObject)
+    Private values As New Dictionary(Of String, String)
+    Private ReadOnly appsKey As String = HostApplicationServices.Current.RegistryProductRootKey & "\Applications"
+
+    <STAThread>
+    Sub Main(args As String())
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
+        Console.InputEncoding = New Text.UTF8Encoding(False)
+        If args.Length = 0 Then Say("usage: mono acad.exe <plug-in.dll> [drawing]") : Environment.Exit(2)
+        Registry.CurrentUser.CreateSubKey(appsKey).Close()
+        Dim dir = IO.Path.GetDirectoryName(IO.Path.GetFullPath(args(0)))
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve,
+            Function(s, e)
+                Dim f = IO.Path.Combine(dir, New AssemblyName(e.Name).Name & ".dll")
+                Return If(IO.File.Exists(f), Assembly.LoadFrom(f), Nothing)
+            End Function
+        Dim reader As New Threading.Thread(
+            Sub()
+                Do
+                    Dim l = Console.ReadLine()
+                    If l Is Nothing Then Exit Do
+                    typed.Add(l)
+                Loop
+                typed.CompleteAdding()
+            End Sub) With {.IsBackground = True}
+        reader.Start()
+        CommandLine.ReadTyped = Function() Typed_(False)
+
+        Dim db = Application.DocumentManager.MdiActiveDocument.Database
+        If args.Length > 1 Then db.ReadDwgFile(args(1), IO.FileShare.Read, True, "")
+        Report(True)
+        Dim app = Load(Assembly.LoadFrom(args(0)))
+        Report(False)
+        PrintMenus()
+        Do
+            Dim entry = NextEntry()
+            If entry Is Nothing Then Exit Do
+            Run(entry.Trim())
+            Report(False)
+        Loop
+        If app IsNot Nothing Then app.Terminate()
+        Say("")
+        Environment.Exit(0)
+    End Sub
+
+    Sub Say(line As String)
+        CommandLine.WriteLine(line)
+    End Sub
+
+    ''' <summary>Registers the commands and calls Initialize, as AutoCAD does on NETLOAD.</summary>
+    Function Load(plugin As Assembly) As IExtensionApplication
+        Dim classes = plugin.GetCustomAttributes(Of CommandClassAttribute)().Select(Function(a) a.Type).ToList()
+        If classes.Count = 0 Then classes = plugin.GetExportedTypes().ToList()
+        For Each t In classes
+            For Each m In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
+                For Each c In m.GetCustomAttributes(Of CommandMethodAttribute)()
+                    commands(c.GlobalName) = m
+                Next
+            Next
+        Next
+        Say("Loaded " & plugin.GetName().Name & ": " & commands.Count & " commands: " & String.Join(" ", commands.Keys.OrderBy(Function(k) k)))
+        Dim ext = plugin.GetCustomAttribute(Of ExtensionApplicationAttribute)()
+        Dim appType = If(ext IsNot Nothing, ext.Type, plugin.GetExportedTypes().FirstOrDefault(Function(t) GetType(IExtensionApplication).IsAssignableFrom(t)))
+        If appType Is Nothing OrElse Not GetType(IExtensionApplication).IsAssignableFrom(appType) Then
+            Say("No IExtensionApplication to initialize.")
+            Return Nothing
+        End If
+        Dim app = CType(Activator.CreateInstance(appType), IExtensionApplication)
+        Try
+            app.Initialize()
+        Catch ex As System.Exception
+            Say("Initialize failed: " & ex.ToString())
+        End Try
+        Return app
+    End Function
+
+    Sub Run(entry As String)
+        If entry = "" Then Return
+        If entry.StartsWith("MENU ", StringComparison.OrdinalIgnoreCase) Then
+            Dim item = FindMenuItem(entry.Substring(5).Trim())
+            If item Is Nothing Then Say("No menu item " & entry.Substring(5)) Else item.Pick()
+            Return
+        End If
+        Dim name = entry.TrimStart("_"c, "."c)
+        If Not commands.ContainsKey(name) Then
+            Say("Unknown command """ & entry & """.")
+            CommandLine.Pending.Clear()
+            Return
+        End If
+        Dim m = commands(name)
+        Try
+            Dim target As Object = Nothing
+            If Not m.IsStatic Then
+                If Not instances.ContainsKey(m.DeclaringType) Then instances(m.DeclaringType) = Activator.CreateInstance(m.DeclaringType)
+                target = instances(m.DeclaringType)
+            End If
+            m.Invoke(target, Nothing)
+        Catch ex As TargetInvocationException
+            Say(vbLf & "Unhandled exception in " & name & ": " & ex.InnerException.ToString())
+        End Try
+    End Sub
+
+    ''' <summary>The next command entry: what was sent first, then a typed line ("Command:" shown).</summary>
+    Function NextEntry() As String
+        Do
+            If CommandLine.Pending.Count > 0 Then
+                Dim e = CommandLine.Pending.Dequeue()
+                Say("")
+                Say("Command: " & e)
+                Return e
+            End If
+            MoveSent()
+            If CommandLine.Pending.Count = 0 Then
+                CommandLine.WriteLine("")
+                CommandLine.Write("Command: ")
+                Dim l = Typed_(True)
+                If l Is Nothing Then
+                    If CommandLine.Sent.Count = 0 Then Return Nothing
+                    Say("")
+                Else
+                    If Console.IsInputRedirected Then CommandLine.Write(l)
+                    CommandLine.Write(vbLf)
+                    Return l
+                End If
+            End If
+        Loop
+    End Function
+
+    Sub MoveSent()
+        For Each s In CommandLine.Sent
+            CommandLine.Pending.Enqueue(s)
+        Next
+        CommandLine.Sent.Clear()
+    End Sub
+
+    ''' <summary>Waits for a typed line while open windows stay alive; at the command prompt,
+    ''' something sent by a window ends the wait (Nothing).</summary>
+    Function Typed_(atCommand As Boolean) As String
+        Dim l As String = Nothing
+        Do
+            If typed.TryTake(l, 50) Then Return l
+            If typed.IsCompleted Then Return Nothing
+            If System.Windows.Forms.Application.OpenForms.Count > 0 Then
+                System.Windows.Forms.Application.DoEvents()
+                If atCommand Then Report(False)
+            End If
+            If atCommand AndAlso CommandLine.Sent.Count > 0 Then Return Nothing
+        Loop
+    End Function
+
+    ''' <summary>Prints what the drawing gained since the last report, and the registry's changes.</summary>
+    Sub Report(quiet As Boolean)
+        Dim db = Application.DocumentManager.MdiActiveDocument.Database
+        For Each l As LayerTableRecord In db.Layers.Records
+            If seen.Add(l) AndAlso Not quiet Then Say("+ layer " & l.Name & " colour " & l.Color.ColorIndex)
+        Next
+        For Each b As BlockTableRecord In db.Blocks.Records
+            If seen.Add(b) AndAlso Not quiet Then Say("+ block " & b.Name & If(b.DynamicProperties.Count > 0, " (dynamic)", ""))
+        Next
+        For Each e In db.ModelSpace.Entities.Where(Function(x) Not x.Erased)
+            If seen.Add(e) AndAlso Not quiet Then Say("+ " & e.Handle.ToString() & " " & e.GetType().Name & " [" & e.Layer & "] " & e.Describe())
+        Next
+        Dim now As New Dictionary(Of String, String)
+        Using k = Registry.CurrentUser.OpenSubKey(appsKey)
+            For Each s In k.GetSubKeyNames()
+                Using sk = k.OpenSubKey(s)
+                    For Each v In sk.GetValueNames()
+                        now(s & "\" & v) = Convert.ToString(sk.GetValue(v))
+                    Next
+                End Using
+            Next
+        End Using
+        If Not quiet Then
+            For Each kv In now.Where(Function(x) Not values.ContainsKey(x.Key) OrElse values(x.Key) <> x.Value)
+                Say("+ registry HKCU\" & appsKey & "\" & kv.Key & " = " & kv.Value)
+            Next
+            For Each key In values.Keys.Where(Function(x) Not now.ContainsKey(x))
+                Say("- registry HKCU\" & appsKey & "\" & key)
+            Next
+        End If
+        values = now
+    End Sub
+
+    Sub PrintMenus()
+        Dim bar = AcadApplication.Instance.MenuBar
+        If bar.Count = 0 Then Return
+        Say("Menu bar:")
+        For Each m In bar
+            Say(m.Name)
+            PrintItems(m, "  ")
+        Next
+    End Sub
+
+    Sub PrintItems(m As AcadPopupMenu, indent As String)
+        For Each i In m.Items
+            If i.SubMenu IsNot Nothing Then
+                Say(indent & i.Label & " >")
+                PrintItems(i.SubMenu, indent & "  ")
+            Else
+                Say(indent & i.Label & If(i.Macro Is Nothing, "", "  -> " & i.Macro))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A menu item by its labels from the menu bar, joined by "/".</summary>
+    Function FindMenuItem(path As String) As AcadPopupMenuItem
+        Dim names = path.Split("/"c).Select(Function(s) s.Trim()).ToArray()
+        Dim menu = AcadApplication.Instance.MenuBar.FirstOrDefault(Function(m) m.Name.Equals(names(0), StringComparison.OrdinalIgnoreCase))
+        Dim item As AcadPopupMenuItem = Nothing
+        For Each n In names.Skip(1)
+            If menu Is Nothing Then Return Nothing
+            item = menu.Items.FirstOrDefault(Function(i) i.Label.Equals(n, StringComparison.OrdinalIgnoreCase))
+            If item Is Nothing Then Return Nothing
+            menu = item.SubMenu
+        Next
+        Return If(item IsNot Nothing AndAlso item.Macro IsNot Nothing, item, Nothing)
+    End Function
+End Module
