@@ -195,6 +195,7 @@ Partial Public Class Form1
                     i = 1
                     Do While i <= 4
                         tab = bang(i)
+                        k = i
                         ' truyền bảng vào chuỗi TAB
                         objCmd = New OleDbDataAdapter("SELECT * FROM [" & tab & "]", conn)
                         objDS = New DataTable(tab)
@@ -296,6 +297,7 @@ Partial Public Class Form1
                     i = 1
                     Do While i <= 4
                         tab = bang(i)
+                        k = i
                         ' truyền bảng vào chuỗi TAB
                         objCmd = New OleDbDataAdapter("SELECT * FROM [" & tab & "]", conn)
                         objDS = New DataTable(tab)
