@@ -212,7 +212,7 @@ Partial Public Class Form1
             DataGridView1.Rows.Add(giatri(j).Ten)
         Next
     End Sub
-    Private Sub section_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) 'Bắt sự kiện khi combobox thay đổi giá trị
+    Private Sub section_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles section.SelectedIndexChanged 'Bắt sự kiện khi combobox thay đổi giá trị
         ' Truonghop holds the table layout: 1 and 2 pick their own filters, any other value uses
         ' the 2018 one.
         If Truonghop.Text = 1 Then
@@ -254,7 +254,7 @@ Partial Public Class Form1
             u = DG2.RowCount
 
             For i = 0 To (u - 2)
-                If Not IsDBNull(DG2.Rows(i).Cells(12).Value) Then
+                If Not IsDBNull(DG2.Rows(i).Cells(4).Value) Then
                     If DG2.Rows(i).Cells(0).Value = Me.section.Text Then
                         Area.Text = Math.Round(DG2.Rows(i).Cells(4).Value, 4) & " m2"
                         Exit For
@@ -267,7 +267,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Writes the chosen end story into column 2 of every listed column row.
     ''' </summary>
-    Private Sub Endstory_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) 'Bắt sự kiện khi combobox thay đổi giá trị
+    Private Sub Endstory_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Endstory.SelectedIndexChanged 'Bắt sự kiện khi combobox thay đổi giá trị
         For i = 0 To (DataGridView1.RowCount - 2)
 
             DataGridView1.Rows(i).Cells(2).Value = ""
@@ -280,7 +280,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Writes the chosen start story into column 1 of every listed column row.
     ''' </summary>
-    Private Sub BeginStory_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) 'Bắt sự kiện khi combobox thay đổi giá trị
+    Private Sub BeginStory_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles BeginStory.SelectedIndexChanged 'Bắt sự kiện khi combobox thay đổi giá trị
         For i = 0 To (DataGridView1.RowCount - 2)
 
             DataGridView1.Rows(i).Cells(1).Value = ""

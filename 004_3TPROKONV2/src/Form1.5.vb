@@ -90,7 +90,7 @@ Partial Public Class Form1
                             DGEX.Rows(Tongsotang - 1).Cells(1).Value = "[" & DG1.Rows.Item(IIII).Cells(Story_Column).Value & "]-[" & DG1.Rows.Item(IIII).Cells(Column_Column).Value & "]-[" & DG1.Rows.Item(IIII).Cells(Caseorcombo).Value & "]"
                             DGEX.Rows(Tongsotang - 1).Cells(2).Value = Math.Abs(Math.Round(DG1.Rows.Item(IIII).Cells(P_Column).Value, 3))
                             DGEX.Rows(Tongsotang - 1).Cells(3).Value = Math.Round(DG1.Rows.Item(IIII + 2).Cells(M2_Column).Value, 3)
-                            If Math.Round(DG1.Rows.Item(IIII + 2).Cells(10).Value, 3) > 0 Then
+                            If Math.Round(DG1.Rows.Item(IIII + 2).Cells(M3_Column).Value, 3) > 0 Then
                                 DGEX.Rows(Tongsotang - 1).Cells(4).Value = "-" & Math.Round(DG1.Rows.Item(IIII + 2).Cells(M3_Column).Value, 3)
                             Else
                                 DGEX.Rows(Tongsotang - 1).Cells(4).Value = Math.Abs(Math.Round(DG1.Rows.Item(IIII + 2).Cells(M3_Column).Value, 3))

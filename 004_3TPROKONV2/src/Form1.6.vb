@@ -146,13 +146,13 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
         Process.Start("www.vendor-site.example")
 
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim path As String = "C:\Prokon\bin\GenCol.exe"
         Process.Start(path)
     End Sub
@@ -174,7 +174,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Switches back to the first tab before Open_mdb runs.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Tab1.SelectedIndex = 0
         Open_mdb()
     End Sub

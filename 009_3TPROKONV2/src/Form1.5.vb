@@ -8,9 +8,6 @@ Partial Public Class Form1
     ''' Slot 0 is never filled; entries start at index 1 and run to UBound.
     ''' </summary>
     Public giatri() As DLTHONGKE
-    Public Structure DLTHONGKE
-        Public Ten As String
-    End Structure
     ''' <summary>
     ''' Returns column 2 of the first row whose column 0 matches. If no row matches, or reading a
     ''' row throws, the result is 0.
@@ -294,11 +291,6 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Etabs974ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs974ToolStripMenuItem.Click
-        '--Mở file mdb
-        Open_mdb()
-    End Sub
-
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         '--Mở file mdb
         Open_mdb()
@@ -353,52 +345,6 @@ ketiep:
     End Sub
 
     Private Sub ThôngTinToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThôngTinToolStripMenuItem1.Click
-    End Sub
-
-    Private Sub Etabs974ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs974ToolStripMenuItem1.Click
-        Dim frm_hd As New Frm_HD1
-        frm_hd.Show()
-
-    End Sub
-
-    Private Sub Etabs20132016ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs20132016ToolStripMenuItem1.Click
-        Dim frm_hd As New Frm_HD2
-        frm_hd.Show()
-
-    End Sub
-
-    Private Sub Etabs2018ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs2018ToolStripMenuItem1.Click
-        Dim frm_hd As New Frm_HD3
-        frm_hd.Show()
-    End Sub
-
-    Private Sub CopyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
-        CopyDataGridViewToClipboard(DGEX)
-    End Sub
-
-    Private Sub Etabs20132016ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs20132016ToolStripMenuItem.Click
-        Open_mdb2016()
-    End Sub
-
-    Private Sub Etabs2018ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Etabs2018ToolStripMenuItem.Click
-        Open_mdb2018()
-    End Sub
-
-    Private Sub CloseToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem2.Click
-        Me.Close()
-    End Sub
-
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        Open_mdb2016()
-    End Sub
-
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
-        Open_mdb2018()
-    End Sub
-
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
-        CopyDataGridViewToClipboard(DGEX)
-
     End Sub
 
     ' Thông báo xác nhận trước khi thoát form

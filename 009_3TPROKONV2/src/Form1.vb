@@ -25,11 +25,6 @@ Partial Public Class Form1
     Friend WithEvents Mxbot As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Mybot As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    ''' <summary>
-    ''' Shared, so every Form1 instance uses this one connection. Each import path closes it after
-    ''' reading or after an error.
-    ''' </summary>
-    Public Shared conn As New OleDbConnection
     Sub Open_mdb()
         ' Open_mdb phiên bản 32 bit
         ' Open_mdb version x86 
@@ -356,25 +351,6 @@ Partial Public Class Form1
         Else
             Exit Sub
         End If
-    End Sub
-    ''' <summary>
-    ''' Bound grids are cleared by dropping DataSource, and unbound ones by Rows.Clear, since
-    ''' Rows.Clear throws on a data-bound grid. Exceptions are swallowed, so a failing step skips
-    ''' the grids after it. The combo boxes are not cleared here, so callers clear them.
-    ''' </summary>
-    Sub Del_all()
-        Try
-            DG1.DataSource = Nothing
-            DG2.DataSource = Nothing
-            DG3.DataSource = Nothing
-            DG4.DataSource = Nothing
-            DG5.DataSource = Nothing
-            DG6.DataSource = Nothing
-            DG7.Rows.Clear()
-            DGEX.Rows.Clear()
-            DataGridView1.Rows.Clear()
-        Catch ex As Exception
-        End Try
     End Sub
     ''' <summary>
     ''' keydata carries modifier bits, so only a bare keypad plus key matches. Shift+Add does not.
