@@ -178,7 +178,9 @@ Module Host
             If seen.Add(b) AndAlso Not quiet Then Say("+ block " & b.Name & If(b.DynamicProperties.Count > 0, " (dynamic)", ""))
         Next
         For Each e In db.ModelSpace.Entities.Where(Function(x) Not x.Erased)
-            If seen.Add(e) AndAlso Not quiet Then Say("+ " & e.Handle.ToString() & " " & e.GetType().Name & " [" & e.Layer & "] " & e.Describe())
+            If seen.Add(e) AndAlso Not quiet Then Say("+ " & e.Handle.ToString() & " " & e.GetType().Name & " [" & e.Layer & "] " & e.Describe() &
+                String.Concat(e.XDataValues.Select(Function(v) If(v.TypeCode = DxfCode.ExtendedDataRegAppName, " xdata " & CStr(v.Value),
+                                                                 " """ & Convert.ToString(v.Value).Replace(vbCr, "").Replace(vbLf, "\n") & """"))))
         Next
         Dim now As New Dictionary(Of String, String)
         Using k = Registry.CurrentUser.OpenSubKey(appsKey)
