@@ -444,46 +444,52 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Next
         End Sub
 
-        ''' <summary>Copies block definitions of another database (with the layers their entities use)
-        ''' into this one's block table, or entities into a block record of this one.</summary>
+        ''' <summary>Copies block definitions of another database into this one's block table, with the
+        ''' blocks their references use and the layers their entities are on; or entities into a block record.</summary>
         Public Sub WblockCloneObjects(ids As ObjectIdCollection, ownerId As ObjectId, mapping As IdMapping, cloning As DuplicateRecordCloning, deferTranslation As Boolean)
             For Each id In ids
                 Dim src = TryCast(id.Obj, BlockTableRecord)
                 If src Is Nothing Then
-                    Dim c = CType(CType(id.Obj, Entity).Clone(), Entity)
-                    CopyLayer(id.Obj.Db, c.Layer)
+                    Dim c = CloneEntity(CType(id.Obj, Entity), cloning)
                     CType(ownerId.Obj, BlockTableRecord).AppendEntity(c)
                     mapping.Pairs.Add(New IdPair(id, c.ObjectId, True, True))
-                    Continue For
-                End If
-                Dim target As BlockTableRecord
-                If Blocks.Has(src.Name) Then
-                    target = CType(Blocks(src.Name).Obj, BlockTableRecord)
-                    If cloning = DuplicateRecordCloning.Ignore Then
-                        mapping.Pairs.Add(New IdPair(id, target.ObjectId, False, True))
-                        Continue For
-                    End If
-                    target.Entities.ForEach(Sub(e) e.Erase())
-                    target.DynamicProperties.Clear()
                 Else
-                    target = New BlockTableRecord With {.Name = src.Name}
-                    Blocks.Add(target)
+                    Dim cloned As Boolean
+                    Dim target = CloneBlock(src, cloning, cloned)
+                    mapping.Pairs.Add(New IdPair(id, target.ObjectId, cloned, True))
                 End If
-                For Each e In src.Entities.Where(Function(x) Not x.Erased)
-                    CopyLayer(src.Db, e.Layer)
-                    target.AppendEntity(CType(e.Clone(), Entity))
-                Next
-                For Each p In src.DynamicProperties
-                    target.DynamicProperties.Add(p.Copy())
-                Next
-                mapping.Pairs.Add(New IdPair(id, target.ObjectId, True, True))
             Next
         End Sub
-        Private Sub CopyLayer(from As Database, name As String)
-            If name Is Nothing OrElse Layers.Has(name) OrElse Not from.Layers.Has(name) Then Return
-            Dim l = CType(from.Layers(name).Obj, LayerTableRecord)
-            Layers.Add(New LayerTableRecord With {.Name = l.Name, .Color = l.Color, .IsPlottable = l.IsPlottable, .LinetypeObjectId = Linetypes("Continuous")})
-        End Sub
+        Private Function CloneBlock(src As BlockTableRecord, cloning As DuplicateRecordCloning, ByRef cloned As Boolean) As BlockTableRecord
+            Dim target As BlockTableRecord
+            cloned = True
+            If Blocks.Has(src.Name) Then
+                target = CType(Blocks(src.Name).Obj, BlockTableRecord)
+                If cloning = DuplicateRecordCloning.Ignore Then cloned = False : Return target
+                target.Entities.ForEach(Sub(e) e.Erase())
+                target.DynamicProperties.Clear()
+            Else
+                target = New BlockTableRecord With {.Name = src.Name}
+                Blocks.Add(target)
+            End If
+            For Each e In src.Entities.Where(Function(x) Not x.Erased)
+                target.AppendEntity(CloneEntity(e, cloning))
+            Next
+            For Each p In src.DynamicProperties
+                target.DynamicProperties.Add(p.Copy())
+            Next
+            Return target
+        End Function
+        Private Function CloneEntity(e As Entity, cloning As DuplicateRecordCloning) As Entity
+            Dim c = CType(e.Clone(), Entity)
+            If c.Layer IsNot Nothing AndAlso Not Layers.Has(c.Layer) AndAlso e.Db.Layers.Has(c.Layer) Then
+                Dim l = CType(e.Db.Layers(c.Layer).Obj, LayerTableRecord)
+                Layers.Add(New LayerTableRecord With {.Name = l.Name, .Color = l.Color, .IsPlottable = l.IsPlottable, .LinetypeObjectId = Linetypes("Continuous")})
+            End If
+            Dim r = TryCast(c, BlockReference)
+            If r IsNot Nothing AndAlso r.Block.Db IsNot Me Then r.Block = CloneBlock(r.Block, cloning, Nothing)
+            Return c
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub

@@ -485,20 +485,21 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         ''' <summary>Rotation in the XY plane; a mirror shows as a negative X scale.</summary>
         Friend Rotation As Double
         Public ReadOnly Property BlockTableRecord As ObjectId
+            Get
+                Return Block.ObjectId
+            End Get
+        End Property
         Public ReadOnly Property AttributeCollection As AttributeCollection
         Public ReadOnly Property DynamicBlockReferencePropertyCollection As New DynamicBlockReferencePropertyCollection
         Public Sub New(position As Point3d, blockTableRecord As ObjectId)
-            Me.Position = position : Me.BlockTableRecord = blockTableRecord
+            Me.Position = position : Block = CType(blockTableRecord.Obj, BlockTableRecord)
             AttributeCollection = New AttributeCollection(Me)
             For Each p In Block.DynamicProperties
                 DynamicBlockReferencePropertyCollection.Add(p.Copy())
             Next
         End Sub
-        Private ReadOnly Property Block As BlockTableRecord
-            Get
-                Return CType(BlockTableRecord.Obj, BlockTableRecord)
-            End Get
-        End Property
+        ''' <summary>The block's definition (AutoCAD's BlockTableRecord id).</summary>
+        Friend Block As BlockTableRecord
         Public ReadOnly Property DynamicBlockTableRecord As ObjectId
             Get
                 Return BlockTableRecord
