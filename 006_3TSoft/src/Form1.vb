@@ -21,6 +21,7 @@ Public Class Form1
         ' taskbar, in place of the designer's CenterScreen position.
         Dim sw As Integer = (Screen.PrimaryScreen.WorkingArea.Width - 305)
         Dim sh As Integer = (Screen.PrimaryScreen.WorkingArea.Height - 290)
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(sw, sh)
 
         If rk.GetValue("My App Soft") Is Nothing Then

@@ -18,7 +18,9 @@ Module News
         Do
             Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
                 Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim target As String = reader.ReadLine().Split(" "c)(1)
+                Dim request As String = reader.ReadLine()
+                If request Is Nothing Then Continue Do
+                Dim target As String = request.Split(" "c)(1)
                 Do While reader.ReadLine() <> ""
                 Loop
                 If target.StartsWith("http://") Then target = New Uri(target).AbsolutePath
