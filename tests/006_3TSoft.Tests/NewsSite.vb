@@ -11,6 +11,8 @@ Public Class NewsSite
     Implements IDisposable
     Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "news" & Guid.NewGuid().ToString("N"))
     Private ReadOnly site As Process
+    Private ReadOnly before As Dictionary(Of String, String) =
+        {"PATH", "MONO_PATH", "http_proxy"}.ToDictionary(Function(n) n, Function(n) Environment.GetEnvironmentVariable(n))
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(Dir, "Site"))
@@ -76,5 +78,8 @@ Public Class NewsSite
         site.Kill()
         site.WaitForExit(5000)
         Directory.Delete(Dir, True)
+        For Each v In before
+            Environment.SetEnvironmentVariable(v.Key, v.Value)
+        Next
     End Sub
 End Class
