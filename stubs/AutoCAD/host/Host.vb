@@ -45,6 +45,13 @@ Module Host
             End Sub) With {.IsBackground = True}
         reader.Start()
         CommandLine.ReadTyped = Function() Typed_(False)
+        Try
+            Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick, AddressOf AnswerDialog
+            timer.Start()
+        Catch ex As System.Exception
+            Say("No display: windows cannot open.")
+        End Try
 
         Dim db = Application.DocumentManager.MdiActiveDocument.Database
         If args.Length > 1 Then db.ReadDwgFile(args(1), IO.FileShare.Read, True, "")
@@ -166,6 +173,38 @@ Module Host
             End If
             If atCommand AndAlso CommandLine.Sent.Count > 0 Then Return Nothing
         Loop
+    End Function
+
+    Private shown As Form
+    ''' <summary>A modal window (a message box, a dialog) is answered by the next input line: the text of
+    ''' the button to press, or an empty line for its default button (else it closes).</summary>
+    Sub AnswerDialog(sender As Object, e As EventArgs)
+        Dim modal = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If modal Is Nothing Then Return
+        Dim buttons = Descendants(modal).OfType(Of Button)().Where(Function(b) b.Visible AndAlso b.Enabled).ToList()
+        If modal IsNot shown Then
+            shown = modal
+            ' Mono's message box paints its text, kept in the field msgbox_text; other windows show labels.
+            Dim message = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim texts = Descendants(modal).OfType(Of Label)().Where(Function(l) l.Visible AndAlso l.Text <> "").Select(Function(l) l.Text)
+            Say("[dialog """ & modal.Text & """] " & If(message Is Nothing, String.Join(" | ", texts), CStr(message.GetValue(modal))))
+            CommandLine.Write("Press (" & String.Join("/", buttons.Select(Function(b) b.Text.Replace("&", ""))) & "): ")
+        End If
+        Dim answer As String = Nothing
+        If Not typed.TryTake(answer) Then
+            If typed.IsCompleted Then modal.Close()
+            Return
+        End If
+        If Console.IsInputRedirected Then CommandLine.Write(answer)
+        CommandLine.Write(vbLf)
+        shown = Nothing
+        Dim pick As IButtonControl = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Equals(answer.Trim(), StringComparison.OrdinalIgnoreCase))
+        If pick Is Nothing AndAlso answer.Trim() = "" Then pick = modal.AcceptButton
+        If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
+    End Sub
+
+    Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
 
     ''' <summary>Prints what the drawing gained since the last report, and the registry's changes.</summary>
