@@ -163,7 +163,9 @@ Module Host
     ''' <summary>Waits for a typed line while open windows stay alive; at the command prompt,
     ''' something sent by a window ends the wait (Nothing).</summary>
     Function Typed_(atCommand As Boolean) As String
-        Dim l As String = Nothing
+        Dim l As String = held
+        held = Nothing
+        If l IsNot Nothing Then Return l
         Do
             If typed.TryTake(l, 50) Then Return l
             If typed.IsCompleted Then Return Nothing
@@ -176,8 +178,11 @@ Module Host
     End Function
 
     Private shown As Form
+    ''' <summary>A line that named no button of a window: it goes to what reads next.</summary>
+    Private held As String
     ''' <summary>A modal window (a message box, a dialog) is answered by the next input line: the text of
-    ''' the button to press, or an empty line for its default button (else it closes).</summary>
+    ''' the button to press, or an empty line for its default button (else it closes); any other line
+    ''' presses the default button too and is kept for what reads next.</summary>
     Sub AnswerDialog(sender As Object, e As EventArgs)
         Dim modal = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If modal Is Nothing Then Return
@@ -190,16 +195,21 @@ Module Host
             Say("[dialog """ & modal.Text & """] " & If(message Is Nothing, String.Join(" | ", texts), CStr(message.GetValue(modal))))
             CommandLine.Write("Press (" & String.Join("/", buttons.Select(Function(b) b.Text.Replace("&", ""))) & "): ")
         End If
-        Dim answer As String = Nothing
-        If Not typed.TryTake(answer) Then
+        Dim answer As String = held
+        held = Nothing
+        If answer Is Nothing AndAlso Not typed.TryTake(answer) Then
             If typed.IsCompleted Then modal.Close()
             Return
         End If
-        If Console.IsInputRedirected Then CommandLine.Write(answer)
-        CommandLine.Write(vbLf)
         shown = Nothing
         Dim pick As IButtonControl = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Equals(answer.Trim(), StringComparison.OrdinalIgnoreCase))
-        If pick Is Nothing AndAlso answer.Trim() = "" Then pick = modal.AcceptButton
+        If pick Is Nothing AndAlso answer.Trim() <> "" Then
+            held = answer
+        ElseIf Console.IsInputRedirected Then
+            CommandLine.Write(answer)
+        End If
+        CommandLine.Write(vbLf)
+        If pick Is Nothing Then pick = modal.AcceptButton
         If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
     End Sub
 
