@@ -180,10 +180,13 @@ Module Host
     Private shown As Form
     ''' <summary>A line that named no button of a window: it goes to what reads next.</summary>
     Private held As String
+    ''' <summary>A pressed button's handler is running (its prompts read the lines).</summary>
+    Private busy As Boolean
     ''' <summary>A modal window (a message box, a dialog) is answered by the next input line: the text of
     ''' the button to press, or an empty line for its default button (else it closes); any other line
     ''' presses the default button too and is kept for what reads next.</summary>
     Sub AnswerDialog(sender As Object, e As EventArgs)
+        If busy Then Return
         Dim modal = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If modal Is Nothing Then Return
         Dim buttons = Descendants(modal).OfType(Of Button)().Where(Function(b) b.Visible AndAlso b.Enabled).ToList()
@@ -210,7 +213,12 @@ Module Host
         End If
         CommandLine.Write(vbLf)
         If pick Is Nothing Then pick = modal.AcceptButton
-        If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
+        busy = True
+        Try
+            If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
+        Finally
+            busy = False
+        End Try
     End Sub
 
     Function Descendants(c As Control) As IEnumerable(Of Control)
