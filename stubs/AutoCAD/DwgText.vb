@@ -10,7 +10,7 @@
 '   TEXT p height text...
 '   ATTDEF tag p height [default value...]     an attribute definition
 '   ATTCONST tag p height value...             a constant attribute definition
-'   INSERT name p [scale]         a reference to a block defined above it
+'   INSERT name p [scale]         a reference to a block defined above it (the name: the words before p)
 '   DYN name value [allowed|allowed|...]       a dynamic property of the block (a number if it reads as one)
 Imports System.Globalization
 Imports Autodesk.AutoCAD.Geometry
@@ -64,8 +64,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                         Case "ATTDEF", "ATTCONST"
                             e = New AttributeDefinition With {.Tag = w(1), .Position = P(w(2)), .Height = D(w(3)), .TextString = rest(4), .Constant = w(0).ToUpperInvariant() = "ATTCONST"}
                         Case "INSERT"
-                            Dim k = If(w.Length > 3, D(w(3)), 1)
-                            e = New BlockReference(P(w(2)), db.Blocks(w(1))) With {.ScaleFactors = New Scale3d(k, k, k)}
+                            Dim at = Array.FindIndex(w, 1, Function(x) x.Contains(","))
+                            Dim k = If(w.Length > at + 1, D(w(at + 1)), 1)
+                            e = New BlockReference(P(w(at)), db.Blocks(String.Join(" ", w, 1, at - 1))) With {.ScaleFactors = New Scale3d(k, k, k)}
                         Case "DYN"
                             Dim allowed = If(w.Length > 3, w(3).Split("|"c).Select(AddressOf Value).ToArray(), New Object() {})
                             target.DynamicProperties.Add(New DynamicBlockReferenceProperty(w(1), Value(w(2)), allowed, False))

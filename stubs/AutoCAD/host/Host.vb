@@ -45,13 +45,13 @@ Module Host
             End Sub) With {.IsBackground = True}
         reader.Start()
         CommandLine.ReadTyped = Function() Typed_(False)
-        Try
+        If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) Then
+            Say("No display: windows cannot open.")
+        Else
             Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler timer.Tick, AddressOf AnswerDialog
             timer.Start()
-        Catch ex As System.Exception
-            Say("No display: windows cannot open.")
-        End Try
+        End If
 
         Dim db = Application.DocumentManager.MdiActiveDocument.Database
         If args.Length > 1 Then db.ReadDwgFile(args(1), IO.FileShare.Read, True, "")
