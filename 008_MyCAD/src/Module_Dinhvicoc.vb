@@ -4,7 +4,7 @@ Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Runtime
 
-Module Module_Dinhvicoc
+Public Module Module_Dinhvicoc
 
     Structure DLCOC
         Dim Ten As String

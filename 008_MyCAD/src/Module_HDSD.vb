@@ -1,6 +1,6 @@
 Imports Autodesk.AutoCAD.Runtime
 
-Module Module_HDSD
+Public Module Module_HDSD
 
     <CommandMethod("BELVATRO-HDSD")> _
     Public Sub hdsd()

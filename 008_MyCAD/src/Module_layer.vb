@@ -8,7 +8,7 @@ Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Colors
 Imports Autodesk.AutoCAD.EditorInput
 Imports System.Runtime.InteropServices
-Module Module_layer
+Public Module Module_layer
 
     <CommandMethod("BELVATRO-SETUP")> _
     Public Sub Setuplayer()
