@@ -231,14 +231,13 @@ Partial Public Class Form1
         resultString = resultString & Environment.NewLine
 
         For Each dataGridRow As DataGridViewRow In dgv.Rows
-            Dim dataGridCell As DataGridViewColumn = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-            Do
+            ' Visible columns in display order, walked directly: Mono's GetFirstColumn/GetNextColumn return Nothing.
+            For Each dataGridCell As DataGridViewColumn In dgv.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
                 If dataGridRow.Cells.Item(dataGridCell.Index).Value IsNot Nothing Then
                     resultString = resultString + dataGridRow.Cells.Item(dataGridCell.Index).Value.ToString
                 End If
                 resultString = resultString + ("" & ChrW(9))
-                dataGridCell = dgv.Columns.GetNextColumn(dataGridCell, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
-            Loop While dataGridCell IsNot Nothing
+            Next
             ' Removes the tab added after the last visible cell.
             resultString = resultString.Substring(0, resultString.Length - 1)
             resultString = resultString & Environment.NewLine
