@@ -240,6 +240,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
         End Property
         Public Function Add(record As SymbolTableRecord) As ObjectId
+            If String.IsNullOrEmpty(record.Name) Then Throw New Runtime.Exception("eInvalidInput: no name")
             If Has(record.Name) Then Throw New Runtime.Exception("eDuplicateRecordName: " & record.Name)
             Db.Register(record)
             record.Owner = Me
