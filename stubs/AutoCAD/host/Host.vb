@@ -211,8 +211,9 @@ Module Host
         ElseIf Console.IsInputRedirected Then
             CommandLine.Write(answer)
         End If
-        CommandLine.Write(vbLf)
         If pick Is Nothing Then pick = modal.AcceptButton
+        If held IsNot Nothing AndAlso TypeOf pick Is Button Then CommandLine.Write(CType(pick, Button).Text.Replace("&", ""))
+        CommandLine.Write(vbLf)
         busy = True
         Try
             If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
