@@ -6,7 +6,7 @@ Public Class MyGiaodiem     'Thuộc nhóm Giao điểm
         Try
             acTrans_open()
             Dim listDiem As New Geometry.Point3dCollection
-            ' With ExtendNone, only points lying on both entities are added. An empty collection
+            ' With OnBothOperands, only points lying on both entities are added. An empty collection
             ' means they do not cross.
             ent1.IntersectWith(ent2, kieugiao, listDiem, IntPtr.Zero, IntPtr.Zero)
             Return listDiem         ' Value trả về
