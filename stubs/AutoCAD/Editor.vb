@@ -115,7 +115,7 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Sub
 
         Private Shared Function Status(answer As String) As PromptStatus
-            Return If(answer Is Nothing, PromptStatus.Cancel, If(answer = "", PromptStatus.None, PromptStatus.OK))
+            Return If(answer Is Nothing, PromptStatus.Cancel, If(answer.Trim() = "", PromptStatus.None, PromptStatus.OK))
         End Function
 
         Private Shared Function ParsePoint(text As String, basePoint As Point3d?, ByRef p As Point3d) As Boolean
