@@ -101,11 +101,6 @@ Namespace Autodesk.AutoCAD.Interop
     Public Class AcadPopupMenu
         Friend ReadOnly Items As New List(Of AcadPopupMenuItem)
         Public Property Name As String
-        Public ReadOnly Property OnMenuBar As Boolean
-            Get
-                Return AcadApplication.Instance.MenuBar.Contains(Me)
-            End Get
-        End Property
         Public ReadOnly Property Count As Integer
             Get
                 Return Items.Count
