@@ -346,18 +346,15 @@ Partial Public Class Form1
         ' Every row is copied, including the new-row placeholder if the grid has one.
         For Each row As DataGridViewRow In dgv.Rows
 
-            col = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-            ' Needs at least one visible column, since the body runs before col is tested.
-            Do
+            ' Visible columns in display order, walked directly: Mono's GetFirstColumn/GetNextColumn return Nothing.
+            For Each col In dgv.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
 
                 If row.Cells(col.Index).Value IsNot Nothing Then
                     content &= row.Cells(col.Index).Value.ToString
                 End If
                 content &= vbTab
 
-                col = dgv.Columns.GetNextColumn(col, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
-
-            Loop While (col IsNot Nothing)
+            Next
 
             ' Drops the tab added after the last cell.
             content = content.Substring(0, content.Length - 1)
