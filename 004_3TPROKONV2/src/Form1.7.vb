@@ -60,6 +60,8 @@ Partial Public Class Form1
                 BeginStory.SelectedIndex = BeginStory.Items.Count - 1
                 Endstory.SelectedIndex = 0
                 Truonghop.Text = truong
+                ' 2018 on: the story levels that Tim_Hstory reads (column 3) are summed from the heights.
+                If truong = 3 Then Congchieucaotang()
             Catch ex As Exception
                 MsgBox(" Thiếu bảng " & Chr(34) & " " & bang(k) & " " & Chr(34) & " , kiểm tra lại nhé ! ", MsgBoxStyle.Critical, "BELVATRO-Prokon")
                 conn.Close()

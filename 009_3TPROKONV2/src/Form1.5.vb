@@ -355,22 +355,6 @@ ketiep:
         Else
         End If
     End Sub
-    ''' <summary>
-    ''' Fills column 3 with the running total of column 2 from the bottom data row upward. For
-    ''' column 2 values of 3, 3.5 and 4 (top to bottom), column 3 becomes 10.5, 7.5 and 4.
-    ''' </summary>
-    Public Sub Congchieucaotang()
-        Dim i As Integer
-        ' Row i + 1 is the last row a loop here reads (RowCount - 2), so it seeds the total with
-        ' its own value.
-        i = DG3.RowCount - 3
-        DG3.Rows(i + 1).Cells(3).Value = DG3.Rows(i + 1).Cells(2).Value
-
-        ' Must run bottom-up because each row adds the total already stored in the row below it.
-        For i = i To 0 Step -1
-            DG3.Rows(i).Cells(3).Value = DG3.Rows(i).Cells(2).Value + DG3.Rows(i + 1).Cells(3).Value
-        Next
-    End Sub
 
 
 End Class

@@ -97,6 +97,16 @@ Public Class ProkoncolumnsTests
         Assert.Equal(1, f.Tab1.SelectedIndex)
     End Sub
 
+    ' 2018 on: the story range (levels summed from the heights) keeps the stories from BeginStory up to Endstory.
+    <Fact>
+    Public Sub Compute2018KeepsTheStoryRange()
+        Open(f.ToolStripButton5, "Etabs2018.accdb")
+        f.section.SelectedItem = "C30X60"
+        f.BeginStory.SelectedItem = "STORY2"
+        f.ToolStripButton3.PerformClick()
+        Assert.Equal({"[STORY3]-[C2]-[DEAD]", "[STORY3]-[C2]-[LIVE]", "[STORY2]-[C2]-[DEAD]", "[STORY2]-[C2]-[LIVE]"}, Column(f.DGEX, 1))
+    End Sub
+
     ' 2013-2017: the moments are found by their headers, also where a Step Type column moves M3 off column 10.
     <Fact>
     Public Sub Compute2016FindsM3ByItsHeader()
