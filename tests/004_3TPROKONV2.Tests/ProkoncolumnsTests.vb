@@ -30,7 +30,7 @@ Public Class ProkoncolumnsTests
     End Function
 
     ' The toolbar button of a version with its fixture, the success message answered.
-    Private Sub Open(button As ToolStripButton, file As String)
+    Private Sub Open(button As ToolStripItem, file As String)
         d.Answer(Fixtures & file, DialogResult.OK)
         button.PerformClick()
     End Sub
@@ -65,6 +65,30 @@ Public Class ProkoncolumnsTests
         Assert.Equal({"DialogForm", " Thiếu bảng "" Program Control "" , kiểm tra lại nhé ! "}, d.Messages)
         Assert.Null(f.DG1.DataSource)
         Assert.Empty(f.section.Items)
+    End Sub
+
+    ' The units must be KN-m (9.7.4): a file in other units is refused and cleared (here from the menu).
+    <Fact>
+    Public Sub OtherUnitsAreRefused()
+        Open(f.Etabs974ToolStripMenuItem, "EtabsKipInColumns.mdb")
+        Assert.Equal({"DialogForm", "Kiểm tra lại đơn vị (Đổi về KN-m) !"}, d.Messages)
+        Assert.Null(f.DG1.DataSource)
+        Assert.Empty(f.section.Items)
+    End Sub
+
+    ' A second export asks first: No keeps the loaded one, Yes clears it and the combos for the new one.
+    <Fact>
+    Public Sub SecondOpenAsksBeforeClearing()
+        Open(f.ToolStripButton1, "Etabs974.mdb")
+        d.Answer(DialogResult.No)
+        f.ToolStripButton5.PerformClick()
+        Assert.Equal("1", f.Truonghop.Text)
+        d.Answer(DialogResult.Yes)
+        Open(f.ToolStripButton5, "Etabs2018.accdb")
+        Assert.Equal({"Bạn có muốn xóa hết dữ liệu cũ ?", "Bạn có muốn xóa hết dữ liệu cũ ?", "DialogForm"}, d.Messages.Skip(2).Take(3))
+        Assert.Equal({"C40X40", "C30X60"}, f.section.Items.Cast(Of String))
+        Assert.Equal(3, f.BeginStory.Items.Count)
+        Assert.Equal("3", f.Truonghop.Text)
     End Sub
 
     ' b. Choosing a section lists its columns and shows its area (column 12, or 4 from 2018 on, where an
