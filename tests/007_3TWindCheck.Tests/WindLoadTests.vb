@@ -65,7 +65,8 @@ Public Class WindLoadTests
     End Sub
 
     ' Each version's button (and the menu, which reads 9.7.4) fills the storeys with their plan widths
-    ' (TIML: Lx is the Y extent 8 m, Ly the X extent 12 m) and labels the modes (TTdaodong).
+    ' (TIML: Lx is the Y extent 8 m, Ly the X extent 12 m) and labels the modes (TTdaodong); the
+    ' version's tables then give every storey its dynamic load.
     <Theory>
     <InlineData("Button4", "Etabs974.mdb", "9.7.4")>
     <InlineData("Menu", "Etabs974.mdb", "9.7.4")>
@@ -81,6 +82,10 @@ Public Class WindLoadTests
         Assert.Equal({"8", "8", "8"}, Column(f.DG_Start, 2))
         Assert.Equal({"12", "12", "12"}, Column(f.DG_Start, 3))
         Assert.Equal({"X1", "Y1", Nothing}, Column(f.DGDD, 6))
+        f.Phuong.SelectedIndex = 0
+        f.DangDD.SelectedIndex = 0
+        Assert.Equal({"STORY3", "STORY2", "STORY1"}, Column(f.DGGD, 1))
+        Assert.All(Column(f.DGGD, 10), Sub(v) Assert.True(CDbl(v) > 0))
     End Sub
 
     ' A file without 007's tables fails with Jet and again with ACE: the retry's own handler ends it
