@@ -41,6 +41,7 @@ Partial Class Frm_Printer_new
         Me.Button1 = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.ComboBox1 = New System.Windows.Forms.ComboBox
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Laykhung = New System.Windows.Forms.Button
         Me.SLBV = New System.Windows.Forms.ComboBox
@@ -168,9 +169,9 @@ Partial Class Frm_Printer_new
         '
         Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
         Me.Button1.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Button1.Location = New System.Drawing.Point(66, 63)
+        Me.Button1.Location = New System.Drawing.Point(66, 96)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(118, 71)
+        Me.Button1.Size = New System.Drawing.Size(118, 40)
         Me.Button1.TabIndex = 1
         Me.Button1.Text = "Print"
         Me.Button1.UseVisualStyleBackColor = True
@@ -178,6 +179,7 @@ Partial Class Frm_Printer_new
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.ComboBox1)
+        Me.GroupBox2.Controls.Add(Me.ComboBox2)
         Me.GroupBox2.Controls.Add(Me.Button1)
         Me.GroupBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
         Me.GroupBox2.ForeColor = System.Drawing.Color.Blue
@@ -197,6 +199,17 @@ Partial Class Frm_Printer_new
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(197, 24)
         Me.ComboBox1.TabIndex = 0
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!)
+        Me.ComboBox2.ForeColor = System.Drawing.Color.Black
+        Me.ComboBox2.Items.AddRange(New Object() {"Trên -> Dưới,Trái -> Phải", "Trái -> Phải,Trên -> Dưới"})
+        Me.ComboBox2.Location = New System.Drawing.Point(16, 63)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(197, 24)
+        Me.ComboBox2.TabIndex = 2
+        Me.ComboBox2.Text = "Trên -> Dưới,Trái -> Phải"
         '
         'GroupBox1
         '
@@ -378,6 +391,7 @@ Partial Class Frm_Printer_new
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label

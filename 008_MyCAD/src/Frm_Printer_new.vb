@@ -17,7 +17,7 @@ Public Class Frm_Printer_new
     End Sub
 
     ''' <summary>
-    ''' Fills DG1 from ssetObj, then reorders the rows by the layout named in ComboBox1. Only
+    ''' Fills DG1 from ssetObj, then reorders the rows by the layout named in ComboBox2. Only
     ''' Autodesk.AutoCAD.Runtime.Exception is caught, so cast or null errors propagate to the
     ''' caller.
     ''' </summary>
@@ -100,7 +100,7 @@ Public Class Frm_Printer_new
             ' DG1 is sorted by Y2 descending. Consecutive rows with exactly equal Y2 form one
             ' band, buffered in TD_mangphu. When Y2 changes, the band is sorted by X1 and written
             ' back over DG1 from the band's first row. Only columns 1 to 5 are rewritten.
-            If Me.ComboBox1.Text = "Trên -> Dưới,Trái -> Phải" Then
+            If Me.ComboBox2.Text = "Trên -> Dưới,Trái -> Phải" Then
                 Me.DG1.Sort(Me.DG1.Columns(4), System.ComponentModel.ListSortDirection.Descending)
                 Dim dong, chon, DemN, OK, Dem2 As Integer
                 For dong = 0 To Me.DG1.RowCount - 1
@@ -159,7 +159,7 @@ Public Class Frm_Printer_new
                         End If
                     End If
                 Next
-            ElseIf Me.ComboBox1.Text = "Trái -> Phải,Trên -> Dưới" Then
+            ElseIf Me.ComboBox2.Text = "Trái -> Phải,Trên -> Dưới" Then
                 ' Mirror of the branch above: bands share an exact X1 and are ordered inside by Y2
                 ' descending.
                 Me.DG1.Sort(Me.DG1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)

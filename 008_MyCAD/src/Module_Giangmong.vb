@@ -18,6 +18,11 @@ Public Module Module_Giangmong
         Dim frm_MT As New Frm_Giangmong
         Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(frm_MT)
     End Sub
+    <CommandMethod("BELVATRO-SUABLOCKGIANG")> _
+    Public Sub Suablockgiang()
+        Dim acSSPrompt As PromptSelectionResult = acEd.GetSelection()
+        If acSSPrompt.Status = PromptStatus.OK Then Getnamegiang(acSSPrompt)
+    End Sub
     Public Sub Modul_suathepMC(ByVal acSSPrompt As PromptSelectionResult)
         Dim DK1, SH, DK, SL, KC1, KC As String
         Try

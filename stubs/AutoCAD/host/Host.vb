@@ -5,6 +5,7 @@
 ' are answered by the next input lines (see stubs/AutoCAD/Editor.vb). After each command it prints
 ' what the drawing gained (entities with handle, type, layer, points, text, block and attributes;
 ' blocks; layers) and what changed under HKCU\<product root>\Applications.
+' AutoCAD's own -PLOT is not rebuilt: it asks its prompts and records each plot as one "[plot]" line.
 '   mono acad.exe <plug-in.dll> [drawing in the stand-in's text form]
 Imports System.Reflection
 Imports System.Collections.Concurrent
@@ -109,6 +110,7 @@ Module Host
             Return
         End If
         Dim name = entry.TrimStart("_"c, "."c)
+        If name.Equals("-PLOT", StringComparison.OrdinalIgnoreCase) Then Plot() : Return
         If Not commands.ContainsKey(name) Then
             Say("Unknown command """ & entry & """.")
             CommandLine.Pending.Clear()
@@ -125,6 +127,25 @@ Module Host
         Catch ex As TargetInvocationException
             Say(vbLf & "Unhandled exception in " & name & ": " & ex.InnerException.ToString())
         End Try
+    End Sub
+
+    ''' <summary>AutoCAD's -PLOT in model space: its prompts in AutoCAD's order; the plot is recorded as one
+    ''' line (no paper), naming the plot device list when the device is not in it.</summary>
+    Sub Plot()
+        Dim a = {"Detailed plot configuration? [Yes/No] <No>:", "Enter a layout name or [?] <Model>:",
+                 "Enter an output device name or [?] <None>:", "Enter paper size or [?] <A4>:",
+                 "Enter paper units [Inches/Millimeters] <Millimeters>:", "Enter drawing orientation [Portrait/Landscape] <Landscape>:",
+                 "Plot upside down? [Yes/No] <No>:", "Enter plot area [Display/Extents/Limits/View/Window] <Display>:",
+                 "Enter lower left corner <0,0>:", "Enter upper right corner <0,0>:",
+                 "Enter plot scale (Plotted Millimeters=Drawing Units) or [Fit] <Fit>:", "Enter plot offset (x,y) or [Center] <Center>:",
+                 "Plot with plot styles? [Yes/No] <Yes>:", "Enter plot style table name or [?] (enter . for none) <>:",
+                 "Plot with lineweights? [Yes/No] <Yes>:", "Enter shade plot setting [As displayed/Wireframe/Hidden/Rendered] <As displayed>:",
+                 "Write the plot to a file [Yes/No] <N>:", "Save changes to page setup [Yes/No]? <N>:", "Proceed with plot [Yes/No] <Y>:"}.
+            Select(Function(p) CommandLine.Ask(p)).ToArray()
+        If a.Contains(Nothing) OrElse a(18).StartsWith("N", StringComparison.OrdinalIgnoreCase) Then Return
+        Dim devices = PlotSettingsValidator.Current.GetPlotDeviceList()
+        Say("[plot] " & a(1) & " device """ & a(2) & """" & If(devices.Contains(a(2)), "", " (plot devices: " & String.Join(", ", devices.Cast(Of String)()) & ")") &
+            " paper """ & a(3) & """ orientation " & a(5) & " " & a(7) & " (" & a(8) & ")-(" & a(9) & ") scale " & a(10) & " offset " & a(11) & " style """ & a(13) & """")
     End Sub
 
     ''' <summary>The next command entry: what was sent first, then a typed line ("Command:" shown).</summary>
