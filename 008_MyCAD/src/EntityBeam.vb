@@ -485,7 +485,7 @@ Public Class EntityBeam
             vv(0) = "1"
             ' %%c is AutoCAD's diameter symbol code. The text joins a count and a diameter, e.g.
             ' "3%%c20".
-            vv(1) = Sothan_tren & "%%c" & Duongkinh_duoi
+            vv(1) = Sothan_tren & "%%c" & Duongkinh_tren
             Call MyEntity.ChenBL(rec, True, vv, p3, "BELVATRO-KHT", 25, La_Block)
 
             p4 = New Geometry.Point3d(Kx + 300 + 120 + B + 300, Ky - H - 100, 0)
@@ -497,7 +497,7 @@ Public Class EntityBeam
             p5 = New Geometry.Point3d(Kx + 170, Ky - H / 2 + 60, 0)
             ReDim vv(2)
             vv(0) = "D1"
-            vv(1) = "%%c" & Duongkinh_duoi
+            vv(1) = "%%c" & chieudais
             vv(2) = "a" & Duongkinhs
             Call MyEntity.ChenBL(rec, True, vv, p5, "BELVATRO-KHT", 25, La_Block)
             '---------------------------------------------------------------

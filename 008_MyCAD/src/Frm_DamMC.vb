@@ -36,6 +36,9 @@ Public Class Frm_DamMC
                 Exit Sub
             End If
         End If
+        VEMATCAT()
+    End Sub
+    Friend Sub VEMATCAT()
         Dim SLcr As String
         ' The database is edited from a form event, so the document stays locked for the whole
         ' run. The Using block releases the lock on every exit path, including the early Exit Sub

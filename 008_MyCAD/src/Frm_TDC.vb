@@ -54,16 +54,19 @@ Public Class Frm_TDC
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Try
-            ' When both checks return False, frmk is shown and nothing is labelled.
-            If _3T_Sec.Updatenew.KTKO = False Then
+        ' When both checks return False, frmk is shown and nothing is labelled.
+        If _3T_Sec.Updatenew.KTKO = False Then
 
-                If _3T_Sec.Updatenew.KIEMTRAUPDATE = False Then
-                    Dim frmcheck As New _3T_Sec.frmk
-                    frmcheck.ShowDialog()
-                    Exit Sub
-                End If
+            If _3T_Sec.Updatenew.KIEMTRAUPDATE = False Then
+                Dim frmcheck As New _3T_Sec.frmk
+                frmcheck.ShowDialog()
+                Exit Sub
             End If
+        End If
+        DANHSOCOC()
+    End Sub
+    Friend Sub DANHSOCOC()
+        Try
 1:          TDC_mangphu.Rows.Clear()
             TDC_DG1.Rows.Clear()
             ' The dialog is hidden while the user picks in the drawing. It is shown again only at

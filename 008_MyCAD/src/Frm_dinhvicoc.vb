@@ -61,19 +61,22 @@ Public Class Frm_dinhvicoc
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         My.Settings.CocSoTP = CInt(T_Thapphan.Text)
         My.Settings.Save()
+        ' Drawing goes on only if KTKO or KIEMTRAUPDATE returns True. Otherwise frmk is shown
+        ' and the click ends.
+        If _3T_Sec.Updatenew.KTKO() = False Then
+            If _3T_Sec.Updatenew.KIEMTRAUPDATE() = False Then
+                Dim frmKiemTra As New _3T_Sec.frmk
+                frmKiemTra.ShowDialog()
+                Exit Sub
+            End If
+        End If
+        VEBANGTOADO()
+    End Sub
+    Friend Sub VEBANGTOADO()
         Try
 
             Dim i As Integer
             Dim ptChen As Point3d
-            ' Drawing goes on only if KTKO or KIEMTRAUPDATE returns True. Otherwise frmk is shown
-            ' and the click ends.
-            If _3T_Sec.Updatenew.KTKO() = False Then
-                If _3T_Sec.Updatenew.KIEMTRAUPDATE() = False Then
-                    Dim frmKiemTra As New _3T_Sec.frmk
-                    frmKiemTra.ShowDialog()
-                    Exit Sub
-                End If
-            End If
 1:
             LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
             ' The form is hidden so the user can pick a point in the drawing.

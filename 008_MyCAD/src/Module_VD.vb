@@ -459,7 +459,7 @@ Public Module Module_VD
                                     MyEntity.ChenBL(btr, True, ThuocTinh, DiemChen, "BELVATRO-Section-Right", 25, Module_System.La_Block)
                                     DiemChen = New Point3d(Xchay + dX, Ydau + Htren + 550, 0)
                                     MyEntity.ChenBL(btr, True, ThuocTinh, DiemChen, "BELVATRO-Section-Right", 25, Module_System.La_Block)
-                                    If .Cells(18, cot).value <> .Cells(18, cot - 2).value Or (.Cells(19, cot).value <> .Cells(19, cot - 2).value) Is Nothing Then
+                                    If .Cells(18, cot).value <> .Cells(18, cot - 2).value Or .Cells(19, cot).value <> .Cells(19, cot - 2).value Then
                                         ' A new mid-span number is set one past the larger
                                         ' counter, so it never repeats a number already used.
                                         ' Otherwise the previous span's mid-span number is reused.

@@ -268,9 +268,9 @@ Public Class Palette_lintel
                 If L2.Text = My.Settings.Lanhto_L2 Then
                     If BB.Text = My.Settings.Lanhto_B Then
                         If HH.Text = My.Settings.Lanhto_H Then
-                            If SHD.Text = My.Settings.Lanhto_SH1 Then
-                                If SH1.Text = My.Settings.Lanhto_SH2 Then
-                                    If SH2.Text = My.Settings.Lanhto_SH3 Then
+                            If SH1.Text = My.Settings.Lanhto_SH1 Then
+                                If SH2.Text = My.Settings.Lanhto_SH2 Then
+                                    If SHD.Text = My.Settings.Lanhto_SH3 Then
                                         If BB1.Text = My.Settings.Lanhto_BB Then
                                             If HH1.Text = My.Settings.Lanhto_HH Then
                                                 Checker = False
@@ -299,7 +299,7 @@ Public Class Palette_lintel
 
         'Setting bề dày
         My.Settings.Bedaylintel = BEDAYLANHTO.Text
-        My.Settings.LANHTO_TL = TLBV.Text
+        My.Settings.TLBVlintel = TLBV.Text
 
 
         ' SAVESETTING, which also persists to disk, is called only when Checker found a value

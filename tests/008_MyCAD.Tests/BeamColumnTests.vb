@@ -1,0 +1,129 @@
+Imports System.IO
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports MyCAD
+Imports MyCAD.MyCAD
+
+''' <summary>Issue 11 a–f: beam sections, beam from Excel, column elevation, lintel, pile coordinates and numbering.</summary>
+Public Class BeamColumnTests
+    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
+    Private Shared ReadOnly Describe As Reflection.MethodInfo = GetType(Entity).GetMethod("Describe", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    ''' <summary>My.Settings of 003_My (a Friend class there), read and set late bound.</summary>
+    Private Shared ReadOnly Settings As Object = Type.GetType("My.MySettings, App").GetProperty("Default").GetValue(Nothing)
+
+    Public Sub New()
+        ' The jobs open C:\BELVATRO-Soft\..., the repo's folder through the C: link.
+        Directory.SetCurrentDirectory(Root)
+    End Sub
+
+    ''' <summary>Runs a job with its prompts answered by the lines; gives back what model space gained, one line each as the host prints it.</summary>
+    Private Shared Function Drawn(job As Action, ParamArray lines() As String) As List(Of String)
+        Dim db = Application.DocumentManager.MdiActiveDocument.Database
+        Dim ids = Function()
+                      Using tr = db.TransactionManager.StartTransaction()
+                          Return CType(tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(db), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId).ToList()
+                      End Using
+                  End Function
+        Dim before = ids()
+        Console.SetIn(New StringReader(String.Join(vbLf, lines) & vbLf))
+        job()
+        Using tr = db.TransactionManager.StartTransaction()
+            Return ids().Except(before).Select(Function(id) CType(tr.GetObject(id, OpenMode.ForRead), Entity)).
+                Select(Function(e) e.GetType().Name & " " & CStr(Describe.Invoke(e, Nothing)) & If(e.XData Is Nothing, "", " " & String.Join("|", e.XData.Cast(Of TypedValue).Select(Function(v) v.Value)))).ToList()
+        End Using
+    End Function
+
+    ''' <summary>Runs act on the first window of type T that opens modally, then closes it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tick As New Timer With {.Interval = 50}
+        AddHandler tick.Tick, Sub()
+                                  Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                  If f Is Nothing Then Return
+                                  tick.Dispose()
+                                  Try
+                                      act(f)
+                                  Finally
+                                      f.Close()
+                                  End Try
+                              End Sub
+        tick.Start()
+    End Sub
+
+    ''' <summary>Puts a pile block and, beside it, its text into model space; gives back their handles as a selection line.</summary>
+    Private Shared Function Pile(x As Double, y As Double, Optional text As String = Nothing, Optional tx As Double = 30, Optional ty As Double = 30) As String
+        MyEntity.LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
+        Dim rec = BlockTable_open()
+        Dim bt As BlockTable = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
+        Dim es As New List(Of Entity) From {New BlockReference(New Point3d(x, y, 0), bt("BELVATRO-Cocvuong"))}
+        If text IsNot Nothing Then es.Add(New DBText With {.Position = New Point3d(x + tx, y + ty, 0), .TextString = text})
+        For Each e In es
+            rec.AppendEntity(e)
+            acTrans.AddNewlyCreatedDBObject(e, True)
+        Next
+        acTrans_close()
+        Return String.Join(" ", es.Select(Function(e) e.Handle.ToString()))
+    End Function
+
+    <Fact>
+    Public Sub BeamSectionsDrawOneSectionPerRowAndTheSchedule()
+        Using f As New Frm_DamMC
+            f.Show()
+            Console.SetIn(New StringReader("0,0" & vbLf & "@3000,4000" & vbLf))
+            f.Button3.PerformClick()
+            f.DataGridView1.Rows(0).Cells(2).Value = 2
+            f.DataGridView1.Rows.Add("d2", 4000, 1)
+            Dim es = Drawn(AddressOf f.VEMATCAT, "1000,2000")
+            Assert.Equal(5000.0, f.DataGridView1.Rows(0).Cells(1).Value)
+            Assert.Contains("BlockReference ""00.TT-Title"" at (1670,2500,0) scale 25 00.TILE1=""%%U1"" 00.TILE2=""(L=5000; SL=2)""", es)
+            Assert.Contains("BlockReference ""00.TT-Title"" at (3470,2500,0) scale 25 00.TILE1=""%%UD2"" 00.TILE2=""(L=4000; SL=1)""", es)
+            Assert.Equal(24, es.Where(Function(e) e.StartsWith("BlockReference ""BELVATRO-Thepchu""")).Count)
+            Assert.Contains(es, Function(e) e.StartsWith("Polyline closed (1465,1525)b-0.414 (1445,1545) (1445,1955)b-0.414 (1465,1975) (1875,1975)b-0.414 (1895,1955) (1895,1545)b-0.414 (1875,1525) Thanh|"))
+            Assert.Contains(es, Function(e) e.StartsWith("BlockReference ""TKT_B2"" at (-340,-500,0) scale 25 SH=""1"" L1=""4950"" L2=""200"" L3=""200"" DK=""18"""))
+            Assert.Contains(es, Function(e) e.StartsWith("BlockReference ""TKT_B5"" at (-340,-1000,0) scale 25 SH=""D1"" L1=""450"" L2=""450"" L3=""60"" DK=""8"" CD=""1920"" SL=""34"""))
+            Assert.Contains("DBText (-215,-1000,0) h 75 ""1""", es)
+            Assert.Contains("DBText (-215,-2000,0) h 75 ""D2""", es)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BeamFromExcelDrawsTheSheetsBeamAndANewSectionWhereOnlyRow19Changes()
+        Environment.SetEnvironmentVariable("EXCEL_WORKBOOK", "tests/008_MyCAD.Tests/Beams.xls")
+        Dim es As List(Of String)
+        Try
+            es = Drawn(AddressOf Module_VD.Modulvedam)
+        Finally
+            Environment.SetEnvironmentVariable("EXCEL_WORKBOOK", Nothing)
+        End Try
+        For Each e In {"Polyline (300,150) (300,0) (5300,0) (5300,150)", "Polyline (5600,-650) (5600,-500) (9600,-500) (9600,-650)",
+                       "BlockReference ""TT-Axis symbol"" at (5450,-1150,0) scale 25 TRUC=""2""", "RotatedDimension (5450,-750,0) (9750,-750,0) (7600,-1150,0) measures 4300",
+                       "Polyline (50,-425) (50,-53)b-0.414 (70,-33) (9830,-33)b-0.414 (9850,-53) (9850,-425)",
+                       "BlockReference ""00-BELVATRO-Thepdai"" at (2800,280,0) scale 25 SH=""D"" DK=""%%c8a200""",
+                       "BlockReference ""BELVATRO-KHT"" at (6270,-640,0) scale 25 SH=""1"" DK=""2%%c16"" KC=""""",
+                       "BlockReference ""BELVATRO-Section-Right"" at (2800,550,0) scale 25 MC=""2""",
+                       "BlockReference ""BELVATRO-Section-Right"" at (7600,550,0) scale 25 MC=""3""",
+                       "BlockReference ""00.TT-Title"" at (530,-2750,0) scale 25 00.TILE1=""%%U1-1"" 00.TILE2=""""",
+                       "BlockReference ""BELVATRO-KHT"" at (940,-1500,0) scale 25 SH=""1"" DK=""2%%c18"" KC=""""",
+                       "BlockReference ""BELVATRO-KHT"" at (170,-1790,0) scale 25 SH=""D1"" DK=""%%c8"" KC=""a150"""}
+            Assert.Contains(e, es)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub VecotOpensTheColumnsFormThatFillsStoreysAndDraws()
+        Dim es = Drawn(Sub()
+                           WhenShown(Of Frm_Columns)(
+                               Sub(f)
+                                   f.TXT_Htang.Text = "3000" : f.TXT_Sotang.Text = "2"
+                                   f.Bu_Tang.PerformClick()
+                                   f.TXT_DK.Text = "22"
+                                   f.But_draw.PerformClick()
+                               End Sub)
+                           Module_Columns.SUB_vecot()
+                       End Sub)
+        Assert.Equal({"Polyline closed (0,0) (0,2500) (-250,2500) (-250,2700) (-300,2700) (-200,2800) (-250,2800) (-250,3000) (750,3000) (750,2800) (800,2800) (700,2700) (750,2700) (750,2500) (500,2500) (500,0)",
+                      "Polyline closed (0,3000) (0,5500) (-250,5500) (-250,5700) (-300,5700) (-200,5800) (-250,5800) (-250,6000) (750,6000) (750,5800) (800,5800) (700,5700) (750,5700) (750,5500) (500,5500) (500,3000)",
+                      "Polyline (50,0) (50,880)",
+                      "Polyline (100,0) (100,880) (80,1100) (80,2930)b-0.414 (100,2950) (500,2950)"}, es)
+    End Sub
+End Class
