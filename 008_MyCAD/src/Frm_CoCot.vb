@@ -965,6 +965,8 @@ Public Class Frm_CoCot
     End Sub
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        ' Columns 6 and 8 are written below; Mono raises this event for an unchanged value too.
+        If e.ColumnIndex = 6 Or e.ColumnIndex = 8 Then Exit Sub
         Try
             Dim HH As Integer = DataGridView1.CurrentRow.Index
             DataGridView1.Rows(HH).Cells(6).Value = DataGridView1.Rows(HH).Cells(4).Value

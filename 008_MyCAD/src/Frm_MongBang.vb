@@ -144,4 +144,109 @@ Partial Public Class Frm_MongBang
     ''' </summary>
     Public TDD() As Toadothep
 
+    Private Sub Frm_MongBang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' On first run the settings are empty and the designer values stay.
+        If My.Settings.MB_B <> "" Then
+            Tb_caotrinh.Text = My.Settings.MB_Caotrinh
+            TB_berongB.Text = My.Settings.MB_B
+            TB_berongB1.Text = My.Settings.MB_B1
+            TB_berongb2.Text = My.Settings.MB_B2
+            TB_ChieucaoH.Text = My.Settings.MB_H
+            TB_ChieucaoH1.Text = My.Settings.MB_H1
+            TB_ChieucaoH2.Text = My.Settings.MB_H2
+            CB_DKDM1.Text = My.Settings.MB_SH1
+            TB_SLDM1.Text = My.Settings.MB_SH1SL
+            CB_DKDM2.Text = My.Settings.MB_SH2
+            TB_SLDM2.Text = My.Settings.MB_SH2SL
+            TB_DAID1.Text = My.Settings.MB_SHD
+            CB_KCDAID1.Text = My.Settings.MB_SHD1KC
+            CB_DK3.Text = My.Settings.MB_SH3
+            TB_KC3.Text = My.Settings.MB_SH3KC
+            CB_DK4.Text = My.Settings.MB_SH4
+            TB_KC4.Text = My.Settings.MB_SH4KC
+            CB_THEPGIA.Text = My.Settings.MB_SHG
+            TB_THEPGIA.Text = My.Settings.MB_SHGSL
+            CB_DAIGIA.Text = My.Settings.MB_SHD2
+            TB_KCDAIGIA.Text = My.Settings.MB_SHD2KC
+            CB_Thepbosung.Checked = My.Settings.MB_THEPGIA
+            CB_Thepso3.Text = My.Settings.MB_UONSH3
+            TB_abaove.Text = My.Settings.MB_ABV
+            CHECKB_GOPMONG.Checked = My.Settings.MB_GOPMONG
+            ' Grid rows are stored one per line as "$N<name>$L<length>$S<count>", as the tie-beam form does.
+            For Each Aline As String In My.Settings.MB_CHUOI.Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+                Dim X2 As Integer = InStr(Aline, "$N"), X3 As Integer = InStr(Aline, "$L"), X4 As Integer = InStr(Aline, "$S")
+                If X2 <> 0 And X3 <> 0 And X4 <> 0 Then DataGridView1.Rows.Add(Mid(Aline, X2 + 2, X3 - X2 - 2), Mid(Aline, X3 + 2, X4 - X3 - 2), Mid(Aline, X4 + 2))
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the inputs, then draws the footings merged into one section or one section per row.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        My.Settings.MB_Caotrinh = Tb_caotrinh.Text
+        My.Settings.MB_B = TB_berongB.Text
+        My.Settings.MB_B1 = TB_berongB1.Text
+        My.Settings.MB_B2 = TB_berongb2.Text
+        My.Settings.MB_H = TB_ChieucaoH.Text
+        My.Settings.MB_H1 = TB_ChieucaoH1.Text
+        My.Settings.MB_H2 = TB_ChieucaoH2.Text
+        My.Settings.MB_SH1 = CB_DKDM1.Text
+        My.Settings.MB_SH1SL = TB_SLDM1.Text
+        My.Settings.MB_SH2 = CB_DKDM2.Text
+        My.Settings.MB_SH2SL = TB_SLDM2.Text
+        My.Settings.MB_SHD = TB_DAID1.Text
+        My.Settings.MB_SHD1KC = CB_KCDAID1.Text
+        My.Settings.MB_SH3 = CB_DK3.Text
+        My.Settings.MB_SH3KC = TB_KC3.Text
+        My.Settings.MB_SH4 = CB_DK4.Text
+        My.Settings.MB_SH4KC = TB_KC4.Text
+        My.Settings.MB_SHG = CB_THEPGIA.Text
+        My.Settings.MB_SHGSL = TB_THEPGIA.Text
+        My.Settings.MB_SHD2 = CB_DAIGIA.Text
+        My.Settings.MB_SHD2KC = TB_KCDAIGIA.Text
+        My.Settings.MB_THEPGIA = CB_Thepbosung.Checked
+        My.Settings.MB_UONSH3 = CB_Thepso3.Text
+        My.Settings.MB_ABV = TB_abaove.Text
+        My.Settings.MB_GOPMONG = CHECKB_GOPMONG.Checked
+        Dim Dal As String = ""
+        For i As Integer = 0 To DataGridView1.RowCount - 2
+            Dal = Dal & "$N" & DataGridView1.Rows(i).Cells(0).Value & "$L" & DataGridView1.Rows(i).Cells(1).Value & "$S" & DataGridView1.Rows(i).Cells(2).Value & vbCrLf
+        Next
+        My.Settings.MB_CHUOI = Dal
+        My.Settings.Save()
+        If CHECKB_GOPMONG.Checked Then
+            VEMONGBANGGOP()
+        Else
+            VEMONGBANGKHONGGOP()
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Measures a length between two picked points into column 1 of the current row, then moves to
+    ''' the next row.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Try
+            Dim rowsel As Integer = DataGridView1.CurrentRow.Index
+            Dim ppr1 As PromptPointResult = acEd.GetPoint(New PromptPointOptions(vbLf & "Chọn điểm thứ 1"))
+            If ppr1.Status <> PromptStatus.OK Then Exit Sub
+            Dim Pointopt2 As New PromptPointOptions(vbLf & "Chọn điểm thứ 2")
+            Pointopt2.UseBasePoint = True
+            Pointopt2.BasePoint = ppr1.Value
+            Dim ppr2 As PromptPointResult = acEd.GetPoint(Pointopt2)
+            If ppr2.Status <> PromptStatus.OK Then Exit Sub
+            DataGridView1.Rows(rowsel).Cells(1).Value = Math.Round((((ppr2.Value.X - ppr1.Value.X) ^ 2 + (ppr2.Value.Y - ppr1.Value.Y) ^ 2) ^ 0.5) / 10, 0) * 10
+            If rowsel < DataGridView1.Rows.Count - 2 Then DataGridView1.CurrentCell = DataGridView1.Rows(rowsel + 1).Cells(0)
+        Catch ex As System.Exception
+        End Try
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        MsgBox("Đừng bấm vào nút này ^^!", MsgBoxStyle.Information, "Troll tý cho zui!")
+    End Sub
 End Class

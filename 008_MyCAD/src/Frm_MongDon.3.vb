@@ -40,6 +40,11 @@ Partial Public Class Frm_MongDon
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Close()
     End Sub
+
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        MD_SaveSeting()
+        VEMONGDON3T()
+    End Sub
     ''' <summary>
     ''' Entries are saved exactly as typed, with no parsing, so empty or non-numeric text is saved
     ''' too. TB_BMONG is stored as MD_LX and TB_DAIMONG as MD_LY.

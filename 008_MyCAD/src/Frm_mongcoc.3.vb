@@ -23,6 +23,9 @@ Partial Public Class Frm_mongcoc
                 Exit Sub
             End If
         End If
+        VEMONGCOC()
+    End Sub
+    Friend Sub VEMONGCOC()
         Dim B, Bcot, Hcot As Double
         Dim Dk1, Dk2, Dk3, Dk4, Dk_G, Dk_CT, Dk_row As Double
         Dim Dc1, Dc2, Dc3, Dc4, Kc_Gia, Kc_CT As Double

@@ -12,5 +12,9 @@ Public Module Module_MD
         ' command opens another dialog.
         Application.ShowModelessDialog(frm)
     End Sub
+    <CommandMethod("BELVATRO-VEMONGBANG")> _
+    Public Sub MODULVEMONGBANG()
+        Application.ShowModelessDialog(New Frm_MongBang)
+    End Sub
 
 End Module

@@ -14,6 +14,10 @@ Public Module Module_daicoc
         Dim Giao_dien = New Frm_mongcoc
         Application.ShowModelessDialog(Giao_dien)
     End Sub
+    <CommandMethod("BELVATRO-VECOCOT")> _
+    Public Sub SUB_vecocot()
+        Application.ShowModelessDialog(New Frm_CoCot)
+    End Sub
     Public Sub vethepcocot(ByVal XG As Double, ByVal YG As Double, ByVal TongHmong As Double, ByVal Hcocot As Double, ByVal BCOT As Double, ByVal LNEO As Double, ByVal sole As Boolean, ByVal kcdai As Double, ByVal abv As Double)
         Dim d As Integer
         Dim vitridauleader1, vitridauleader2, vitridauleader3, vitri1, vitri2, vitri3, Diemchen As Point3d
