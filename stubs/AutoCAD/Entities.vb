@@ -205,14 +205,19 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Property
         ''' <summary>Each straight segment moved by offset to its right (outward for a counter-clockwise loop), joined at their crossings.</summary>
         Public Overrides Function GetOffsetCurves(offset As Double) As DBObjectCollection
-            Dim n = Vertices.Count, segs = If(Closed, n, n - 1), lines As New List(Of Point2d())
+            ' A zero-length segment has no direction: AutoCAD leaves it out, and so does this.
+            Dim result = CType(Clone(), Polyline), v = result.Vertices
+            For i = v.Count - 1 To 1 Step -1
+                If v(i).Pt.Equals(v(i - 1).Pt) Then v.RemoveAt(i)
+            Next
+            If Closed AndAlso v.Count > 1 AndAlso v(0).Pt.Equals(v(v.Count - 1).Pt) Then v.RemoveAt(v.Count - 1)
+            Dim n = v.Count, segs = If(Closed, n, n - 1), lines As New List(Of Point2d())
             For i = 0 To segs - 1
-                Dim a = Vertices(i).Pt, b = Vertices((i + 1) Mod n).Pt
+                Dim a = v(i).Pt, b = v((i + 1) Mod n).Pt
                 Dim dx = b.X - a.X, dy = b.Y - a.Y, l = Math.Sqrt(dx * dx + dy * dy)
                 Dim ox = dy / l * offset, oy = -dx / l * offset
                 lines.Add({New Point2d(a.X + ox, a.Y + oy), New Point2d(b.X + ox, b.Y + oy)})
             Next
-            Dim result = CType(Clone(), Polyline)
             For i = 0 To n - 1
                 Dim p As Point2d
                 If Not Closed AndAlso i = 0 Then

@@ -109,6 +109,18 @@ Module Host
             If item Is Nothing Then Say("No menu item " & entry.Substring(5)) Else item.Pick()
             Return
         End If
+        If entry.StartsWith("PRESS ", StringComparison.OrdinalIgnoreCase) Then
+            ' A user's click on a button (named by its text) of the window shown last, such as a job's Draw.
+            Dim f = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible)
+            Dim b = If(f Is Nothing, Nothing, Descendants(f).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "").Equals(entry.Substring(6).Trim(), StringComparison.OrdinalIgnoreCase)))
+            If b Is Nothing Then Say("No button " & entry.Substring(6)) : Return
+            Try
+                b.PerformClick()
+            Catch ex As Exception
+                Say(vbLf & "Unhandled exception in " & entry & ": " & ex.ToString())
+            End Try
+            Return
+        End If
         Dim name = entry.TrimStart("_"c, "."c)
         If name.Equals("-PLOT", StringComparison.OrdinalIgnoreCase) Then Plot() : Return
         If Not commands.ContainsKey(name) Then
