@@ -126,4 +126,115 @@ Public Class BeamColumnTests
                       "Polyline (50,0) (50,880)",
                       "Polyline (100,0) (100,880) (80,1100) (80,2930)b-0.414 (100,2950) (500,2950)"}, es)
     End Sub
+
+    <Fact>
+    Public Sub LintelPaletteSavesItsValuesAndItsCommandDrawsFromThem()
+        Module_Lintel.Velanhto()
+        Dim p = System.Windows.Forms.Application.OpenForms.Cast(Of Form).SelectMany(Function(f) f.Controls.Find("Palette_lintel", True)).OfType(Of Palette_lintel).Single()
+        p.RB2.Checked = True
+        p.L2.Text = "150" : p.SH1.Text = "2d12" : p.TLBV.Text = "50"
+        ' Settings out of step with the palette (another palette, a typed command) are brought back by Draw.
+        Settings.TLBVlintel = "999"
+        p.velanhto_3t()
+        Assert.Equal("50", Settings.TLBVlintel)
+        Settings.Lanhto_SH1 = p.SHD.Text : Settings.Lanhto_SH2 = p.SH1.Text : Settings.Lanhto_SH3 = p.SH2.Text
+        p.velanhto_3t()
+        Assert.Equal({"2", "150", "2d12", "2d10", "d6a200", "50"}, {Settings.Lanhto_Type, Settings.Lanhto_L2, Settings.Lanhto_SH1, Settings.Lanhto_SH2, Settings.Lanhto_SH3, Settings.TLBVlintel})
+        Dim es = Drawn(AddressOf p.Velanhto1, "0,0", "@1000,0")
+        Assert.Equal({"Polyline closed (-100,0)w70 (1150,0)", "DBText (525,0,0) h 150 ""LT-"" Thanh|1250-L1:100-L2:150-BR:220-H:100-A:d6a200-B:2d12-TYPE:2"}, es)
+    End Sub
+
+    <Fact>
+    Public Sub PileCoordinatesPairEachPileWithTheNearestTextSortedByName()
+        Dim sel = String.Join(" ", Pile(1000, 2000, "P10"), Pile(3000, 2000.123456, "P2"), Pile(5000, 2000, "P1"))
+        Dim rows As String() = Nothing
+        Dim es = Drawn(Sub()
+                           WhenShown(Of Frm_dinhvicoc)(
+                               Sub(f)
+                                   f.T_Thapphan.Text = "2"
+                                   rows = f.DG_coc.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+                                   f.VEBANGTOADO()
+                               End Sub)
+                           Module_Dinhvicoc.SUBDINHVICOC2()
+                       End Sub, sel, "100,200")
+        Assert.Equal({"P1  5000.00 2000.00", "P2  3000.00 2000.12", "P10  1000.00 2000.00"}, rows)
+        Assert.Equal({"BlockReference ""DVC_TD"" at (100,200,0) scale 6",
+                      "BlockReference ""DVC_B"" at (100,-1000,0) scale 6 TEN=""P1"" KT="""" X=""5000.00"" Y=""2000.00""",
+                      "BlockReference ""DVC_B"" at (100,-1600,0) scale 6 TEN=""P2"" KT="""" X=""3000.00"" Y=""2000.12""",
+                      "BlockReference ""DVC_B"" at (100,-2200,0) scale 6 TEN=""P10"" KT="""" X=""1000.00"" Y=""2000.00"""}, es)
+    End Sub
+
+    <Fact>
+    Public Sub PileNumberingLabelsTheSelectedPilesTopToBottom()
+        Dim sel = String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100))
+        Dim es = Drawn(Sub()
+                           WhenShown(Of Frm_TDC)(
+                               Sub(f)
+                                   f.Te_SHC.Text = "5" : f.Te_Tiento.Text = "C" : f.Te_Hauto.Text = "a" : f.Te_TextHeight.Text = "100"
+                                   f.CBB_sapxep.SelectedIndex = 0
+                                   f.DANHSOCOC()
+                               End Sub)
+                           Module_Dinhvicoc.SUBDanhsococ()
+                       End Sub, sel)
+        Assert.Equal({"DBText (0,100,0) h 100 ""C5a""", "DBText (200,100,0) h 100 ""C6a""", "DBText (400,100,0) h 100 ""C7a""", "DBText (0,0,0) h 100 ""C8a""", "DBText (100,0,0) h 100 ""C9a"""}, es)
+        Assert.Equal({"10", "C", "a", "100", "A"}, {Settings.Shcoc, Settings.Tiento, Settings.Hauto, Settings.TextHeight, Settings.TDC_SAPXEP})
+    End Sub
+
+    <Fact>
+    Public Sub JobsBehindTheLicenceStopAtItsRefusal()
+        Using d As New Dialogs, a As New Frm_DamMC, e As New Frm_dinhvicoc, f As New Frm_TDC
+            Dim es = Drawn(Sub()
+                               For Each w As Form In {a, e, f}
+                                   w.Show()
+                               Next
+                               e.T_Thapphan.Text = "4"
+                               a.Button1.PerformClick()
+                               e.Button1.PerformClick()
+                               f.Button1.PerformClick()
+                           End Sub, "0,0", "0,0")
+            Assert.Empty(es)
+            Assert.Equal({"frmk", "frmk", "frmk"}, d.Shown)
+            Assert.Equal(4, Settings.CocSoTP)
+        End Using
+    End Sub
+
+    ''' <summary>Gives the rows of the pile coordinates form opened on the selection, after act.</summary>
+    Private Shared Function PileRows(sel As String, act As Action(Of Frm_dinhvicoc)) As String()
+        Dim rows As String() = Nothing
+        WhenShown(Of Frm_dinhvicoc)(
+            Sub(f)
+                act(f)
+                rows = f.DG_coc.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+            End Sub)
+        Console.SetIn(New StringReader(sel & vbLf))
+        Module_Dinhvicoc.SUBDINHVICOC2()
+        Return rows
+    End Function
+
+    <Fact>
+    Public Sub PileTextAtEqualDistancesGoesToTheFirstSelectedAndTheSwapPutsYFirst()
+        ' The pile at the origin has B and A both 50 away; A is its own pile's only near text.
+        Dim sel = Pile(0, 0, "B", 50, 0) & " " & Pile(0, 100000, "A", 0, -99950)
+        Assert.Equal({"A  0.0 100000.0", "B  0.0 0.0"}, PileRows(sel, Sub(f) f.T_Thapphan.Text = "1"))
+        Assert.Equal({"A  100000.0 0.0", "A  0.0 0.0"}, PileRows(String.Join(" ", sel.Split(" "c).Reverse()), Sub(f)
+                                                                                                        f.T_Thapphan.Text = "1"
+                                                                                                        f.CheckBox1.Checked = True
+                                                                                                    End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub PileNumberingLeftToRightGoesUpColumnsFromTheTop()
+        Dim sel = String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100), Pile(100, 300))
+        Dim es = Drawn(Sub()
+                           WhenShown(Of Frm_TDC)(
+                               Sub(f)
+                                   f.Te_SHC.Text = "1" : f.Te_Tiento.Text = "" : f.Te_Hauto.Text = "" : f.Te_TextHeight.Text = "100"
+                                   f.CBB_sapxep.SelectedIndex = 1
+                                   f.DANHSOCOC()
+                               End Sub)
+                           Module_Dinhvicoc.SUBDanhsococ()
+                       End Sub, sel)
+        Assert.Equal({"(0,100,0) ""1""", "(0,0,0) ""2""", "(100,300,0) ""3""", "(100,0,0) ""4""", "(200,100,0) ""5""", "(400,100,0) ""6"""}, es.Select(Function(e) e.Replace("DBText ", "").Replace(" h 100", "")))
+        Assert.Equal("B", Settings.TDC_SAPXEP)
+    End Sub
 End Class
