@@ -173,7 +173,7 @@ Partial Public Class Frm_MongBang
             TB_abaove.Text = My.Settings.MB_ABV
             CHECKB_GOPMONG.Checked = My.Settings.MB_GOPMONG
             ' Grid rows are stored one per line as "$N<name>$L<length>$S<count>", as the tie-beam form does.
-            For Each Aline As String In My.Settings.MB_CHUOI.Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+            For Each Aline As String In My.Settings.MB_CHUOI.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
                 Dim X2 As Integer = InStr(Aline, "$N"), X3 As Integer = InStr(Aline, "$L"), X4 As Integer = InStr(Aline, "$S")
                 If X2 <> 0 And X3 <> 0 And X4 <> 0 Then DataGridView1.Rows.Add(Mid(Aline, X2 + 2, X3 - X2 - 2), Mid(Aline, X3 + 2, X4 - X3 - 2), Mid(Aline, X4 + 2))
             Next
@@ -240,7 +240,8 @@ Partial Public Class Frm_MongBang
             Pointopt2.BasePoint = ppr1.Value
             Dim ppr2 As PromptPointResult = acEd.GetPoint(Pointopt2)
             If ppr2.Status <> PromptStatus.OK Then Exit Sub
-            DataGridView1.Rows(rowsel).Cells(1).Value = Math.Round((((ppr2.Value.X - ppr1.Value.X) ^ 2 + (ppr2.Value.Y - ppr1.Value.Y) ^ 2) ^ 0.5) / 10, 0) * 10
+            ' Text, as typed: the drawing compares the cells with "".
+            DataGridView1.Rows(rowsel).Cells(1).Value = CStr(Math.Round((((ppr2.Value.X - ppr1.Value.X) ^ 2 + (ppr2.Value.Y - ppr1.Value.Y) ^ 2) ^ 0.5) / 10, 0) * 10)
             If rowsel < DataGridView1.Rows.Count - 2 Then DataGridView1.CurrentCell = DataGridView1.Rows(rowsel + 1).Cells(0)
         Catch ex As System.Exception
         End Try

@@ -1,0 +1,213 @@
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports MyCAD
+Imports MyCAD.MyCAD
+Imports MyCAD.MyEntity
+
+''' <summary>Issue 10: pile cap, pad and strip footings, column neck, tie beams, and the dimension directions they rest on.</summary>
+Public Class FoundationTests
+    Private Shared ReadOnly Describe As Reflection.MethodInfo = GetType(Entity).GetMethod("Describe", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    Public Sub New()
+        ' Jobs read C:\BELVATRO-Soft\ from the repo root, on the layers Initialize loads.
+        IO.Directory.SetCurrentDirectory(IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../..")))
+        Using d As New Dialogs
+            Loadlayer()
+        End Using
+    End Sub
+
+    ''' <summary>Runs a job with its prompts answered by the lines; gives back what model space gained, one line
+    ''' each as the host prints it (with the 'Thanh' data the bars carry).</summary>
+    Private Shared Function Drawn(job As Action, ParamArray lines() As String) As List(Of String)
+        Dim db = Application.DocumentManager.MdiActiveDocument.Database
+        Dim ids = Function()
+                      Using tr = db.TransactionManager.StartTransaction()
+                          Return CType(tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(db), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId).ToList()
+                      End Using
+                  End Function
+        Dim before = ids()
+        Console.SetIn(New IO.StringReader(String.Join(vbLf, lines) & vbLf))
+        job()
+        Using tr = db.TransactionManager.StartTransaction()
+            Return ids().Except(before).Select(Function(id) CType(tr.GetObject(id, OpenMode.ForRead), Entity)).
+                Select(Function(e) e.GetType().Name & " [" & e.Layer & "] " & CStr(Describe.Invoke(e, Nothing)) &
+                    If(e.GetXDataForApplication("Thanh") Is Nothing, "", " Thanh=" & CStr(e.GetXDataForApplication("Thanh").Cast(Of TypedValue).Last().Value))).ToList()
+        End Using
+    End Function
+
+    Private Shared Sub Has(drawn As List(Of String), ParamArray lines() As String)
+        Assert.Empty(lines.Where(Function(l) Not drawn.Contains(l)))
+    End Sub
+
+    ''' <summary>Clicks a button as a user does, on the tab page that holds it.</summary>
+    Private Shared Sub Click(b As Button)
+        Dim p As Control = b
+        Do Until p Is Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = p
+            p = p.Parent
+        Loop
+        b.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub PileCapDrawsPlanSectionStarterBarsAndScheduleBehindTheLicence()
+        Using d As New Dialogs, f As New Frm_mongcoc
+            f.Show()
+            f.Te_Brong.Text = "1100" : f.Te_CHcao.Text = "1100"
+            f.TeDkcoc.Text = "300" : f.Te_Bcot.Text = "300" : f.Te_Hcot.Text = "300" : f.Te_Hd.Text = "800" : f.Te_Lneo.Text = "40"
+            f.Te_matdai.Text = "-1.2" : f.Te_nennha.Text = "0" : f.Te_Tendai.Text = "DC1" : f.Te_SL.Text = "2"
+            For Each t In {f.KC1X, f.KC1Y, f.KC2X, f.KC2Y, f.KCG, f.KCCT}
+                t.Text = "200"
+            Next
+            Assert.Empty(Drawn(AddressOf f.Draw.PerformClick, "1000,2000"))
+            Assert.Equal({"frmk"}, d.Shown)
+            Dim es = Drawn(AddressOf f.VEMONGCOC, "1000,2000")
+            Has(es, "Polyline [TT-NetThay] closed (1000,2000) (1000,2000) (2100,2000) (2100,3100) (1000,3100) (1000,2000)",
+                "Polyline [TT-Hatch] closed (900,1900) (2200,1900) (2200,3200) (900,3200)",
+                "BlockReference [TT-BlockKhung] ""BELVATRO-Cocvuong"" at (1250,2250,0) scale 300",
+                "BlockReference [TT-BlockKhung] ""BELVATRO-Cocvuong"" at (1850,2850,0) scale 300",
+                "RotatedDimension [TT-Dim] (1000,1700,0) (2100,1700,0) (1550,1550,0) measures 1100",
+                "Polyline [TT-NetThay] closed (1000,-2000) (1000,-1200) (1400,-1200) (1400,0) (1700,0) (1700,-1200) (2100,-1200) (2100,-2000)",
+                "BlockReference [0] ""TT-SS-PIPE"" at (1250,-2000,0) scale 1.5",
+                "DBText [TT-Text] (2200,260,0) h 62.5 ""XEM CHI TIẾT THÉP CHỜ CỘT""",
+                "BlockReference [0] ""TT-Level Symbol-L"" at (500,-1200,0) scale 25 CAODO=""-1.2""",
+                "BlockReference [0] ""00.TT-Title"" at (1550,3600,0) scale 25 00.TILE1=""%%UĐÀI CỌC DC1"" 00.TILE2=""(Sl= 2)""",
+                "BlockReference [0] ""TKT_TD"" at (-575,-3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
+                "DBText [0] (-450,-4250,0) h 75 ""%%UDC1""")
+            Assert.Equal(7, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu"" at (") AndAlso l.Contains(",-1850,0)")).Count())
+            Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B2""") AndAlso l.Contains("DK=""14"" CD=""1220"" SL=""6"" TSL=""12""")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PileCapPickersFillOutlinePilesColumnAndMeasures()
+        Using d As New Dialogs, f As New Frm_mongcoc
+            f.Show()
+            Console.SetIn(New IO.StringReader("0,0" & vbLf & "1234,0" & vbLf & "100,100" & vbLf & "1100,100" & vbLf & "1100,900" & vbLf & "100,900" & vbLf & "100,100" & vbLf &
+                                              "100,100" & vbLf & "300,300" & vbLf & "900,300" & vbLf & "300,300" & vbLf &
+                                              "100,100" & vbLf & "500,400" & vbLf & "700,600" & vbLf))
+            For Each b In {f.Button4, f.Button8, f.Button7, f.Button9}
+                Click(b)
+            Next
+            Dim rows = Function(g As DataGridView) String.Join(" ", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
+            Assert.Equal("0,0 1000,0 1000,800 0,800 0,0 0,0", rows(f.DG2))
+            Assert.Equal("2", f.TH_MBMONG.Text)
+            Assert.Equal("1,200,200 2,800,200", rows(f.DG1))
+            Assert.Equal("500,400", rows(f.DG3))
+            Assert.Equal("1230", f.Te_Brong.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PadFootingDrawSavesItsSettingsAndDraws()
+        Using d As New Dialogs, f As New Frm_MongDon
+            f.Show()
+            f.TB_Tenmong.Text = "MĐ7" : f.TB_BMONG.Text = "1800" : f.TB_COTDAYMONG.Text = "-1.650"
+            Dim es = Drawn(AddressOf f.Button10.PerformClick, "1000,2000")
+            Has(es, "Polyline [TT-NetThay] closed (1000,2000) (2800,2000) (2800,500) (1000,500)",
+                "BlockReference [0] ""00.TT-Title"" at (1900,2500,0) scale 25 00.TILE1=""%%UMÓNG MĐ7"" 00.TILE2=""(Sl= 1)""",
+                "RotatedDimension [TT-Dim] (1000,250,0) (2800,250,0) (1900,100,0) measures 1800",
+                "BlockReference [0] ""TKT_TD"" at (-225,-4650,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
+                "DBText [0] (-100,-5400,0) h 75 ""%%UMÓNG MĐ7""")
+            Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B1""")).Count())
+        End Using
+        Using g As New Frm_MongDon
+            g.Show()
+            Assert.Equal({"MĐ7", "1800", "-1.650"}, {g.TB_Tenmong.Text, g.TB_BMONG.Text, g.TB_COTDAYMONG.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StripFootingDrawSavesItsSettingsDrawsAndMeasures()
+        Using d As New Dialogs, f As New Frm_MongBang
+            f.Show()
+            f.DataGridView1.Rows.Clear()
+            f.DataGridView1.Rows.Add("M1", "6000", "2")
+            f.DataGridView1.Rows.Add("M2", "4000", "1")
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
+            Console.SetIn(New IO.StringReader("0,0" & vbLf & "0,3456" & vbLf))
+            f.Button3.PerformClick()
+            f.Tb_caotrinh.Text = "-0.500" : f.TB_berongB.Text = "320" : f.CB_DKDM1.Text = "20" : f.TB_KCDAIGIA.Text = "250"
+            f.CB_Thepbosung.Checked = True : f.CB_Thepso3.Text = "Uốn lên" : f.CHECKB_GOPMONG.Checked = False
+            Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
+            Assert.Equal(2, es.Where(Function(l) l.StartsWith("Polyline [TT-NetThay] closed")).Count())
+            Has(es, "BlockReference [0] ""00.TT-Title"" at (4010,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""",
+                "Polyline [TT-NetThay] closed (3500,1400) (3500,1600) (3850,1800) (3850,2000) (4170,2000) (4170,1800) (4520,1600) (4520,1400)",
+                "Polyline [TT-ThepDai] (1030,1570) (1030,1450)b0.414 (1050,1430) (1970,1430)b0.414 (1990,1450) (1990,1570)",
+                "BlockReference [0] ""BELVATRO-KHT"" at (1870,1800,0) scale 25 SH=""G"" DK=""2%%c12"" KC=""""",
+                "BlockReference [0] ""TT-Level Symbol-L"" at (500,2000,0) scale 25 CAODO=""-0.500""",
+                "RotatedDimension [TT-Dim] (1350,1050,0) (1670,1050,0) (950,900,0) measures 320",
+                "DBText [0] (-490,-4725,0) h 75 ""%%UM2""")
+            Assert.Equal(14, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).Count())
+        End Using
+        Using f As New Frm_MongBang
+            f.Show()
+            Assert.Equal({"-0.500", "320", "20", "250", "Uốn lên"}, {f.Tb_caotrinh.Text, f.TB_berongB.Text, f.CB_DKDM1.Text, f.TB_KCDAIGIA.Text, f.CB_Thepso3.Text})
+            Assert.True(f.CB_Thepbosung.Checked)
+            Assert.Equal({"M1", "6000", "2", "M2", "3460", "1"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Take(3).Select(Function(c) CStr(c.Value))))
+            f.CHECKB_GOPMONG.Checked = True
+            Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
+            Assert.Equal(1, es.Where(Function(l) l.StartsWith("Polyline [TT-NetThay] closed")).Count())
+            Has(es, "BlockReference [0] ""00.TT-Title"" at (1510,2750,0) scale 25 00.TILE1=""%%UMÓNG M1"" 00.TILE2=""(L=6000; SL=2)""",
+                "BlockReference [0] ""00.TT-Title"" at (1510,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""")
+            Assert.Equal(14, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColumnNeckDrawsElevationSectionsAndScheduleBehindTheLicence()
+        Using d As New Dialogs, f As New Frm_CoCot
+            f.Show()
+            f.DataGridView1.Rows.Add("CC2", 2, 300, 400, 20, 1, 0)
+            Assert.Empty(Drawn(AddressOf f.Button10.PerformClick, "1000,2000"))
+            Assert.Equal({"frmk"}, d.Shown)
+            Dim es = Drawn(AddressOf f.VE_CO_COT, "1000,2000")
+            Has(es, "Polyline [TT-NetThay] closed (1000,2000) (2000,2000) (2000,2700) (1610,2700) (1610,3400) (1390,3400) (1390,2700) (1000,2700)",
+                "BlockReference [0] ""00.TT-Title"" at (1500,4300,0) scale 25 00.TILE1=""%%UTHÉP CHỜ CỔ CỘT"" 00.TILE2=""""",
+                "BlockReference [0] ""00.TT-Title"" at (3110,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC1 (SL=1)""",
+                "BlockReference [0] ""00.TT-Title"" at (4870,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC2 (SL=2)""",
+                "Polyline [TT-NetThay] closed (4720,3000) (5020,3000) (5020,2600) (4720,2600)",
+                "BlockReference [0] ""BELVATRO-KHT"" at (5270,3150,0) scale 25 SH=""1"" DK=""6%%C20"" KC=""""",
+                "BlockReference [0] ""TKT_TD"" at (6520,3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""")
+            Assert.Contains(es, Function(l) l.StartsWith("DBText [0]") AndAlso l.EndsWith("""%%UCC2"""))
+            Assert.Equal(4 + 6, es.Where(Function(l) l.StartsWith("BlockReference [TT-ThepChu] ""BELVATRO-Thepchu""")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TieBeamsDrawOneSectionPerRow()
+        Using d As New Dialogs, f As New Frm_Giangmong
+            f.Show()
+            f.DataGridView1.Rows.Clear()
+            f.DataGridView1.Rows.Add("G1", 6000, 2)
+            f.DataGridView1.Rows.Add("G2", 4000, 1)
+            Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
+            Has(es, "Polyline [TT-Hatch] closed (2600,2000) (2600,2100) (3100,2100) (3100,2000)",
+                "Polyline [TT-NetThay] closed (2700,2100) (2700,2600) (3000,2600) (3000,2100)",
+                "Polyline [TT-ThepDai] closed (2745,2125)b-0.414 (2725,2145) (2725,2555)b-0.414 (2745,2575) (2955,2575)b-0.414 (2975,2555) (2975,2145)b-0.414 (2955,2125) Thanh=G2-DAINGOAI",
+                "BlockReference [0] ""BELVATRO-KHT"" at (3200,2700,0) scale 25 SH=""1"" DK=""3%%c18"" KC="""" Thanh=G2-TOP-BEKE200-SHAPE2",
+                "RotatedDimension [TT-Dim] (2700,1800,0) (3000,1800,0) (2650,1650,0) measures 300",
+                "BlockReference [0] ""TT-Level Symbol-L"" at (2310,2600,0) scale 25 CAODO=""+0.000""",
+                "BlockReference [0] ""00.TT-Title"" at (1250,3000,0) scale 25 00.TILE1=""%%UG1"" 00.TILE2=""(L=6000; SL=2)""")
+            Assert.Equal(12, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu""")).Count())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DimensionsStandOnTheSideTheirDirectionNames()
+        Dim rec = BlockTable_open()
+        Try
+            Dim p1 As New Point3d(0, 0, 0), p2 As New Point3d(100, 20, 0)
+            Dim at = Function(h As MyFunction.Ehuong) AddDimRotated(rec, p1, p2, h, 10).DimLinePoint.ToString()
+            Assert.Equal({"(50,30,0)", "(50,-10,0)", "(-10,10,0)", "(110,10,0)"},
+                         {at(Ehuong.Tren), at(Ehuong.Duoi), at(Ehuong.Trai), at(Ehuong.Phai)})
+            Assert.Equal(Math.PI / 2, AddDimRotated(rec, p1, p2, Ehuong.Trai).Rotation)
+            Assert.Equal(0.0, AddDimRotated(rec, p1, p2, Ehuong.Tren).Rotation)
+            Dim al = Function(h As MyFunction.Ehuong) AddDimAligned(rec, New Point3d(100, 0, 0), New Point3d(0, 0, 0), h, 10).DimLinePoint.ToString()
+            Assert.Equal({"(0,10,0)", "(0,-10,0)"}, {al(Ehuong.TrenTrai), al(Ehuong.DuoiPhai)})
+        Finally
+            acTrans_close()
+        End Try
+    End Sub
+End Class
