@@ -54,12 +54,7 @@ Public Class FoundationTests
     Public Sub PileCapDrawsPlanSectionStarterBarsAndScheduleBehindTheLicence()
         Using d As New Dialogs, f As New Frm_mongcoc
             f.Show()
-            f.Te_Brong.Text = "1100" : f.Te_CHcao.Text = "1100"
-            f.TeDkcoc.Text = "300" : f.Te_Bcot.Text = "300" : f.Te_Hcot.Text = "300" : f.Te_Hd.Text = "800" : f.Te_Lneo.Text = "40"
-            f.Te_matdai.Text = "-1.2" : f.Te_nennha.Text = "0" : f.Te_Tendai.Text = "DC1" : f.Te_SL.Text = "2"
-            For Each t In {f.KC1X, f.KC1Y, f.KC2X, f.KC2Y, f.KCG, f.KCCT}
-                t.Text = "200"
-            Next
+            f.Te_matdai.Text = "-1.2" : f.Te_Tendai.Text = "DC1" : f.Te_SL.Text = "2"
             Assert.Empty(Drawn(AddressOf f.Draw.PerformClick, "1000,2000"))
             Assert.Equal({"frmk"}, d.Shown)
             Dim es = Drawn(AddressOf f.VEMONGCOC, "1000,2000")
@@ -72,6 +67,7 @@ Public Class FoundationTests
                 "BlockReference [0] ""TT-SS-PIPE"" at (1250,-2000,0) scale 1.5",
                 "DBText [TT-Text] (2200,260,0) h 62.5 ""XEM CHI TIẾT THÉP CHỜ CỘT""",
                 "BlockReference [0] ""TT-Level Symbol-L"" at (500,-1200,0) scale 25 CAODO=""-1.2""",
+                "BlockReference [0] ""TT-Level Symbol-L"" at (500,0,0) scale 25 CAODO=""+0.000""",
                 "BlockReference [0] ""00.TT-Title"" at (1550,3600,0) scale 25 00.TILE1=""%%UĐÀI CỌC DC1"" 00.TILE2=""(Sl= 2)""",
                 "BlockReference [0] ""TKT_TD"" at (-575,-3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
                 "DBText [0] (-450,-4250,0) h 75 ""%%UDC1""")
