@@ -206,4 +206,26 @@ Public Class FoundationTests
             acTrans_close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HostCommandsOpenTheirFormsAndDrawFromThem()
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Dim info As New ProcessStartInfo("mono", """" & IO.Path.Combine(bin, "acad.exe") & """ """ & IO.Path.Combine(bin, "MyCAD.dll") & """") With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Dim o As String
+        Using p = Process.Start(info)
+            For Each l In {"BELVATRO-VEMONGBANG", "PRESS Cancel", "BELVATRO-VECOCOT", "PRESS Hủy", "BELVATRO-VEGIANGMONG2", "PRESS Hủy",
+                           "BELVATRO-VEDAICOC", "PRESS Draw", "PRESS Hủy", "BELVATRO-VEMONGDON", "PRESS Draw", "1000,2000"}
+                p.StandardInput.WriteLine(l)
+            Next
+            p.StandardInput.Close()
+            o = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+        End Using
+        Assert.DoesNotContain("No button", o)
+        Assert.Contains("licence is not valid", o)
+        Dim drawn = o.Substring(o.LastIndexOf("Command: PRESS Draw"))
+        Assert.Contains("Polyline [TT-NetThay] closed (1000,2000) (", drawn)
+        Assert.Contains("""TKT_TD"" at (", drawn)
+    End Sub
 End Class
