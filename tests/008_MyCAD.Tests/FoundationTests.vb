@@ -188,6 +188,10 @@ Public Class FoundationTests
                 "BlockReference [0] ""00.TT-Title"" at (1250,3000,0) scale 25 00.TILE1=""%%UG1"" 00.TILE2=""(L=6000; SL=2)""")
             Assert.Equal(12, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu""")).Count())
         End Using
+        Using f As New Frm_Giangmong
+            f.Show()
+            Assert.Equal({"G1", "6000", "2", "G2", "4000", "1"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
+        End Using
     End Sub
 
     <Fact>
