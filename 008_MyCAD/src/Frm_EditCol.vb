@@ -33,7 +33,7 @@ Public Class Frm_EditCol
                 Dim sChuoiXdata As String = ChuoiXdata.Text
                 ' Blank lines are dropped, which shifts the indices; fewer than three lines throws
                 ' into the Catch and the form stays open.
-                Dim strArray() As String = sChuoiXdata.Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+                Dim strArray() As String = sChuoiXdata.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
 
                 Dim staKetQua As String
                 Dim fontt As Double

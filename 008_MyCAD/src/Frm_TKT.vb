@@ -628,7 +628,8 @@ Public Class Frm_TKT
                 SS = engine.Evaluate(SS)
             Catch ex As Exception
             End Try
-            DGTHEPTHANH.Rows(ee).Cells(cc).Value = SS
+            ' Written back only when changed: Mono raises CellValueChanged again for an equal value.
+            If SS <> DGTHEPTHANH.Rows(ee).Cells(cc).Value Then DGTHEPTHANH.Rows(ee).Cells(cc).Value = SS
         Catch ex As Exception
         End Try
     End Sub

@@ -229,7 +229,8 @@ Public Class Frm_Thephinh
                 vrData = oCE.Evaluate(vrData)
             Catch ex As Exception
             End Try
-            DGTHEPHINH.Rows(ee).Cells(cc).Value = vrData
+            ' Written back only when changed: Mono raises CellValueChanged again for an equal value.
+            If vrData <> DGTHEPHINH.Rows(ee).Cells(cc).Value Then DGTHEPHINH.Rows(ee).Cells(cc).Value = vrData
         Catch ex As Exception
         End Try
     End Sub

@@ -16,29 +16,31 @@ Public Module Module_Suathep
 
     <CommandMethod("BELVATRO-SUATHEPTHANH")> _
     Public Sub Suathepthanh()
-        SuaDong(New Frm_TKTmodifile)
+        Dim f As New Frm_TKTmodifile
+        If SuaDong(f.DCX, f.DCY, f.TLX, f.TLY) Then Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(f)
     End Sub
 
     <CommandMethod("BELVATRO-SUATHEPHINH")> _
     Public Sub Suathephinh()
-        SuaDong(New Frm_Suathephinh)
+        Dim f As New Frm_Suathephinh
+        If SuaDong(f.DCX, f.DCY, f.TLX, f.TLY) Then Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(f)
     End Sub
 
     ''' <summary>
     ''' The picked schedule row becomes IDname; its insertion point and scale fill the form's hidden
     ''' DCX, DCY, TLX and TLY, where the new row is drawn.
     ''' </summary>
-    Private Sub SuaDong(ByVal frm As Object)
+    Private Function SuaDong(ByVal DCX As Label, ByVal DCY As Label, ByVal TLX As Label, ByVal TLY As Label) As Boolean
         Dim status As PromptStatus
         Dim id As ObjectId = GetEntity("Chọn dòng thống kê", status)
-        If status <> PromptStatus.OK Then Exit Sub
+        If status <> PromptStatus.OK Then Return False
         Dim br As BlockReference = TryCast(id.GetObject(OpenMode.ForRead), BlockReference)
-        If br Is Nothing Then Exit Sub
+        If br Is Nothing Then Return False
         IDname = id
-        frm.DCX.Text = br.Position.X : frm.DCY.Text = br.Position.Y
-        frm.TLX.Text = br.ScaleFactors.X : frm.TLY.Text = br.ScaleFactors.Y
-        Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(frm)
-    End Sub
+        DCX.Text = br.Position.X : DCY.Text = br.Position.Y
+        TLX.Text = br.ScaleFactors.X : TLY.Text = br.ScaleFactors.Y
+        Return True
+    End Function
 
     ''' <summary>
     ''' Bar rows (TKT_B…) go to Frm_TKT and section rows (TKH_B…) to Frm_Thephinh, one grid row each,

@@ -946,11 +946,11 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
         tItem(6) = SL1
         Dim SoCK As Double = So_ck
         tItem(7) = Val(tItem(6)) * SoCK
-        ' From 10 up, except 12.7, Int(Cdai / 11700 − 0.499) laps of BU × DuongKinh are added. For
-        ' example, Cdai 20000, DuongKinh 20 and BU 40 give Int(1.709 − 0.499) = 1 lap, so 20800.
-        ' One lap starts near 17538 and two near 29238.
+        ' From 10 up, except 12.7, CInt(Cdai / 11700 − 0.499) laps of BU × DuongKinh are added. For
+        ' example, Cdai 20000, DuongKinh 20 and BU 40 give CInt(1.709 − 0.499) = 1 lap, so 20800.
+        ' One lap starts near 11690 and two near 23390.
         If DuongKinh >= 10 And DuongKinh <> 12.7 Then
-            tItem(5) = Cdai + (Int(Cdai / 11700 - 0.499) * BU * DuongKinh)
+            tItem(5) = Cdai + (CInt(Cdai / 11700 - 0.499) * BU * DuongKinh)
         Else : tItem(5) = Cdai
         End If
         ' Slot 7 is SL1 × So_ck. Slot 8 is count × cut length / 1000, kept to two decimals; for
@@ -1292,7 +1292,7 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
         tItem(7) = Val(tItem(6)) * SoCK
         ' Same lap rule as Function_TK1.
         If DuongKinh >= 10 And DuongKinh <> 12.7 Then
-            tItem(5) = Cdai + (Int(Cdai / 11700 - 0.499) * BU * DuongKinh)
+            tItem(5) = Cdai + (CInt(Cdai / 11700 - 0.499) * BU * DuongKinh)
         Else : tItem(5) = Cdai
         End If
         tItem(8) = Format(Val(tItem(7)) * Val(tItem(5)) / 1000, "###0.00")
