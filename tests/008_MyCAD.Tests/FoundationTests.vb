@@ -72,7 +72,7 @@ Public Class FoundationTests
                 "BlockReference [0] ""TKT_TD"" at (-575,-3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
                 "DBText [0] (-450,-4250,0) h 75 ""%%UDC1""")
             Assert.Equal(7, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu"" at (") AndAlso l.Contains(",-1850,0)")).Count())
-            Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B2""") AndAlso l.Contains("DK=""14"" CD=""1220"" SL=""6"" TSL=""12""")).Count())
+            Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B2""") AndAlso l.Contains("L1=""1040"" L2=""300"" L3=""300"" DK=""14""") AndAlso l.Contains("SL=""6"" TSL=""12""")).Count())
         End Using
     End Sub
 
