@@ -118,4 +118,68 @@ Partial Public Class FRM_LINKTHEP
     Private Sub Kthep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kthep.Click
 
     End Sub
+
+    ''' <summary>
+    ''' Picks one object; its handle goes into the label. Returns ObjectId.Null when nothing is picked.
+    ''' </summary>
+    Function ChonHandle(ByVal thongbao As String, ByVal handle As Label) As ObjectId
+        Me.Hide()
+        Dim status As EditorInput.PromptStatus
+        Dim id As ObjectId = GetEntity(thongbao, status)
+        If status = EditorInput.PromptStatus.OK Then handle.Text = id.Handle.ToString()
+        Me.Show()
+        Return id
+    End Function
+
+    ''' <summary>
+    ''' Chọn tiêu đề: the heading's text (a text, or a title block's first attribute) names the member.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim id As ObjectId = ChonHandle("Chọn tiêu đề", Te_HandTencot)
+        If id = ObjectId.Null Then Exit Sub
+        acTrans_open()
+        Dim ent As DBObject = acTrans.GetObject(id, OpenMode.ForRead)
+        If TypeOf ent Is BlockReference Then
+            For Each attId As ObjectId In CType(ent, BlockReference).AttributeCollection
+                ent = acTrans.GetObject(attId, OpenMode.ForRead)
+                Exit For
+            Next
+        End If
+        If TypeOf ent Is DBText Then TenG.Text = CType(ent, DBText).TextString
+        acTrans_close()
+    End Sub
+
+    Private Sub B_Thep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Thep.Click
+        ChonHandle("Chọn thanh thép", Te_HandT)
+    End Sub
+
+    Private Sub Bu_Tag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bu_Tag.Click
+        ChonHandle("Chọn tag thép", Te_HandTag)
+    End Sub
+
+    ''' <summary>
+    ''' Chọn dim (stirrups): one DataGridView1 row per dimension handle, and in DG2 the link numbers
+    ''' each dimension already holds (its 'Thanh' XData line "LK:...") beside its handle.
+    ''' </summary>
+    Private Sub But_Dim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_Dim.Click
+        Me.Hide()
+        Dim status As EditorInput.PromptStatus
+        Dim sset As EditorInput.SelectionSet = ChonDT("Chọn dim", status)
+        If status = EditorInput.PromptStatus.OK Then
+            DataGridView1.Rows.Clear()
+            DG2.Rows.Clear()
+            acTrans_open()
+            For Each id As ObjectId In sset.GetObjectIds
+                If TypeOf acTrans.GetObject(id, OpenMode.ForRead) Is Dimension Then
+                    Dim ha As String = id.Handle.ToString()
+                    DataGridView1.Rows.Add(ha)
+                    For Each dong As String In Split(GetXdataha(Nothing, ha, SYS_XData), vbCrLf)
+                        If dong.StartsWith("LK:") Then DG2.Rows.Add(Mid(dong, 4), ha)
+                    Next
+                End If
+            Next
+            acTrans_close()
+        End If
+        Me.Show()
+    End Sub
 End Class

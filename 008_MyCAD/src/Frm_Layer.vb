@@ -96,9 +96,9 @@ Public Class Frm_Layer
                     End If
                 Next
                 For I = 0 To UBound(MauLspMoi) - 1
-                    Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-LINKTHEP3T""", vbBinaryCompare) 'Tìm châu có trên file lsp k
+                    Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-LINKTHEPCOT""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
-                        Dim ChuoiMoiThay As String = "(defun c:" & Me.LMC.Text & "() (command ""BELVATRO-LINKTHEP3T""))"
+                        Dim ChuoiMoiThay As String = "(defun c:" & Me.LMC.Text & "() (command ""BELVATRO-LINKTHEPCOT""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next

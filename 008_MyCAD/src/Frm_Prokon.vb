@@ -66,9 +66,8 @@ Public Class Frm_Prokon
         dataString += Environment.NewLine
 
         For Each dgvr As DataGridViewRow In dgv.Rows
-            Dim column As DataGridViewColumn = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-
-            Do
+            ' Visible columns in display order, walked directly: Mono's GetFirstColumn/GetNextColumn return Nothing.
+            For Each column As DataGridViewColumn In dgv.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex)
                 'Append Value from current cell.
                 If dgvr.Cells(column.Index).Value IsNot Nothing Then
                     dataString += dgvr.Cells(column.Index).Value.ToString()
@@ -76,10 +75,7 @@ Public Class Frm_Prokon
 
                 'Append tab
                 dataString += vbTab
-
-                'Get next visible cell in row
-                column = dgv.Columns.GetNextColumn(column, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
-            Loop While column IsNot Nothing
+            Next
 
             'Remove extra tab
             dataString = dataString.Substring(0, dataString.Length - 1)

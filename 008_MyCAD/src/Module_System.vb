@@ -130,7 +130,7 @@ Public Module Module_System
             AddMenuItem(GIANGMONG, "Vẽ giằng móng", "BELVATRO-VEGIANGMONG")
             AddMenuItem(GIANGMONG, "Thống kê giằng móng", "BELVATRO-THONGKEGIANGMONG")
             AddMenuItem(GIANGMONG, "Sửa thông tin giằng", "BELVATRO-SUABLOCKGIANG")
-            AddMenuItem(GIANGMONG, "Link thép MC giằng", "BELVATRO-LINKTHEP3T")
+            AddMenuItem(GIANGMONG, "Link thép MC giằng", "BELVATRO-LINKTHEPCOT")
             AddMenuItem(GIANGMONG, "Vẽ giằng móng loại 2", "BELVATRO-VEGIANGMONG2")
             Dim VEMONG = AddSubMenu(A, "Vẽ móng")
             AddMenuItem(VEMONG, "Vẽ móng cọc", "BELVATRO-VEDAICOC")
@@ -333,7 +333,7 @@ Public Module Module_System
 
                     La.TKG.Text = Module_layer.loclenhtat(lines(i))
 
-                ElseIf lines(i).Contains("BELVATRO-LINKTHEP3T") Then
+                ElseIf lines(i).Contains("BELVATRO-LINKTHEPCOT") Then
 
                     La.LMC.Text = Module_layer.loclenhtat(lines(i))
 

@@ -72,7 +72,7 @@ Public Module Module_layer
                     frm.SG.Text = loclenhtat(File1(j))
                 ElseIf File1(j).Contains("BELVATRO-THONGKEGIANGMONG") = True Then
                     frm.TKG.Text = loclenhtat(File1(j))
-                ElseIf File1(j).Contains("BELVATRO-LINKTHEP3T") = True Then
+                ElseIf File1(j).Contains("BELVATRO-LINKTHEPCOT") = True Then
                     frm.LMC.Text = loclenhtat(File1(j))
                 ElseIf File1(j).Contains("BELVATRO-VEMONGBANG") = True Then
                     frm.VMB.Text = loclenhtat(File1(j))
