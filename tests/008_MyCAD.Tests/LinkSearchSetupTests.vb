@@ -134,7 +134,7 @@ Public Class LinkSearchSetupTests
         Dim dim1 = Add(New AlignedDimension With {.XLine2Point = New Point3d(0, 400, 0)})
         Dim dim2 = Add(New AlignedDimension With {.XLine1Point = New Point3d(0, 400, 0)})
         MyProperty.SetXData(Nothing, dim1, "TenCK:C2" & vbCrLf & "THEPDAI:1" & vbCrLf & "LK:1203" & vbCrLf & "SoTang:1")
-        Dim f As New FRM_LINKTHEP
+        Dim f As New FRM_LINKTHEP, s As New Session
         f.Show()
         Try
             f.ComboBox1.SelectedIndex = 1
@@ -149,7 +149,9 @@ Public Class LinkSearchSetupTests
             f.Button4.PerformClick()
         Finally
             f.Close()
+            s.Dispose()
         End Try
+        Assert.Empty(s.Shown)
         Dim link = XData(heading)
         Assert.Matches("^TenCK:C7\r\nTHEPDAI:1\r\nLK:\d{4}\r\nSoTang:3$", link)
         Assert.Equal({link, link}, {XData(stirrup), XData(tag)})
@@ -266,6 +268,7 @@ Public Class LinkSearchSetupTests
     <Fact>
     Public Sub LapAndHookSettingsAreSavedAndShownAgain()
         Dim saved = {Settings.n1d, Settings.n2d, Settings.Lmoc_d6}
+        Dim s As New Session
         Try
             Dim f As New Frm_XL
             f.Show()
@@ -282,7 +285,9 @@ Public Class LinkSearchSetupTests
         Finally
             Settings.n1d = saved(0) : Settings.n2d = saved(1) : Settings.Lmoc_d6 = saved(2)
             Settings.Save()
+            s.Dispose()
         End Try
+        Assert.Empty(s.Shown)
     End Sub
 
     <Fact>
