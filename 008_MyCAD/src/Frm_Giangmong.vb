@@ -889,7 +889,8 @@ Public Class Frm_Giangmong
             Catch ex As Exception
 
             End Try
-            DataGridView1.Rows(ee).Cells(cc).Value = result
+            ' Mono raises this event again for an unchanged value too.
+            If Not Equals(DataGridView1.Rows(ee).Cells(cc).Value, result) Then DataGridView1.Rows(ee).Cells(cc).Value = result
 
         Catch ex As Exception
 
