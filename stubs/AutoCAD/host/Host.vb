@@ -213,15 +213,14 @@ Module Host
     Private shown As Form
     ''' <summary>A line that named no button of a window: it goes to what reads next.</summary>
     Private held As String
-    ''' <summary>A pressed button's handler is running (its prompts read the lines).</summary>
-    Private busy As Boolean
+    ''' <summary>The window whose pressed button's handler is running (its prompts read the lines; a window it opens is answered).</summary>
+    Private busy As Form
     ''' <summary>A modal window (a message box, a dialog) is answered by the next input line: the text of
     ''' the button to press, or an empty line for its default button (else it closes); any other line
     ''' presses the default button too and is kept for what reads next.</summary>
     Sub AnswerDialog(sender As Object, e As EventArgs)
-        If busy Then Return
         Dim modal = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If modal Is Nothing Then Return
+        If modal Is Nothing OrElse modal Is busy Then Return
         Dim buttons = Descendants(modal).OfType(Of Button)().Where(Function(b) b.Visible AndAlso b.Enabled).ToList()
         If modal IsNot shown Then
             shown = modal
@@ -247,12 +246,16 @@ Module Host
         If pick Is Nothing Then pick = modal.AcceptButton
         If held IsNot Nothing AndAlso TypeOf pick Is Button Then CommandLine.Write(CType(pick, Button).Text.Replace("&", ""))
         CommandLine.Write(vbLf)
-        busy = True
-        Try
-            If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
-        Finally
-            busy = False
-        End Try
+        Dim outer = busy
+        busy = modal
+        ' Run after this tick returns: a window the handler opens then gets ticks of its own (Mono runs no tick inside a tick).
+        modal.BeginInvoke(Sub()
+                              Try
+                                  If pick IsNot Nothing Then pick.PerformClick() Else modal.Close()
+                              Finally
+                                  busy = outer
+                              End Try
+                          End Sub)
     End Sub
 
     Function Descendants(c As Control) As IEnumerable(Of Control)
