@@ -88,6 +88,10 @@ Public Class BeamColumnTests
 
     <Fact>
     Public Sub BeamFromExcelDrawsTheSheetsBeamAndANewSectionWhereOnlyRow19Changes()
+        Using d As New Dialogs
+            Assert.Empty(Drawn(AddressOf Module_VD.Modulvedam))
+            Assert.Equal({"Bạn hãy bật exel lên đi nhé"}, d.Shown)
+        End Using
         Environment.SetEnvironmentVariable("EXCEL_WORKBOOK", "tests/008_MyCAD.Tests/Beams.xls")
         Dim es As List(Of String)
         Try
