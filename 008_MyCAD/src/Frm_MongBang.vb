@@ -222,6 +222,16 @@ Partial Public Class Frm_MongBang
         End If
     End Sub
 
+    ''' <summary>
+    ''' Turns the extra bar inputs (G, d2), which the designer leaves off, on with 'Thép bổ sung'.
+    ''' </summary>
+    Private Sub CB_Thepbosung_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Thepbosung.CheckedChanged
+        CB_THEPGIA.Enabled = CB_Thepbosung.Checked
+        TB_THEPGIA.Enabled = CB_Thepbosung.Checked
+        CB_DAIGIA.Enabled = CB_Thepbosung.Checked
+        TB_KCDAIGIA.Enabled = CB_Thepbosung.Checked
+    End Sub
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub

@@ -140,7 +140,7 @@ Public Class FoundationTests
         Using f As New Frm_MongBang
             f.Show()
             Assert.Equal({"-0.500", "320", "20", "250", "Uốn lên"}, {f.Tb_caotrinh.Text, f.TB_berongB.Text, f.CB_DKDM1.Text, f.TB_KCDAIGIA.Text, f.CB_Thepso3.Text})
-            Assert.True(f.CB_Thepbosung.Checked)
+            Assert.True(f.CB_Thepbosung.Checked AndAlso f.TB_THEPGIA.Enabled)
             Assert.Equal({"M1", "6000", "2", "M2", "3460", "1"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Take(3).Select(Function(c) CStr(c.Value))))
             f.CHECKB_GOPMONG.Checked = True
             Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
