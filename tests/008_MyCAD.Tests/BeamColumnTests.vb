@@ -152,15 +152,10 @@ Public Class BeamColumnTests
     Public Sub PileCoordinatesPairEachPileWithTheNearestTextSortedByName()
         Dim sel = String.Join(" ", Pile(1000, 2000, "P10"), Pile(3000, 2000.123456, "P2"), Pile(5000, 2000, "P1"))
         Dim rows As String() = Nothing
-        Dim es = Drawn(Sub()
-                           WhenShown(Of Frm_dinhvicoc)(
-                               Sub(f)
-                                   f.T_Thapphan.Text = "2"
-                                   rows = f.DG_coc.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
-                                   f.VEBANGTOADO()
-                               End Sub)
-                           Module_Dinhvicoc.SUBDINHVICOC2()
-                       End Sub, sel, "100,200")
+        Dim es = Drawn(Sub() rows = PileRows(Sub(f)
+                                                 f.T_Thapphan.Text = "2"
+                                                 f.VEBANGTOADO()
+                                             End Sub), sel, "100,200")
         Assert.Equal({"P1  5000.00 2000.00", "P2  3000.00 2000.12", "P10  1000.00 2000.00"}, rows)
         Assert.Equal({"BlockReference ""DVC_TD"" at (100,200,0) scale 6",
                       "BlockReference ""DVC_B"" at (100,-1000,0) scale 6 TEN=""P1"" KT="""" X=""5000.00"" Y=""2000.00""",
@@ -170,16 +165,7 @@ Public Class BeamColumnTests
 
     <Fact>
     Public Sub PileNumberingLabelsTheSelectedPilesTopToBottom()
-        Dim sel = String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100))
-        Dim es = Drawn(Sub()
-                           WhenShown(Of Frm_TDC)(
-                               Sub(f)
-                                   f.Te_SHC.Text = "5" : f.Te_Tiento.Text = "C" : f.Te_Hauto.Text = "a" : f.Te_TextHeight.Text = "100"
-                                   f.CBB_sapxep.SelectedIndex = 0
-                                   f.DANHSOCOC()
-                               End Sub)
-                           Module_Dinhvicoc.SUBDanhsococ()
-                       End Sub, sel)
+        Dim es = Numbered(String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100)), "5", "C", "a", 0)
         Assert.Equal({"DBText (0,100,0) h 100 ""C5a""", "DBText (200,100,0) h 100 ""C6a""", "DBText (400,100,0) h 100 ""C7a""", "DBText (0,0,0) h 100 ""C8a""", "DBText (100,0,0) h 100 ""C9a"""}, es)
         Assert.Equal({"10", "C", "a", "100", "A"}, {Settings.Shcoc, Settings.Tiento, Settings.Hauto, Settings.TextHeight, Settings.TDC_SAPXEP})
     End Sub
@@ -195,49 +181,53 @@ Public Class BeamColumnTests
                                a.Button1.PerformClick()
                                e.Button1.PerformClick()
                                f.Button1.PerformClick()
-                           End Sub, "0,0", "0,0")
+                           End Sub)
             Assert.Empty(es)
             Assert.Equal({"frmk", "frmk", "frmk"}, d.Shown)
             Assert.Equal(4, Settings.CocSoTP)
         End Using
     End Sub
 
-    ''' <summary>Gives the rows of the pile coordinates form opened on the selection, after act.</summary>
-    Private Shared Function PileRows(sel As String, act As Action(Of Frm_dinhvicoc)) As String()
+    ''' <summary>Runs BELVATRO-DINHVICOC on the typed selection; gives the rows of its form after act.</summary>
+    Private Shared Function PileRows(act As Action(Of Frm_dinhvicoc)) As String()
         Dim rows As String() = Nothing
         WhenShown(Of Frm_dinhvicoc)(
             Sub(f)
                 act(f)
                 rows = f.DG_coc.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
             End Sub)
-        Console.SetIn(New StringReader(sel & vbLf))
         Module_Dinhvicoc.SUBDINHVICOC2()
         Return rows
+    End Function
+
+    ''' <summary>Numbers the typed selection of piles through BELVATRO-DANHSOCOC's form (text height 100); gives what it drew.</summary>
+    Private Shared Function Numbered(sel As String, start As String, prefix As String, suffix As String, order As Integer) As List(Of String)
+        Return Drawn(Sub()
+                         WhenShown(Of Frm_TDC)(
+                             Sub(f)
+                                 f.Te_SHC.Text = start : f.Te_Tiento.Text = prefix : f.Te_Hauto.Text = suffix : f.Te_TextHeight.Text = "100"
+                                 f.CBB_sapxep.SelectedIndex = order
+                                 f.DANHSOCOC()
+                             End Sub)
+                         Module_Dinhvicoc.SUBDanhsococ()
+                     End Sub, sel)
     End Function
 
     <Fact>
     Public Sub PileTextAtEqualDistancesGoesToTheFirstSelectedAndTheSwapPutsYFirst()
         ' The pile at the origin has B and A both 50 away; A is its own pile's only near text.
         Dim sel = Pile(0, 0, "B", 50, 0) & " " & Pile(0, 100000, "A", 0, -99950)
-        Assert.Equal({"A  0.0 100000.0", "B  0.0 0.0"}, PileRows(sel, Sub(f) f.T_Thapphan.Text = "1"))
-        Assert.Equal({"A  100000.0 0.0", "A  0.0 0.0"}, PileRows(String.Join(" ", sel.Split(" "c).Reverse()), Sub(f)
-                                                                                                        f.T_Thapphan.Text = "1"
-                                                                                                        f.CheckBox1.Checked = True
-                                                                                                    End Sub))
+        Console.SetIn(New StringReader(sel & vbLf & String.Join(" ", sel.Split(" "c).Reverse()) & vbLf))
+        Assert.Equal({"A  0.0 100000.0", "B  0.0 0.0"}, PileRows(Sub(f) f.T_Thapphan.Text = "1"))
+        Assert.Equal({"A  100000.0 0.0", "A  0.0 0.0"}, PileRows(Sub(f)
+                                                                     f.T_Thapphan.Text = "1"
+                                                                     f.CheckBox1.Checked = True
+                                                                 End Sub))
     End Sub
 
     <Fact>
-    Public Sub PileNumberingLeftToRightGoesUpColumnsFromTheTop()
-        Dim sel = String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100), Pile(100, 300))
-        Dim es = Drawn(Sub()
-                           WhenShown(Of Frm_TDC)(
-                               Sub(f)
-                                   f.Te_SHC.Text = "1" : f.Te_Tiento.Text = "" : f.Te_Hauto.Text = "" : f.Te_TextHeight.Text = "100"
-                                   f.CBB_sapxep.SelectedIndex = 1
-                                   f.DANHSOCOC()
-                               End Sub)
-                           Module_Dinhvicoc.SUBDanhsococ()
-                       End Sub, sel)
+    Public Sub PileNumberingLeftToRightGoesDownEachColumn()
+        Dim es = Numbered(String.Join(" ", Pile(200, 100), Pile(100, 0), Pile(0, 100), Pile(0, 0), Pile(400, 100), Pile(100, 300)), "1", "", "", 1)
         Assert.Equal({"(0,100,0) ""1""", "(0,0,0) ""2""", "(100,300,0) ""3""", "(100,0,0) ""4""", "(200,100,0) ""5""", "(400,100,0) ""6"""}, es.Select(Function(e) e.Replace("DBText ", "").Replace(" h 100", "")))
         Assert.Equal("B", Settings.TDC_SAPXEP)
     End Sub
