@@ -11,7 +11,7 @@ Public Class WindLoadTests
 
     Private Shared ReadOnly Fixtures As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../fixtures")) & "/"
     Private ReadOnly f As New Form1
-    Private ReadOnly d As New Replies
+    Private ReadOnly d As New Dialogs
 
     Public Sub New()
         ' The repo root, where C: links to and the programs find C:\BELVATRO-Soft.
@@ -30,7 +30,7 @@ Public Class WindLoadTests
 
     ' Button4 with the 9.7.4 fixture, its success message answered.
     Private Sub Import974()
-        d.Add(Replies.Pick(Fixtures & "Etabs974.mdb"), Replies.Press(DialogResult.OK))
+        d.Answer(Fixtures & "Etabs974.mdb", DialogResult.OK)
         f.Button4.PerformClick()
     End Sub
 
@@ -73,9 +73,9 @@ Public Class WindLoadTests
     <InlineData("Button2", "Etabs2016.mdb", "2016")>
     <InlineData("Button3", "Etabs2018.accdb", "2018")>
     Public Sub EachImportFillsStoreysWidthsAndModes(control As String, file As String, version As String)
-        d.Add(Replies.Pick(Fixtures & file), Replies.Press(DialogResult.OK))
+        d.Answer(Fixtures & file, DialogResult.OK)
         If control = "Menu" Then f.OpenmdbToolStripMenuItem.PerformClick() Else CType(f.Controls.Find(control, True).Single(), Button).PerformClick()
-        Assert.Equal({"Open", "Import dữ liệu thành công !"}, d.Seen)
+        Assert.Equal({"Open", "Import dữ liệu thành công !"}, d.Captions)
         Assert.Equal(version, f.ETABS.Text)
         Assert.Equal({"STORY3", "STORY2", "STORY1"}, Column(f.DG_Start, 0))
         Assert.Equal({"3", "3.5", "4"}, Column(f.DG_Start, 1))
@@ -92,9 +92,9 @@ Public Class WindLoadTests
     ' with one message, not an exception.
     <Fact>
     Public Sub Import974OfAFileWithoutItsTablesEndsInOneMessage()
-        d.Add(Replies.Pick(Fixtures & "EtabsKipIn.mdb"))
+        d.Answer(Fixtures & "EtabsKipIn.mdb")
         f.Button4.PerformClick()
-        Assert.Equal("Kiểm tra lại dữ liệu đầu vào !", d.Seen.Last())
+        Assert.Equal("Kiểm tra lại dữ liệu đầu vào !", d.Captions.Last())
         Assert.Empty(Column(f.DG_Start, 0))
     End Sub
 
@@ -131,7 +131,7 @@ Public Class WindLoadTests
         Assert.True(f.DG2.Visible)
         Assert.Equal({"16.08", "32.48", "33.52"}, Column(f.DG2, 9))
         Assert.Equal({"24.12", "48.72", "50.28"}, Column(f.DG2, 10))
-        Assert.Empty(d.Seen)
+        Assert.Empty(d.Captions)
     End Sub
 
     ' With FullTang1 the first storey carries its whole height and the whole base offset, per height
@@ -183,29 +183,29 @@ Public Class WindLoadTests
     Public Sub ModeListAndWidthDiagramOpen()
         Import974()
         Dim x As String() = Nothing, y As String() = Nothing
-        d.Add(Sub(w)
-                  x = Column(CType(w, Form2).DDX, 0)
-                  y = Column(CType(w, Form2).DDY, 0)
-                  w.Close()
-              End Sub)
+        d.Answer(New Action(Of Form)(Sub(w)
+                                         x = Column(CType(w, Form2).DDX, 0)
+                                         y = Column(CType(w, Form2).DDY, 0)
+                                         w.Close()
+                                     End Sub))
         f.TabControl1.SelectedIndex = 2
         f.Button1.PerformClick()
         f.ButGT.PerformClick()
         Assert.Equal({"X1"}, x)
         Assert.Equal({"Y1"}, y)
-        Assert.Equal({"Thông tin dao động", "Bề rộng đón gió"}, d.Seen.Skip(2))
+        Assert.Equal({"Thông tin dao động", "Bề rộng đón gió"}, d.Captions.Skip(2))
     End Sub
 
     ' The first-storey setting opens on the saved choice and saves the one ticked.
     <Fact>
     Public Sub FirstStoreySettingIsSaved()
         Dim half As Boolean
-        d.Add(Sub(w)
-                  Dim s = CType(w, fwintang1)
-                  half = s.CheckBox2.Checked
-                  s.CheckBox1.Checked = True
-                  s.Button1.PerformClick()
-              End Sub)
+        d.Answer(New Action(Of Form)(Sub(w)
+                                         Dim s = CType(w, fwintang1)
+                                         half = s.CheckBox2.Checked
+                                         s.CheckBox1.Checked = True
+                                         s.Button1.PerformClick()
+                                     End Sub))
         f.DiệnTruyềnTảiGióTầng1ToolStripMenuItem.PerformClick()
         Assert.True(half)
         Assert.True(Global._3T_WindCheck.My.MySettings.Default.FullTang1)
@@ -223,9 +223,9 @@ Public Class WindLoadTests
         f.RadioButton2.Checked = perDiaphragm
         f.TabControl1.SelectedIndex = tab
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xls")
-        d.Add(Replies.Pick(file), Replies.Press(DialogResult.OK))
+        d.Answer(file, DialogResult.OK)
         f.Exel.PerformClick()
-        Assert.Equal(" Đã xuất xong dữ liệu !", d.Seen.Last())
+        Assert.Equal(" Đã xuất xong dữ liệu !", d.Captions.Last())
         Using s = IO.File.OpenRead(file)
             Dim sheet = New HSSFWorkbook(s).GetSheetAt(0)
             Dim text = Function(a As String)
@@ -243,13 +243,13 @@ Public Class WindLoadTests
     Public Sub AboutHelpAndCloseWithConfirmation()
         f.ThôngTinToolStripMenuItem.PerformClick()
         f.Etabs974ToolStripMenuItem.PerformClick()
-        d.Add(Replies.Press(DialogResult.No))
+        d.Answer(DialogResult.No)
         f.CloseToolStripMenuItem.PerformClick()
         Assert.False(f.IsDisposed)
-        d.Add(Replies.Press(DialogResult.Yes))
+        d.Answer(DialogResult.Yes)
         f.CloseToolStripMenuItem.PerformClick()
         Assert.True(f.IsDisposed)
-        Assert.Equal({"Thông tin", "Hướng dẫn lấy dữ liệu ETABS 9.7.4", " Bạn thực sự muốn thoát !!! ", " Bạn thực sự muốn thoát !!! "}, d.Seen)
+        Assert.Equal({"Thông tin", "Hướng dẫn lấy dữ liệu ETABS 9.7.4", " Bạn thực sự muốn thoát !!! ", " Bạn thực sự muốn thoát !!! "}, d.Captions)
     End Sub
 
     ' TCVN 2737-1995 table 5, read linearly between rows and at the end rows outside them.

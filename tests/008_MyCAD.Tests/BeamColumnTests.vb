@@ -7,11 +7,6 @@ Imports MyCAD.MyCAD
 
 ''' <summary>Issue 11 a–f: beam sections, beam from Excel, column elevation, lintel, pile coordinates and numbering.</summary>
 Public Class BeamColumnTests
-    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
-    Private Shared ReadOnly Describe As Reflection.MethodInfo = GetType(Entity).GetMethod("Describe", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-    ''' <summary>My.Settings of 003_My (a Friend class there), read and set late bound.</summary>
-    Private Shared ReadOnly Settings As Object = Type.GetType("My.MySettings, App").GetProperty("Default").GetValue(Nothing)
-
     Public Sub New()
         ' The jobs open C:\BELVATRO-Soft\..., the repo's folder through the C: link.
         Directory.SetCurrentDirectory(Root)
@@ -19,36 +14,8 @@ Public Class BeamColumnTests
 
     ''' <summary>Runs a job with its prompts answered by the lines; gives back what model space gained, one line each as the host prints it.</summary>
     Private Shared Function Drawn(job As Action, ParamArray lines() As String) As List(Of String)
-        Dim db = Application.DocumentManager.MdiActiveDocument.Database
-        Dim ids = Function()
-                      Using tr = db.TransactionManager.StartTransaction()
-                          Return CType(tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(db), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId).ToList()
-                      End Using
-                  End Function
-        Dim before = ids()
-        Console.SetIn(New StringReader(String.Join(vbLf, lines) & vbLf))
-        job()
-        Using tr = db.TransactionManager.StartTransaction()
-            Return ids().Except(before).Select(Function(id) CType(tr.GetObject(id, OpenMode.ForRead), Entity)).
-                Select(Function(e) e.GetType().Name & " " & CStr(Describe.Invoke(e, Nothing)) & If(e.XData Is Nothing, "", " " & String.Join("|", e.XData.Cast(Of TypedValue).Select(Function(v) v.Value)))).ToList()
-        End Using
+        Return Gained(job, lines).Select(Function(e) e.GetType().Name & " " & Described(e) & If(e.XData Is Nothing, "", " " & String.Join("|", e.XData.Cast(Of TypedValue).Select(Function(v) v.Value)))).ToList()
     End Function
-
-    ''' <summary>Runs act on the first window of type T that opens modally, then closes it.</summary>
-    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
-        Dim tick As New Timer With {.Interval = 50}
-        AddHandler tick.Tick, Sub()
-                                  Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                  If f Is Nothing Then Return
-                                  tick.Dispose()
-                                  Try
-                                      act(f)
-                                  Finally
-                                      f.Close()
-                                  End Try
-                              End Sub
-        tick.Start()
-    End Sub
 
     ''' <summary>Puts a pile block and, beside it, its text into model space; gives back their handles as a selection line.</summary>
     Private Shared Function Pile(x As Double, y As Double, Optional text As String = Nothing, Optional tx As Double = 30, Optional ty As Double = 30) As String
@@ -69,7 +36,7 @@ Public Class BeamColumnTests
     Public Sub BeamSectionsDrawOneSectionPerRowAndTheSchedule()
         Using f As New Frm_DamMC
             f.Show()
-            Console.SetIn(New StringReader("0,0" & vbLf & "@3000,4000" & vbLf))
+            Typed("0,0", "@3000,4000")
             f.Button3.PerformClick()
             f.DataGridView1.Rows(0).Cells(2).Value = 2
             f.DataGridView1.Rows.Add("d2", 4000, 1)
@@ -217,7 +184,7 @@ Public Class BeamColumnTests
     Public Sub PileTextAtEqualDistancesGoesToTheFirstSelectedAndTheSwapPutsYFirst()
         ' The pile at the origin has B and A both 50 away; A is its own pile's only near text.
         Dim sel = Pile(0, 0, "B", 50, 0) & " " & Pile(0, 100000, "A", 0, -99950)
-        Console.SetIn(New StringReader(sel & vbLf & String.Join(" ", sel.Split(" "c).Reverse()) & vbLf))
+        Typed(sel, String.Join(" ", sel.Split(" "c).Reverse()))
         Assert.Equal({"A  0.0 100000.0", "B  0.0 0.0"}, PileRows(Sub(f) f.T_Thapphan.Text = "1"))
         Assert.Equal({"A  100000.0 0.0", "A  0.0 0.0"}, PileRows(Sub(f)
                                                                      f.T_Thapphan.Text = "1"

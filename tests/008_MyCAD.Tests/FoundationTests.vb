@@ -7,11 +7,9 @@ Imports MyCAD.MyEntity
 
 ''' <summary>Issue 10: pile cap, pad and strip footings, column neck, tie beams, and the dimension directions they rest on.</summary>
 Public Class FoundationTests
-    Private Shared ReadOnly Describe As Reflection.MethodInfo = GetType(Entity).GetMethod("Describe", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-
     Public Sub New()
         ' Jobs read C:\BELVATRO-Soft\ from the repo root, on the layers Initialize loads.
-        IO.Directory.SetCurrentDirectory(IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../..")))
+        IO.Directory.SetCurrentDirectory(Root)
         Using d As New Dialogs
             Loadlayer()
         End Using
@@ -20,20 +18,8 @@ Public Class FoundationTests
     ''' <summary>Runs a job with its prompts answered by the lines; gives back what model space gained, one line
     ''' each as the host prints it (with the 'Thanh' data the bars carry).</summary>
     Private Shared Function Drawn(job As Action, ParamArray lines() As String) As List(Of String)
-        Dim db = Application.DocumentManager.MdiActiveDocument.Database
-        Dim ids = Function()
-                      Using tr = db.TransactionManager.StartTransaction()
-                          Return CType(tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(db), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId).ToList()
-                      End Using
-                  End Function
-        Dim before = ids()
-        Console.SetIn(New IO.StringReader(String.Join(vbLf, lines) & vbLf))
-        job()
-        Using tr = db.TransactionManager.StartTransaction()
-            Return ids().Except(before).Select(Function(id) CType(tr.GetObject(id, OpenMode.ForRead), Entity)).
-                Select(Function(e) e.GetType().Name & " [" & e.Layer & "] " & CStr(Describe.Invoke(e, Nothing)) &
-                    If(e.GetXDataForApplication("Thanh") Is Nothing, "", " Thanh=" & CStr(e.GetXDataForApplication("Thanh").Cast(Of TypedValue).Last().Value))).ToList()
-        End Using
+        Return Gained(job, lines).Select(Function(e) e.GetType().Name & " [" & e.Layer & "] " & Described(e) &
+            If(e.GetXDataForApplication("Thanh") Is Nothing, "", " Thanh=" & CStr(e.GetXDataForApplication("Thanh").Cast(Of TypedValue).Last().Value))).ToList()
     End Function
 
     Private Shared Sub Has(drawn As List(Of String), ParamArray lines() As String)
@@ -80,9 +66,9 @@ Public Class FoundationTests
     Public Sub PileCapPickersFillOutlinePilesColumnAndMeasures()
         Using d As New Dialogs, f As New Frm_mongcoc
             f.Show()
-            Console.SetIn(New IO.StringReader("0,0" & vbLf & "1234,0" & vbLf & "100,100" & vbLf & "1100,100" & vbLf & "1100,900" & vbLf & "100,900" & vbLf & "100,100" & vbLf &
-                                              "100,100" & vbLf & "300,300" & vbLf & "900,300" & vbLf & "300,300" & vbLf &
-                                              "100,100" & vbLf & "500,400" & vbLf & "700,600" & vbLf))
+            Typed("0,0", "1234,0", "100,100", "1100,100", "1100,900", "100,900", "100,100",
+                  "100,100", "300,300", "900,300", "300,300",
+                  "100,100", "500,400", "700,600")
             For Each b In {f.Button4, f.Button8, f.Button7, f.Button9}
                 Click(b)
             Next
@@ -122,7 +108,7 @@ Public Class FoundationTests
             f.DataGridView1.Rows.Add("M1", "6000", "2")
             f.DataGridView1.Rows.Add("M2", "4000", "1")
             f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells(0)
-            Console.SetIn(New IO.StringReader("0,0" & vbLf & "0,3456" & vbLf))
+            Typed("0,0", "0,3456")
             f.Button3.PerformClick()
             f.Tb_caotrinh.Text = "-0.500" : f.TB_berongB.Text = "320" : f.CB_DKDM1.Text = "20" : f.TB_KCDAIGIA.Text = "250"
             f.CB_Thepbosung.Checked = True : f.CB_Thepso3.Text = "Uốn lên" : f.CHECKB_GOPMONG.Checked = False
@@ -213,19 +199,8 @@ Public Class FoundationTests
 
     <Fact>
     Public Sub HostCommandsOpenTheirFormsAndDrawFromThem()
-        Dim bin = AppDomain.CurrentDomain.BaseDirectory
-        Dim info As New ProcessStartInfo("mono", """" & IO.Path.Combine(bin, "acad.exe") & """ """ & IO.Path.Combine(bin, "MyCAD.dll") & """") With {
-            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Dim o As String
-        Using p = Process.Start(info)
-            For Each l In {"BELVATRO-VEMONGBANG", "PRESS Cancel", "BELVATRO-VECOCOT", "PRESS Hủy", "BELVATRO-VEGIANGMONG2", "PRESS Hủy",
-                           "BELVATRO-VEDAICOC", "PRESS Draw", "PRESS Hủy", "BELVATRO-VEMONGDON", "PRESS Draw", "1000,2000"}
-                p.StandardInput.WriteLine(l)
-            Next
-            p.StandardInput.Close()
-            o = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-        End Using
+        Dim o = Host(Nothing, "BELVATRO-VEMONGBANG", "PRESS Cancel", "BELVATRO-VECOCOT", "PRESS Hủy", "BELVATRO-VEGIANGMONG2", "PRESS Hủy",
+                     "BELVATRO-VEDAICOC", "PRESS Draw", "PRESS Hủy", "BELVATRO-VEMONGDON", "PRESS Draw", "1000,2000")
         Assert.DoesNotContain("No button", o)
         Assert.Contains("licence is not valid", o)
         Dim drawn = o.Substring(o.LastIndexOf("Command: PRESS Draw"))

@@ -10,49 +10,9 @@ Imports MyCAD.MyCAD
 
 ''' <summary>Issue 11 g–l: section to PROKON, rebar link, search, setup, lap settings, small commands.</summary>
 Public Class LinkSearchSetupTests
-    ''' <summary>The suite's My.Settings (Friend in 003_My), late bound.</summary>
-    Private Shared ReadOnly Settings As Object = Type.GetType("My.MySettings, App").GetProperty("Default").GetValue(Nothing)
-
-    ''' <summary>For one test: the repo root as current directory (for C:\BELVATRO-Soft\...), and modal
-    ''' windows answered: one of a type given to Answer runs its action, any other (a message box) leaves
-    ''' its text in Shown; then it is closed.</summary>
-    Private Class Session
-        Implements IDisposable
-        Public ReadOnly Shown As New List(Of String)
-        Private ReadOnly Actions As New Dictionary(Of Type, Action(Of Form))
-        Private ReadOnly Before As String = Directory.GetCurrentDirectory()
-        Private WithEvents Tick As New Timer With {.Interval = 50, .Enabled = True}
-
-        Public Sub New()
-            Directory.SetCurrentDirectory(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../..")))
-        End Sub
-
-        Public Sub Answer(Of T As Form)(act As Action(Of T))
-            Actions(GetType(T)) = Sub(f) act(CType(f, T))
-        End Sub
-
-        Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
-            Dim f = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
-            If f Is Nothing Then Return
-            Tick.Stop()
-            Try
-                If Actions.ContainsKey(f.GetType()) Then
-                    Actions(f.GetType())(f)
-                Else
-                    Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
-                End If
-            Finally
-                f.Close()
-                Tick.Start()
-            End Try
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Tick.Dispose()
-            Directory.SetCurrentDirectory(Before)
-        End Sub
-    End Class
+    Public Sub New()
+        Directory.SetCurrentDirectory(Root)
+    End Sub
 
     ''' <summary>Adds an entity to model space; returns its handle as the prompts take it.</summary>
     Private Shared Function Add(e As Entity) As String
@@ -75,14 +35,6 @@ Public Class LinkSearchSetupTests
         Return Add(New DBText With {.TextString = s, .Position = New Point3d(0, 900, 0)})
     End Function
 
-    Private Shared Sub Typed(ParamArray lines() As String)
-        Console.SetIn(New StringReader(String.Join(vbLf, lines) & vbLf))
-    End Sub
-
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return System.Windows.Forms.Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Cells(grid As DataGridView, column As Integer) As String()
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
     End Function
@@ -103,7 +55,7 @@ Public Class LinkSearchSetupTests
             outline.AddVertexAt(outline.NumberOfVertices, p, 0, 0, 0)
         Next
         Dim rows As String = Nothing, counts As String = Nothing, changed As String = Nothing, copied As String = Nothing
-        Using s As New Session
+        Using s As New Dialogs
             Typed(String.Join(" ", Add(outline), Bar(1050, 50), Bar(1250, 50), Bar(1250, 450)))
             s.Answer(Of Frm_Prokon)(
                 Sub(f)
@@ -134,7 +86,7 @@ Public Class LinkSearchSetupTests
         Dim dim1 = Add(New AlignedDimension With {.XLine2Point = New Point3d(0, 400, 0)})
         Dim dim2 = Add(New AlignedDimension With {.XLine1Point = New Point3d(0, 400, 0)})
         MyProperty.SetXData(Nothing, dim1, "TenCK:C2" & vbCrLf & "THEPDAI:1" & vbCrLf & "LK:1203" & vbCrLf & "SoTang:1")
-        Dim f As New FRM_LINKTHEP, s As New Session
+        Dim f As New FRM_LINKTHEP, s As New Dialogs
         f.Show()
         Try
             f.ComboBox1.SelectedIndex = 1
@@ -186,7 +138,7 @@ Public Class LinkSearchSetupTests
     <Fact>
     Public Sub SearchModesAreExactIgnoreCaseOrSubstringOverTextsAndAttributes()
         Text("ZQ-77") : Text("zq-77") : Text("Cột ZQ-77A")
-        Using New Session
+        Using New Dialogs
             MyEntity.LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
             MyEntity.ChenBL(BlockTable_open(), True, {"zq-77", "ZQ-77B", "a200"}, New Point3d(0, 0, 0), "BELVATRO-KHT", 25, "0")
             acTrans_close()
@@ -215,7 +167,7 @@ Public Class LinkSearchSetupTests
 
     <Fact>
     Public Sub SetupSavesTheLayerFileAndTheLayerSettings()
-        Using s As New Session
+        Using s As New Dialogs
             Dim saved = File.ReadAllBytes("BELVATRO-Soft/Autocad_Layer.txt")
             Try
                 Module_layer.Setuplayer()
@@ -244,7 +196,7 @@ Public Class LinkSearchSetupTests
 
     <Fact>
     Public Sub SetupRewritesAShortcutInTheLispFile()
-        Using s As New Session
+        Using s As New Dialogs
             Dim saved = File.ReadAllBytes("BELVATRO-Soft/BELVATRO-soft.lsp")
             Try
                 Dim f As New Frm_Layer
@@ -268,7 +220,7 @@ Public Class LinkSearchSetupTests
     <Fact>
     Public Sub LapAndHookSettingsAreSavedAndShownAgain()
         Dim saved = {Settings.n1d, Settings.n2d, Settings.Lmoc_d6}
-        Dim s As New Session
+        Dim s As New Dialogs
         Try
             Dim f As New Frm_XL
             f.Show()
@@ -292,7 +244,7 @@ Public Class LinkSearchSetupTests
 
     <Fact>
     Public Sub SmallCommandsOpenTheGuideClearThePickFirstTagZamilPartsAndOpenTheTankWindow()
-        Using s As New Session
+        Using s As New Dialogs
             Module_HDSD.hdsd()
             Dim web As New Line(New Point3d(0, 0, 0), New Point3d(0, 600, 0))
             Dim handle = Add(web)

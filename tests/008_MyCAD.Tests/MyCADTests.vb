@@ -7,25 +7,7 @@ Imports MyCAD
 Imports MyCAD.MyCAD
 
 Public Class MyCADTests
-    Private Shared ReadOnly Bin As String = AppDomain.CurrentDomain.BaseDirectory
-    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(Bin, "../../../.."))
     Private Shared ReadOnly Apps As String = HostApplicationServices.Current.RegistryProductRootKey & "\Applications"
-
-    ''' <summary>Runs the host on MyCAD.dll as AutoCAD loads it, with the lines typed; returns what it printed.</summary>
-    Private Shared Function Host(drawing As String, ParamArray lines() As String) As String
-        Dim args = String.Join(" ", {Path.Combine(Bin, "acad.exe"), Path.Combine(Bin, "MyCAD.dll"), drawing}.Where(Function(a) a IsNot Nothing).Select(Function(a) """" & a & """"))
-        Dim info As New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .WorkingDirectory = Root,
-            .RedirectStandardInput = True, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Using p = Process.Start(info)
-            For Each l In lines
-                p.StandardInput.WriteLine(l)
-            Next
-            p.StandardInput.Close()
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
 
     <Fact>
     Public Sub StartRegistersTheCommandsAndBuildsTheMenu()

@@ -12,27 +12,7 @@ Imports MyCAD.MyProperty
 Public Class ScheduleTests
     ''' <summary>The jobs open C:\BELVATRO-Soft\…: the runner starts in the test's folder, the code from the repo root.</summary>
     Public Sub New()
-        Directory.SetCurrentDirectory(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../..")))
-    End Sub
-
-    Private Shared Sub Typed(ParamArray lines() As String)
-        Console.SetIn(New StringReader(String.Join(vbLf, lines) & vbLf))
-    End Sub
-
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return System.Windows.Forms.Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Runs act on the first window of type T shown modally (act closes it).</summary>
-    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
-        Dim tick As New Timer With {.Interval = 50}
-        AddHandler tick.Tick, Sub()
-                                  Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                  If f Is Nothing Then Return
-                                  tick.Dispose()
-                                  act(f)
-                              End Sub
-        tick.Start()
+        Directory.SetCurrentDirectory(Root)
     End Sub
 
     ''' <summary>A picture box has no PerformClick: raise its Click as a mouse click does.</summary>
