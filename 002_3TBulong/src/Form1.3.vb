@@ -85,10 +85,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub HướngDẫnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HướngDẫnToolStripMenuItem.Click
-        Try
-            System.Diagnostics.Process.Start("https://video.example/huong-dan")
-        Catch ex As Exception
-        End Try
+        System.Diagnostics.Process.Start("https://video.example/huong-dan")
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keydata As System.Windows.Forms.Keys) As Boolean
