@@ -192,6 +192,9 @@ Public Class ProkonWallTests
         Assert.Equal({"Hướng dẫn lấy dữ liệu ETABS 9.7.4", "Hướng dẫn lấy dữ liệu ETABS 2013-2017", "Hướng dẫn lấy dữ liệu ETABS 2018"}, guides.Select(Function(w) w.Text))
         guides.ForEach(Sub(w) w.Close())
         Assert.Equal({"Hướng dẫn lấy dữ liệu ETABS 9.7.4"}, Answer(Sub() Click(f.LinkLabel3)))
+        ' The web links reach the browser stand-in (stubs/bin/web) and the window stays.
+        Click(f.LinkLabel1)
+        Click(New Frm_huongdan().LinkLabel1)
         Assert.Equal({" Bạn thực sự muốn thoát !!! "}, Answer(Sub() f.Close(), "No"))
         Assert.True(f.Visible)
         Assert.Equal({" Bạn thực sự muốn thoát !!! "}, Answer(Sub() f.Close(), "Yes"))
