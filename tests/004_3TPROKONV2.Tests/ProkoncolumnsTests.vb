@@ -165,5 +165,7 @@ Public Class ProkoncolumnsTests
         f.Etabs20132016ToolStripMenuItem1.PerformClick()
         f.Etabs2018ToolStripMenuItem1.PerformClick()
         Assert.Equal({"Frm_HD1", "Frm_HD2", "Frm_HD3"}, Application.OpenForms.Cast(Of Form).Select(Function(w) w.Name).Where(Function(n) n.StartsWith("Frm_HD")).ToArray())
+        ' The web link reaches the browser stand-in (stubs/bin/web).
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.LinkLabel1, {New LinkLabelLinkClickedEventArgs(f.LinkLabel1.Links(0))})
     End Sub
 End Class

@@ -243,6 +243,8 @@ Public Class WindLoadTests
     Public Sub AboutHelpAndCloseWithConfirmation()
         f.ThôngTinToolStripMenuItem.PerformClick()
         f.Etabs974ToolStripMenuItem.PerformClick()
+        ' The video link reaches the browser stand-in (stubs/bin/web).
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.LinkLabel1, {New LinkLabelLinkClickedEventArgs(f.LinkLabel1.Links(0))})
         d.Answer(DialogResult.No)
         f.CloseToolStripMenuItem.PerformClick()
         Assert.False(f.IsDisposed)
