@@ -225,8 +225,9 @@ Public Class Frm_Thephinh
 
             vrData = DGTHEPHINH.Rows(ee).Cells(cc).Value
             Try
-                ' A failed evaluation is ignored on purpose, and the raw text is written back.
-                vrData = oCE.Evaluate(vrData)
+                ' A failed evaluation is ignored on purpose, and the raw text is written back. The
+                ' handle (column 5) is hex, not arithmetic: "9E1" stays a handle.
+                If cc <> 5 Then vrData = oCE.Evaluate(vrData)
             Catch ex As Exception
             End Try
             ' Written back only when changed: Mono raises CellValueChanged again for an equal value.
