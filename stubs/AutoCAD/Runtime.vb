@@ -14,15 +14,6 @@ Namespace Autodesk.AutoCAD.Runtime
         End Sub
     End Class
 
-    <AttributeUsage(AttributeTargets.Assembly, AllowMultiple:=True)>
-    Public Class CommandClassAttribute
-        Inherits Attribute
-        Public ReadOnly Property Type As Type
-        Public Sub New(type As Type)
-            Me.Type = type
-        End Sub
-    End Class
-
     <AttributeUsage(AttributeTargets.Assembly)>
     Public Class ExtensionApplicationAttribute
         Inherits Attribute

@@ -188,6 +188,11 @@ Public Class LinkSearchSetupTests
                 Next
                 Assert.Equal(11, grid.Count)
                 Assert.Equal(grid, back)
+                ' The next load applies the saved file, with no missing-file notice.
+                La_dim_mau = 0 : La_ThepDai = Nothing
+                Module_System.Loadlayer()
+                Assert.Equal({"5", "TT-Dai2"}, {CStr(La_dim_mau), La_ThepDai})
+                Assert.Single(s.Shown)
             Finally
                 File.WriteAllBytes("BELVATRO-Soft/Autocad_Layer.txt", saved)
             End Try

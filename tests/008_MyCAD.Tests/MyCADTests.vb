@@ -50,27 +50,27 @@ Public Class MyCADTests
     End Sub
 
     <Fact>
-    Public Sub TemplateGivesTheBlocksTheJobsInsertWithTheTagsTheyRead()
-        Dim before = Directory.GetCurrentDirectory()
+    Public Sub AButtonThatThrowsIsReportedAndTheHostReadsTheNextLine()
         Directory.SetCurrentDirectory(Root)
-        Dim d As New Dialogs
+        Dim run = Type.GetType("Host, acad").GetMethod("Run")
+        Dim out As New StringWriter, console = System.Console.Out, saved = Settings.MD_SOLUONG
+        ' PRESS clicks a button of the window shown last.
+        For Each o In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+            o.Close()
+        Next
+        Module_MD.MODULVEMB()
+        Dim f = OpenForm(Of Frm_MongDon)()
+        f.TB_SLMONG.Text = ""
+        System.Console.SetOut(out)
         Try
-            MyEntity.LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
-            Dim names = {"BELVATRO-KHT", "BELVATRO-KHT-L", "00.TT-Title", "TT-Level Symbol-L", "BELVATRO-Thepchu", "00-BELVATRO-Thepdai",
-                         "BELVATRO-Section-Up", "BELVATRO-Section-Right", "TT-Axis symbol", "TKT_TD", "TKT_B1", "TKT_B99", "TKH_B15",
-                         "TKDM_TD", "TKDM_B", "TKCK_DM1", "TKCK_B1", "DVC_TD", "DVC_B", "BELVATRO-Cocvuong", "TT-SS-PIPE"}
-            Dim rec As BlockTableRecord = BlockTable_open()
-            Dim bt As BlockTable = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
-            Assert.Empty(names.Where(Function(n) Not bt.Has(n)))
-            MyEntity.ChenBL(rec, True, {"3", "%%c16", "a200"}, New Point3d(10, 20, 0), "BELVATRO-KHT", 25, "TT-BlockKhung")
-            Dim br = rec.Cast(Of ObjectId).Select(Function(id) acTrans.GetObject(id, OpenMode.ForRead)).OfType(Of BlockReference).Last()
-            Dim tags = br.AttributeCollection.Cast(Of ObjectId).Select(Function(id) CType(acTrans.GetObject(id, OpenMode.ForRead), AttributeReference)).ToDictionary(Function(a) a.Tag, Function(a) a.TextString)
-            Assert.Equal({"3", "%%c16", "a200"}, {tags("SH"), tags("DK"), tags("KC")})
-            Assert.Empty(d.Shown)
+            run.Invoke(Nothing, {"PRESS Draw"})
+            run.Invoke(Nothing, {"PRESS Hủy"})
         Finally
-            d.Dispose()
-            acTrans_close()
-            Directory.SetCurrentDirectory(before)
+            System.Console.SetOut(console)
+            Settings.MD_SOLUONG = saved
+            Settings.Save()
         End Try
+        Assert.Contains("Unhandled exception in PRESS Draw: System.InvalidCastException", out.ToString())
+        Assert.True(f.IsDisposed)
     End Sub
 End Class

@@ -1,6 +1,6 @@
 ' The host program standing in for AutoCAD (not rebuilt): loads a plug-in dll, starts it as AutoCAD
-' does (ExtensionApplication's Initialize; CommandMethod commands of the CommandClass types, or of
-' all its types when it names none), prints the menu bar it built, then runs commands typed on
+' does (ExtensionApplication's Initialize; CommandMethod commands of its types), prints the
+' menu bar it built, then runs commands typed on
 ' standard input, menu picks ("MENU menu/submenu/item") and what SendStringToExecute sent. Prompts
 ' are answered by the next input lines (see stubs/AutoCAD/Editor.vb). After each command it prints
 ' what the drawing gained (entities with handle, type, layer, points, text, block and attributes;
@@ -77,9 +77,7 @@ Module Host
 
     ''' <summary>Registers the commands and calls Initialize, as AutoCAD does on NETLOAD.</summary>
     Function Load(plugin As Assembly) As IExtensionApplication
-        Dim classes = plugin.GetCustomAttributes(Of CommandClassAttribute)().Select(Function(a) a.Type).ToList()
-        If classes.Count = 0 Then classes = plugin.GetExportedTypes().ToList()
-        For Each t In classes
+        For Each t In plugin.GetExportedTypes()
             For Each m In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static)
                 For Each c In m.GetCustomAttributes(Of CommandMethodAttribute)()
                     commands(c.GlobalName) = m
@@ -116,7 +114,7 @@ Module Host
             If b Is Nothing Then Say("No button " & entry.Substring(6)) : Return
             Try
                 b.PerformClick()
-            Catch ex As Exception
+            Catch ex As System.Exception
                 Say(vbLf & "Unhandled exception in " & entry & ": " & ex.ToString())
             End Try
             Return
