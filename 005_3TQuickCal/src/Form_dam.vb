@@ -34,8 +34,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        ' Hide rather than close keeps this instance alive for the next time the chooser is shown.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic2.Click
@@ -63,7 +62,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic3.Click
@@ -88,7 +87,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic4.Click
@@ -114,7 +113,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic5.Click
@@ -139,7 +138,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic6.Click
@@ -165,7 +164,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic7.Click
@@ -190,7 +189,7 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Pic8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pic8.Click
@@ -216,6 +215,6 @@ Public Class Form_dam
         Form1.Dientich.Text = ""
         Form1.dientich1.Text = ""
 
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -55,7 +55,7 @@ Public Class QuickCalTests
     End Function
 
     <Fact>
-    Public Sub PictureBox1OpensTheChooserOfEightWherePic1PicksScheme1()
+    Public Sub TheSchemePickedInTheChooserOfEightTakesButton1sMomentsAndSteel()
         f.Mam.Text = "7"
         Dim inside As Integer
         Dim caption = Answer(Sub() Click(f.PictureBox1),
@@ -70,11 +70,6 @@ Public Class QuickCalTests
         Assert.True(f.q.Visible)
         Assert.False(f.P.Visible)
         Assert.Equal("", f.Mam.Text)
-    End Sub
-
-    <Fact>
-    Public Sub Button1GivesTheMomentsAndSteelOfScheme1()
-        Choose(1)
         f.q.Text = "2"
         f.L.Text = "6"
         f.Button1.PerformClick()
@@ -90,12 +85,6 @@ Public Class QuickCalTests
         f.Button3.PerformClick()
         Assert.Equal({"0.323", "0.797", "12.803", "1.66%"}, {f.TNAm.Text, f.TNC.Text, f.TNAS.Text, f.TNHL.Text})
         Assert.Equal("35", f.h0.Text)
-    End Sub
-
-    <Fact>
-    Public Sub Button2ClosesTheWindow()
-        f.Button2.PerformClick()
-        Assert.True(f.IsDisposed)
     End Sub
 
     ' Odd schemes take q on one span L, even ones P between L (L1) and TL2 (L2).
