@@ -124,10 +124,11 @@ Partial Public Class Form1
         Try
             ' Skips the grid's final row; the first matching storey name wins, and any exception
             ' returns 0.
+            Dim c As Integer = If(Truonghop.Text = 3, 1, 0)
             X = DG3.RowCount - 2
             For I = 0 To X
-                If DG3.Rows(I).Cells(1).Value = tentang Then
-                    Tim_Hstory = DG3.Rows(I).Cells(3).Value
+                If DG3.Rows(I).Cells(c).Value = tentang Then
+                    Tim_Hstory = DG3.Rows(I).Cells(c + 2).Value
                     Exit For
                 End If
             Next

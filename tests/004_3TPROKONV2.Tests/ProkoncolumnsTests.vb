@@ -121,10 +121,13 @@ Public Class ProkoncolumnsTests
         Assert.Equal(1, f.Tab1.SelectedIndex)
     End Sub
 
-    ' 2018 on: the story range (levels summed from the heights) keeps the stories from BeginStory up to Endstory.
-    <Fact>
-    Public Sub Compute2018KeepsTheStoryRange()
-        Open(f.ToolStripButton5, "Etabs2018.accdb")
+    ' The story range keeps the stories from BeginStory up to Endstory (9.7.4: Story Data's elevations; 2018 on:
+    ' levels summed from the heights).
+    <Theory>
+    <InlineData("974")>
+    <InlineData("2018")>
+    Public Sub ComputeKeepsTheStoryRange(v As String)
+        Open(Version(v), File(v))
         f.section.SelectedItem = "C30X60"
         f.BeginStory.SelectedItem = "STORY2"
         f.ToolStripButton3.PerformClick()
