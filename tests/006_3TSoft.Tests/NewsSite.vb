@@ -56,11 +56,11 @@ Public Class NewsSite
 
     ''' <summary>
     ''' Makes an address something this machine can start: Mono looks the name Process.Start gets up on
-    ''' the PATH, so a script named like the address in a PATH folder notes that it was started.
+    ''' the PATH, so a script named like the address in a PATH folder notes that it was started, and with what.
     ''' </summary>
     Public Sub Openable(address As String)
         ' Made through sh: a managed path here (MONO_IOMAP) would lose the colon of "http:".
-        Dim make As String = "mkdir -p ""$(dirname ""$0"")"" && printf ""#!/bin/sh\necho %s >> %s\n"" ""$1"" ""$2"" > ""$0"" && chmod +x ""$0"""
+        Dim make As String = "mkdir -p ""$(dirname ""$0"")"" && printf ""#!/bin/sh\necho %s \$* >> %s\n"" ""$1"" ""$2"" > ""$0"" && chmod +x ""$0"""
         Process.Start(New ProcessStartInfo("sh", "-c '" & make & "' """ & Dir & "/bin/" & address & """ """ & address & """ """ & Dir & "/opened.txt""") With {.UseShellExecute = False}).WaitForExit()
     End Sub
 

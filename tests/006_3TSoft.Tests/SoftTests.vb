@@ -96,15 +96,17 @@ Public Class SoftTests
     End Sub
 
     <Fact>
-    Public Sub NewsTitleOpensItsLinkAndShowListsEveryPost()
-        site.Openable("http://news.example/Site/bai-4.html")
+    Public Sub NewsTitleOpensItsPostAndShowListsEveryPost()
+        ' The news stand-in's posts: their addresses open through the web stand-in (stubs/bin/web), which hands them to xdg-open.
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/News/data/Site/Baiviet.txt"), Path.Combine(site.Dir, "Site", "Baiviet.txt"), True)
+        site.Openable("xdg-open")
         Start()
         Click(f.New2)
-        Assert.Equal("http://news.example/Site/bai-4.html", site.Opened())
+        Assert.Equal("xdg-open http://news.example/Site/tai-trong-gio.html", site.Opened())
         f.ShowToolStripMenuItem1.PerformClick()
         Dim list As Frm_Post = Application.OpenForms.OfType(Of Frm_Post).Single()
         Assert.Equal(5, list.DG2.RowCount)
-        Assert.Equal({5, "Bài 5", "http://news.example/Site/bai-5.html"}, list.DG2.Rows(4).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
+        Assert.Equal({5, "Thiết kế dầm theo TCVN 5574-2018", "http://news.example/Site/dam-5574-2018.html"}, list.DG2.Rows(4).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
     End Sub
 
     <Fact>
