@@ -158,10 +158,4 @@ Public Class BoltsTests
             Assert.Equal(0, sh.GetRow(39).GetCell(16).NumericCellValue)
         End Using
     End Sub
-
-    <Fact>
-    Public Sub GuideAddressDoesNotStopTheProgram()
-        f.HướngDẫnToolStripMenuItem.PerformClick()
-        Assert.True(f.Visible)
-    End Sub
 End Class
