@@ -807,6 +807,9 @@ Public Class Frm_CoCot
                 sothanh = 4 + CDbl(DataGridView1.Rows(i).Cells(5).Value) * 2 + CDbl(DataGridView1.Rows(i).Cells(7).Value) * 2
 
                 dthep = DataGridView1.Rows(i).Cells(4).Value
+                L1 = DataGridView1.Rows(i).Cells(1).Value : A = DataGridView1.Rows(i).Cells(2).Value : B = DataGridView1.Rows(i).Cells(3).Value : n = DataGridView1.Rows(i).Cells(5).Value
+                ' The section ties every other extra bar on a face: one C1 per two extras on X, one C2 per two on Y.
+                soC1 = Int(CDbl(DataGridView1.Rows(i).Cells(5).Value) / 2) : soC2 = Int(CDbl(DataGridView1.Rows(i).Cells(7).Value) / 2)
                 'Tạo mảng đổ dữ liệu
                 If CheckBox_cotcot.Checked = False Then
                     DataGridView2.Rows.Clear()

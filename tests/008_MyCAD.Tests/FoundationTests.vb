@@ -207,4 +207,19 @@ Public Class FoundationTests
         Assert.Contains("Polyline [TT-NetThay] closed (1000,2000) (", drawn)
         Assert.Contains("""TKT_TD"" at (", drawn)
     End Sub
+
+#Region "Issue 17: column-neck schedule, strip-footing saved grid"
+    <Fact>
+    Public Sub ColumnNeckScheduleTakesEachNecksOwnSizeCountAndTies()
+        Using f As New Frm_CoCot
+            f.Show()
+            f.DataGridView1.Rows.Clear()
+            f.DataGridView1.Rows.Add("CC1", 2, 300, 400, 20, 1, 20, 2, 20)
+            f.DataGridView1.Rows.Add("CC2", 3, 250, 250, 16, 0, 16, 0, 16)
+            Dim rows = Drawn(AddressOf f.VE_CO_COT, "1000,2000").Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).
+                Select(Function(l) Text.RegularExpressions.Regex.Replace(l, ".* SH=""(\w+)"" L1=""(\d+)"" L2=""(\d+)"".* SL=""(\d+)"" TSL=""(\d+)"".*", "$1 $2 $3 $4 $5"))
+            Assert.Equal({"1 1850 300 10 20", "D 240 340 8 16", "C2 240 50 8 16", "1 1850 300 4 12", "D 190 190 8 24"}, rows)
+        End Using
+    End Sub
+#End Region
 End Class
