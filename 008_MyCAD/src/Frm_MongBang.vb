@@ -172,10 +172,10 @@ Partial Public Class Frm_MongBang
             CB_Thepso3.Text = My.Settings.MB_UONSH3
             TB_abaove.Text = My.Settings.MB_ABV
             CHECKB_GOPMONG.Checked = My.Settings.MB_GOPMONG
-            ' Grid rows are stored one per line as "$N<name>$L<length>$S<count>", as the tie-beam form does.
+            ' Grid rows are stored one per line as "$N<name>$L<length>$S<count>", as the tie-beam form does, then "$T<L-trái>$P<L-phải>".
             For Each Aline As String In My.Settings.MB_CHUOI.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
-                Dim X2 As Integer = InStr(Aline, "$N"), X3 As Integer = InStr(Aline, "$L"), X4 As Integer = InStr(Aline, "$S")
-                If X2 <> 0 And X3 <> 0 And X4 <> 0 Then DataGridView1.Rows.Add(Mid(Aline, X2 + 2, X3 - X2 - 2), Mid(Aline, X3 + 2, X4 - X3 - 2), Mid(Aline, X4 + 2))
+                Dim X2 As Integer = InStr(Aline, "$N"), X3 As Integer = InStr(Aline, "$L"), X4 As Integer = InStr(Aline, "$S"), X5 As Integer = InStr(Aline, "$T"), X6 As Integer = InStr(Aline, "$P")
+                If X2 <> 0 And X3 <> 0 And X4 <> 0 And X5 <> 0 And X6 <> 0 Then DataGridView1.Rows.Add(Mid(Aline, X2 + 2, X3 - X2 - 2), Mid(Aline, X3 + 2, X4 - X3 - 2), Mid(Aline, X4 + 2, X5 - X4 - 2), Mid(Aline, X5 + 2, X6 - X5 - 2), Mid(Aline, X6 + 2))
             Next
         End If
     End Sub
@@ -211,7 +211,7 @@ Partial Public Class Frm_MongBang
         My.Settings.MB_GOPMONG = CHECKB_GOPMONG.Checked
         Dim Dal As String = ""
         For i As Integer = 0 To DataGridView1.RowCount - 2
-            Dal = Dal & "$N" & DataGridView1.Rows(i).Cells(0).Value & "$L" & DataGridView1.Rows(i).Cells(1).Value & "$S" & DataGridView1.Rows(i).Cells(2).Value & vbCrLf
+            Dal = Dal & "$N" & DataGridView1.Rows(i).Cells(0).Value & "$L" & DataGridView1.Rows(i).Cells(1).Value & "$S" & DataGridView1.Rows(i).Cells(2).Value & "$T" & DataGridView1.Rows(i).Cells(3).Value & "$P" & DataGridView1.Rows(i).Cells(4).Value & vbCrLf
         Next
         My.Settings.MB_CHUOI = Dal
         My.Settings.Save()

@@ -221,5 +221,19 @@ Public Class FoundationTests
             Assert.Equal({"1 1850 300 10 20", "D 240 340 8 16", "C2 240 50 8 16", "1 1850 300 4 12", "D 190 190 8 24"}, rows)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub StripFootingGridKeepsAllFiveColumnsForTheNextOpen()
+        Using d As New Dialogs, f As New Frm_MongBang
+            f.Show()
+            f.DataGridView1.Rows.Clear()
+            f.DataGridView1.Rows.Add("M1", "6000", "2", "300", "500")
+            Typed("1000,2000") : f.Button1.PerformClick()
+        End Using
+        Using f As New Frm_MongBang
+            f.Show()
+            Assert.Equal({"M1", "6000", "2", "300", "500"}, f.DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))
+        End Using
+    End Sub
 #End Region
 End Class
