@@ -299,4 +299,22 @@ Public Class ScheduleTests
         Assert.Equal({"GM1", "3000", "2", h(0)}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text, f.HA.Text})
         f.Close()
     End Sub
+
+#Region "Issue 17: tie-beam title edit"
+    <Fact>
+    Public Sub TieBeamTitleEditWritesTheNameLengthAndCountBack()
+        Dim h = Insert("00.TT-Title", Nothing, {"%%UGM1", "(L=3000; SL=2)"}, 0, -18000)
+        Typed(h(0))
+        Module_Giangmong.Suablockgiang()
+        Dim f = OpenForm(Of Frm_tilte)()
+        f.TextBox1.Text = "gm2" : f.TextBox2.Text = "4500" : f.TextBox3.Text = "3"
+        f.Button1.PerformClick()
+        Assert.False(f.Visible)
+        Typed(h(0))
+        Module_Giangmong.Suablockgiang()
+        f = OpenForm(Of Frm_tilte)()
+        Assert.Equal({"GM2", "4500", "3", h(0)}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text, f.HA.Text})
+        f.Close()
+    End Sub
+#End Region
 End Class
