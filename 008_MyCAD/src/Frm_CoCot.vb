@@ -437,6 +437,7 @@ Public Class Frm_CoCot
 
                     'Vẽ thép chủ 
                     n = 4 + dthep_dai * 2 + kc * 2
+                    sodoan1 = Int(dthep_dai) : sodoan2 = Int(kc) : soC1 = 0 : soC2 = 0
                     AA = fx + abv + 20
                     AB = fy - abv - 20
 

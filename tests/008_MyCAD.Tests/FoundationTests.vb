@@ -208,7 +208,6 @@ Public Class FoundationTests
         Assert.Contains("""TKT_TD"" at (", drawn)
     End Sub
 
-#Region "Issue 17: column-neck schedule, strip-footing saved grid"
     <Fact>
     Public Sub ColumnNeckScheduleTakesEachNecksOwnSizeCountAndTies()
         Using f As New Frm_CoCot
@@ -216,9 +215,12 @@ Public Class FoundationTests
             f.DataGridView1.Rows.Clear()
             f.DataGridView1.Rows.Add("CC1", 2, 300, 400, 20, 1, 20, 2, 20)
             f.DataGridView1.Rows.Add("CC2", 3, 250, 250, 16, 0, 16, 0, 16)
-            Dim rows = Drawn(AddressOf f.VE_CO_COT, "1000,2000").Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).
+            Dim all = Drawn(AddressOf f.VE_CO_COT, "1000,2000")
+            Dim rows = all.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).
                 Select(Function(l) Text.RegularExpressions.Regex.Replace(l, ".* SH=""(\w+)"" L1=""(\d+)"" L2=""(\d+)"".* SL=""(\d+)"" TSL=""(\d+)"".*", "$1 $2 $3 $4 $5"))
             Assert.Equal({"1 1850 300 10 20", "D 240 340 8 16", "C2 240 50 8 16", "1 1850 300 4 12", "D 190 190 8 24"}, rows)
+            ' Only CC1's section has a cross tie and its tag; CC2 has no extra bars.
+            Assert.Single(all.Where(Function(l) l.Contains("""BELVATRO-KHT""") AndAlso l.Contains("SH=""C2""")))
         End Using
     End Sub
 
@@ -235,5 +237,4 @@ Public Class FoundationTests
             Assert.Equal({"M1", "6000", "2", "300", "500"}, f.DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))
         End Using
     End Sub
-#End Region
 End Class

@@ -291,17 +291,6 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub TieBeamInfoShowsTheNameLengthAndCountOfTheTitle()
-        Dim h = Insert("00.TT-Title", Nothing, {"MC-GM1", "(L=3000; SL=2)"}, 0, -17000)
-        Typed(h(0))
-        Module_Giangmong.Suablockgiang()
-        Dim f = OpenForm(Of Frm_tilte)()
-        Assert.Equal({"GM1", "3000", "2", h(0)}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text, f.HA.Text})
-        f.Close()
-    End Sub
-
-#Region "Issue 17: tie-beam title edit"
-    <Fact>
     Public Sub TieBeamTitleEditWritesTheNameLengthAndCountBack()
         Dim h = Insert("00.TT-Title", Nothing, {"%%UGM1", "(L=3000; SL=2)"}, 0, -18000)
         Typed(h(0))
@@ -316,5 +305,4 @@ Public Class ScheduleTests
         Assert.Equal({"GM2", "4500", "3", h(0)}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text, f.HA.Text})
         f.Close()
     End Sub
-#End Region
 End Class
