@@ -1,7 +1,7 @@
 ' The host program standing in for AutoCAD (not rebuilt): loads a plug-in dll, starts it as AutoCAD
 ' does (ExtensionApplication's Initialize; CommandMethod commands of its types), prints the
-' menu bar it built, then runs commands typed on
-' standard input, menu picks ("MENU menu/submenu/item") and what SendStringToExecute sent. Prompts
+' menu bar it built, then runs commands typed on standard input, menu picks
+' ("MENU menu/submenu/item") and what SendStringToExecute sent. Prompts
 ' are answered by the next input lines (see stubs/AutoCAD/Editor.vb). After each command it prints
 ' what the drawing gained (entities with handle, type, layer, points, text, block and attributes;
 ' blocks; layers) and what changed under HKCU\<product root>\Applications.
