@@ -624,8 +624,9 @@ Public Class Frm_TKT
         Try
             Dim SS As String = DGTHEPTHANH.Rows(ee).Cells(cc).Value
             Try
-                ' The result is stored back as text, so the row loop always reads strings.
-                SS = engine.Evaluate(SS)
+                ' The result is stored back as text, so the row loop always reads strings. The
+                ' handle (column 7) is hex, not arithmetic: "4E8" stays a handle.
+                If cc <> 7 Then SS = engine.Evaluate(SS)
             Catch ex As Exception
             End Try
             ' Written back only when changed: Mono raises CellValueChanged again for an equal value.

@@ -53,7 +53,7 @@ Public Class MyCADTests
     Public Sub AButtonThatThrowsIsReportedAndTheHostReadsTheNextLine()
         Directory.SetCurrentDirectory(Root)
         Dim run = Type.GetType("Host, acad").GetMethod("Run")
-        Dim out As New StringWriter, console = System.Console.Out, saved = Settings.MD_SOLUONG
+        Dim out As New StringWriter, console = System.Console.Out, saved = {Settings.MD_TENMONG, Settings.MD_SOLUONG}
         ' PRESS clicks a button of the window shown last.
         For Each o In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             o.Close()
@@ -67,7 +67,8 @@ Public Class MyCADTests
             run.Invoke(Nothing, {"PRESS Hủy"})
         Finally
             System.Console.SetOut(console)
-            Settings.MD_SOLUONG = saved
+            ' Draw saved every MD_ setting: with the name back as it was, the next window's Load restores what it did before.
+            Settings.MD_TENMONG = saved(0) : Settings.MD_SOLUONG = saved(1)
             Settings.Save()
         End Try
         Assert.Contains("Unhandled exception in PRESS Draw: System.InvalidCastException", out.ToString())

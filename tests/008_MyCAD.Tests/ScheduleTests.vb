@@ -208,7 +208,11 @@ Public Class ScheduleTests
         t.DGTHEPTHANH.Rows(0).Cells(1).Value = "2*600+50"
         s.DGTHEPHINH.Rows(0).Cells(2).Value = "(1+2)*2000"
         s.DGTHEPHINH.Rows(0).Cells(1).Value = "L-50X5"
-        Assert.Equal({"1250", "6000", "L-50X5"}, {t.DGTHEPTHANH.Rows(0).Cells(1).Value, s.DGTHEPHINH.Rows(0).Cells(2).Value, s.DGTHEPHINH.Rows(0).Cells(1).Value})
+        ' A handle is hex, not arithmetic.
+        t.DGTHEPTHANH.Rows(0).Cells(7).Value = "4E8"
+        s.DGTHEPHINH.Rows(0).Cells(5).Value = "9E1"
+        Assert.Equal({"1250", "6000", "L-50X5", "4E8", "9E1"}, {t.DGTHEPTHANH.Rows(0).Cells(1).Value, s.DGTHEPHINH.Rows(0).Cells(2).Value, s.DGTHEPHINH.Rows(0).Cells(1).Value,
+                                                     t.DGTHEPTHANH.Rows(0).Cells(7).Value, s.DGTHEPHINH.Rows(0).Cells(5).Value})
     End Sub
 
     <Fact>
