@@ -82,11 +82,11 @@ Partial Public Class Form1
             twrite.Write(s)
             twrite.Close()
             MsgBox("Đã lưu xong file !", vbInformation, "BELVATRO-Soft")
-            ' The title changes only after the write succeeds. Any exception above is swallowed
-            ' with no message.
+            ' The title changes only after the write succeeds. Any exception above is reported
+            ' with a message.
             Me.Text = "BELVATRO-Beam| " & filename
         Catch ex As Exception
-
+            MsgBox("Vui lòng kiểm tra lại !", vbInformation, "BELVATRO-Soft")
         End Try
 
     End Sub
@@ -97,20 +97,21 @@ Partial Public Class Form1
             openfile.Filter = "Beam Save (*.Beam)|*.Beam| All Files|*.*"
             openfile.ShowDialog()
             Dim Tenfile As String = openfile.FileName
-            ' The title is set before the empty-name check, so cancelling the dialog still changes
+            ' The title is set only after the empty-name check, so cancelling the dialog keeps
             ' it.
-            Me.Text = "BELVATRO-Beam| " & Tenfile
             If Not Tenfile = "" Then
+                Me.Text = "BELVATRO-Beam| " & Tenfile
                 Dim s As String
                 Dim pos As Integer
                 ' ReadAllLines splits on CR/LF, which matches the vbNewLine separator used when
                 ' saving. The unterminated last line is still read.
                 Dim Arr() As String = System.IO.File.ReadAllLines(Tenfile)
+                DataGridView1.Rows.Clear()
                 Dim tach As String
                 For j = 0 To UBound(Arr)
                     s = Arr(j)
-                    ' Row j is then written by index, so this relies on the grid holding no data
-                    ' rows before loading.
+                    ' Row j is then written by index; the grid was cleared of data rows before
+                    ' loading.
                     DataGridView1.Rows.Add("")
                     For n = 0 To 16
                         pos = InStr(s, vbTab)
@@ -156,7 +157,7 @@ Partial Public Class Form1
                 End If
 
                 'Check mut do an toan
-                If CDbl(DataGridView1.Rows(ko).Cells(16).Value) >= 1 Then
+                If IsNumeric(DataGridView1.Rows(ko).Cells(16).Value) AndAlso CDbl(DataGridView1.Rows(ko).Cells(16).Value) >= 1 Then
                     DataGridView1.Rows(ko).Cells(15).Style.ForeColor = Color.Green
                 Else
                     DataGridView1.Rows(ko).Cells(15).Style.ForeColor = Color.Red
@@ -190,14 +191,17 @@ Partial Public Class Form1
             File.Copy(FilePathname, strFileSaveAs, True)
             Dim cifile As CultureInfo = Thread.CurrentThread.CurrentCulture
             ' Late-bound Excel COM calls can fail under a non en-US thread culture, so the culture
-            ' is switched here. It is restored after Excel quits.
+            ' is switched here. It is restored when the export ends.
             Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
 
 
             ' 4. Khởi đồng đối tượng Microsoft Excel  
-            Dim objApp As Object = CreateObject("Excel.Application")
+            Dim objApp As Object = Nothing
+            Dim objBook As Object = Nothing
+            Try
+            objApp = CreateObject("Excel.Application")
 
-            Dim objBook As Object = objApp.Workbooks.Open(strFileSaveAs)
+            objBook = objApp.Workbooks.Open(strFileSaveAs)
 
             ' 6. Tạo worksheet mới  
             Dim objSheet As Object = objBook.Worksheets(1)
@@ -234,9 +238,20 @@ Partial Public Class Form1
             ' The workbook is saved before it is closed, and closed before Excel quits.
             objBook.Save()
             objBook.Close()
+            objBook = Nothing
             objApp.Quit()
+            objApp = Nothing
 
-            Thread.CurrentThread.CurrentCulture = cifile
+            Finally
+                Thread.CurrentThread.CurrentCulture = cifile
+                If objBook IsNot Nothing Then
+                    Try
+                        objBook.Close(False)
+                    Catch
+                    End Try
+                End If
+                If objApp IsNot Nothing Then objApp.Quit()
+            End Try
             ' 10. Thông báo cho người dùng và mở file vừa lưu  
             MsgBox("Đã xuất xong dữ liệu !", vbInformation, "BELVATRO-Beam")
             ' Passing the file path to explorer.exe opens the file in its associated application.

@@ -179,7 +179,7 @@ Tomau:
                 DataGridView1.Rows(i).Cells(15).Style.BackColor = Color.Azure
                 DataGridView1.Rows(i).Cells(16).Style.BackColor = Color.Azure
             End If
-            If CDbl(DataGridView1.Rows(i).Cells(16).Value) >= 1 Then
+            If IsNumeric(DataGridView1.Rows(i).Cells(16).Value) AndAlso CDbl(DataGridView1.Rows(i).Cells(16).Value) >= 1 Then
                 DataGridView1.Rows(i).Cells(15).Style.ForeColor = Color.Green
             Else : DataGridView1.Rows(i).Cells(15).Style.ForeColor = Color.Red
             End If
@@ -292,7 +292,7 @@ Tomau:
                 Text = "BELVATRO-Beam| " & dir
             End If
         Catch ex As Exception
-
+            MsgBox("Vui lòng kiểm tra lại !", vbInformation, "BELVATRO-Soft")
         End Try
     End Sub
 

@@ -86,7 +86,7 @@ Namespace Excel
             End Using
         End Sub
 
-        Public Sub Close()
+        Public Sub Close(Optional SaveChanges As Object = Nothing)
             Book.Close()
         End Sub
     End Class
