@@ -35,7 +35,9 @@ Partial Public Class Form1
         ' AutoCAD needs focus so the user can pick points.
         AppActivate(moACAD.Caption)
         a = moACAD.ActiveDocument.Utility
+        Err.Clear()
         b = a.GetPoint(, vbLf & "Chọn bu lông đầu tiên:")
+        If Err.Number <> 0 Then Exit Sub
         xb = b(0)
         yb = b(1)
         DG1.Rows.Add(1, 0, 0)
@@ -43,7 +45,9 @@ Partial Public Class Form1
         ' At most 100 bolts: the first one plus 99 further picks.
         For n As Integer = 2 To 100
             ' Passing b as the base point draws the rubber-band line from the first bolt.
+            Err.Clear()
             c = a.GetPoint(b, vbLf & "Chọn Bu lông thứ " & n)
+            If Err.Number <> 0 Then Exit Sub
             dieminhienhanh_x = c(0)
             dieminhienhanh_y = c(1)
             ' Picking the previous point again ends input, because xb and yb hold the last pick
