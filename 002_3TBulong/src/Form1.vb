@@ -76,6 +76,7 @@ Partial Public Class Form1
 
         vehinh.DrawLine(hinhvuong, X1, Y1, X2, Y2)
         vehinh.Dispose()
+        hinhvuong.Dispose()
         ' giải phóng bộ nhớ card đồ họa
 
     End Sub
@@ -96,6 +97,7 @@ Partial Public Class Form1
         End If
         vehinh.DrawLine(hinhvuong, X1, Y1, X2, Y2)
         vehinh.Dispose()
+        hinhvuong.Dispose()
         ' giải phóng bộ nhớ card đồ họa
 
     End Sub
@@ -123,6 +125,7 @@ Partial Public Class Form1
         ' draw the ellipse
         vehinh.DrawEllipse(hinhvuong, rect)
         vehinh.Dispose()
+        hinhvuong.Dispose()
         ' giải phóng bộ nhớ card đồ họa
 
     End Sub
@@ -150,6 +153,8 @@ Partial Public Class Form1
         g = Panel1.CreateGraphics()
         g.DrawString(TenBL, fo, br, X1, Y1)
         g.Dispose()
+        fo.Dispose()
+        br.Dispose()
 
 
     End Sub
