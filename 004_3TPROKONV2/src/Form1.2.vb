@@ -84,6 +84,7 @@ Partial Public Class Form1
                                     DGEX.Rows(Section_value - 1).Cells(5).Value = Abs(Math.Round(DG1.Rows(i).Cells(8).Value, 3))
                                 End If
                                 DGEX.Rows(Section_value - 1).Cells(6).Value = Math.Round(DG1.Rows(i).Cells(9).Value, 3)
+                                Exit For
                             End If
                         End If
                         ' The last group before row m skips the column 3 check.

@@ -44,8 +44,8 @@ Partial Public Class Form1
                             tempdg2 = DataGridView1.Rows(dong_test).Cells(0).Value
                             stieudiend = DG1.Rows(dong_dg1).Cells(3).Value
                             stieudiena = DG1.Rows(dong_dg1 + 1).Cells(3).Value
-                            ' This branch writes every matching section, since it has no Exit For,
-                            ' and it never applies on the same row as the branch below.
+                            ' This branch stops at the first matching section, and it never applies
+                            ' on the same row as the branch below.
                             If (dong_dg1 + 2 < n1) Then
                                 tempdg1b = DG1.Rows(dong_dg1 + 2).Cells(3).Value
                                 ' A row is exported only when column 3 is zero here and non-zero
@@ -73,6 +73,7 @@ Partial Public Class Form1
                                         DGEX.Rows(dem_ex - 1).Cells(5).Value = Math.Abs(Math.Round(DG1.Rows(dong_dg1).Cells(8).Value, 3))
                                     End If
                                     DGEX.Rows(dem_ex - 1).Cells(6).Value = Math.Round(DG1.Rows(dong_dg1).Cells(9).Value, 3)
+                                    Exit For
                                 End If
                             End If
                             ' This runs only for the one row where dong_dg1 + 2 = n1. There the

@@ -103,6 +103,7 @@ Partial Public Class Form1
                                 DGEX.Rows(Tongsotang - 1).Cells(5).Value = Math.Abs(Math.Round(DG1.Rows.Item(IIII).Cells(M2_Column).Value, 3))
                             End If
                             DGEX.Rows(Tongsotang - 1).Cells(6).Value = Math.Round(DG1.Rows.Item(IIII).Cells(M3_Column).Value, 3)
+                            Exit For
                         End If
                     End If
                     ' This covers only the last three rows, where the block above is skipped; the

@@ -106,6 +106,7 @@ Partial Public Class Form1
                                     DGEX.Rows(dem - 1).Cells(5).Value = Math.Abs(Math.Round(DG1.Rows(i).Cells(Col_M2).Value, 3))
                                 End If
                                 DGEX.Rows(dem - 1).Cells(6).Value = Math.Round(DG1.Rows(i).Cells(Col_M3).Value, 3)
+                                Exit For
                             End If
                         End If
                         ' The last triple of rows (i+2 = k2) is taken without the station checks.
