@@ -19,8 +19,8 @@ Partial Public Class Form1
             n1 = DG1.RowCount - 2
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Value = 0
-            ' The bar's maximum equals n1, so the last loop value fills it.
-            ToolStripProgressBar1.Maximum = DG1.RowCount - 2
+            ' The bar's maximum equals n1 (never below 0), so the last loop value fills it.
+            ToolStripProgressBar1.Maximum = Math.Max(0, DG1.RowCount - 2)
             ToolStripLabel1.Text = 0
             Heh = Endstory.Text
             His = Tim_Hstory(Heh)

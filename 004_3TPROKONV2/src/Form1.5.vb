@@ -27,7 +27,7 @@ Partial Public Class Form1
         ToolStripProgressBar1.Visible = True
         ToolStripProgressBar1.Value = 0
         ' The maximum equals the last loop index, so setting Value = IIII never exceeds it.
-        ToolStripProgressBar1.Maximum = (DG1.RowCount) - 2
+        ToolStripProgressBar1.Maximum = Math.Max(0, (DG1.RowCount) - 2)
         ToolStripLabel1.Text = 0
 
         SOSTORY = Endstory.Text

@@ -24,7 +24,7 @@ Partial Public Class Form1
             k2 = DG1.RowCount - 2
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Value = 0
-            ToolStripProgressBar1.Maximum = DG1.RowCount - 2
+            ToolStripProgressBar1.Maximum = Math.Max(0, DG1.RowCount - 2)
             ToolStripLabel1.Text = 0
 
             Dim Endst, Begint, stations, dem As String

@@ -22,7 +22,7 @@ Partial Public Class Form1
             Dim Vtt As Double
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Value = 0
-            ToolStripProgressBar1.Maximum = DG1.RowCount - 2
+            ToolStripProgressBar1.Maximum = Math.Max(0, DG1.RowCount - 2)
             ToolStripLabel1.Text = 0
             Dim i As Integer
             Dim BS As String = Endstory.Text

@@ -26,7 +26,7 @@ Partial Public Class Form1
         ToolStripProgressBar1.Visible = True
         ToolStripProgressBar1.Value = 0
         ' The same upper bound as the loop, so setting Value = dong never goes past Maximum.
-        ToolStripProgressBar1.Maximum = DG1.RowCount - 2
+        ToolStripProgressBar1.Maximum = Math.Max(0, DG1.RowCount - 2)
         ToolStripLabel1.Text = 0
 
         Dim tenstory As String
