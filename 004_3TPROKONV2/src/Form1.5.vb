@@ -66,20 +66,19 @@ Partial Public Class Form1
             ToolStripProgressBar1.Value = IIII
             ' For example, IIII = 4 of 8 shows "50%".
             ToolStripLabel1.Text = Math.Round(IIII / So_Hang_All * 100, 0) & "%"
-            ' Cells 0, 1 and 4 are read by fixed position, not through the indices found above.
-            MS = DG1.Rows.Item(IIII).Cells(0).Value
+            MS = DG1.Rows.Item(IIII).Cells(Story_Column).Value
             A = Tim_Hstory(MS)
             ' A row is kept only when D <= A <= C, so the begin storey must give the smaller
             ' value, or nothing matches.
             If A <= C And A >= D Then
                 For SODONG_ALL = 0 To So_Cot_all
 
-                    SP3 = DG1.Rows.Item(IIII).Cells(1).Value 'CỘT MỚI TÌM
+                    SP3 = DG1.Rows.Item(IIII).Cells(Column_Column).Value 'CỘT MỚI TÌM
                     SP4 = DataGridView1.Rows.Item(SODONG_ALL).Cells(0).Value 'CỘT CÓ TRONG DANH SÁCH
-                    SP1 = DG1.Rows.Item(IIII).Cells(4).Value
-                    SP2 = DG1.Rows.Item(IIII + 1).Cells(4).Value
+                    SP1 = DG1.Rows.Item(IIII).Cells(Station).Value
+                    SP2 = DG1.Rows.Item(IIII + 1).Cells(Station).Value
                     If IIII + 2 < So_Hang_All Then
-                        Dim SP5 As String = DG1.Rows.Item(IIII + 2).Cells(4).Value
+                        Dim SP5 As String = DG1.Rows.Item(IIII + 2).Cells(Station).Value
                         ' A match needs the column name to equal the list entry, cell 4 of this
                         ' row to be 0, and cell 4 of the next two rows to be nonzero; the moments
                         ' come from this row and the row two below.

@@ -67,7 +67,7 @@ Partial Public Class Form1
                 ToolStripProgressBar1.Value = i
                 ToolStripLabel1.Text = Math.Round((i / k2) * 100, 0) & "%"
 
-                stations = DG1.Rows(i).Cells(0).Value
+                stations = DG1.Rows(i).Cells(Col_Story).Value
                 station = Tim_Hstory(stations)
 
                 ' Both story bounds are inclusive and are compared by their Tim_Hstory values.
@@ -139,8 +139,9 @@ Partial Public Class Form1
             Tab1.SelectedIndex = 1
 
         Catch ex As Exception
-            ' Any exception ends the method without a message. DGEX keeps the rows added so far,
+            ' Any exception ends the method after a message. DGEX keeps the rows added so far,
             ' and the progress bar stays visible.
+            MessageBox.Show("Vui lòng kiểm tra lại tiết diện cần tính toán!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End Try
 
