@@ -32,6 +32,8 @@ Partial Public Class Form1
 #Region "Xuat bang tinh"
 
     Public Sub ExportTMC()
+        Dim cultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim EApp As Object = Nothing, WB As Object = Nothing
         Try
             Dim Excelfile1 As String
             Excelfile1 = "C:\BELVATRO-Soft\EXEL\Gio_dong_TMC.xls"
@@ -49,12 +51,11 @@ Partial Public Class Form1
             ' The template is copied over the chosen file (overwrite on), so every cell the code
             ' does not write keeps its template content.
             File.Copy(Excelfile1, abc, True)
-            Dim cultureInfo = Threading.Thread.CurrentThread.CurrentCulture
             ' Switched before any cell is written or converted, so text values in the grids turn
             ' into numbers with "." as the decimal separator whatever the user's regional settings
-            ' are. It is put back only on the success path at 133.
+            ' are. It is put back on the success path and in the Catch.
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-            Dim EApp, WB, WBselected
+            Dim WBselected
             EApp = CreateObject("Excel.Application")
             WB = EApp.Workbooks.Open(abc)
             WBselected = WB.Worksheets(1)
@@ -120,10 +121,18 @@ Partial Public Class Form1
             Process.Start("explorer.exe", abc)
 
         Catch ex As Exception
+            System.Threading.Thread.CurrentThread.CurrentCulture = cultureInfo
+            Try
+                If WB IsNot Nothing Then WB.Close(False)
+                If EApp IsNot Nothing Then EApp.Quit()
+            Catch
+            End Try
             MsgBox(" Vui lòng kiểm tra lại !", MsgBoxStyle.Information, "BELVATRO-Winload")
         End Try
     End Sub
     Public Sub ExportGD()
+        Dim cultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim EApp As Object = Nothing, WB As Object = Nothing
 
         Try
             Dim Excelfile1 As String
@@ -137,9 +146,8 @@ Partial Public Class Form1
             Dim abc As String
             abc = path
             File.Copy(Excelfile1, abc, True)
-            Dim cultureInfo = Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
-            Dim EApp, WB, WBselected
+            Dim WBselected
             EApp = CreateObject("Excel.Application")
             WB = EApp.Workbooks.Open(abc)
             WBselected = WB.Worksheets(1)
@@ -184,6 +192,12 @@ Partial Public Class Form1
             MsgBox(" Đã xuất xong dữ liệu !", MsgBoxStyle.Information, "BELVATRO-Winload")
             Process.Start("explorer.exe", abc)
         Catch ex As Exception
+            System.Threading.Thread.CurrentThread.CurrentCulture = cultureInfo
+            Try
+                If WB IsNot Nothing Then WB.Close(False)
+                If EApp IsNot Nothing Then EApp.Quit()
+            Catch
+            End Try
             MsgBox(" Vui lòng kiểm tra lại !", MsgBoxStyle.Information, "BELVATRO-Winload")
         End Try
     End Sub
