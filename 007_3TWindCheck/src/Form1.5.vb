@@ -49,9 +49,9 @@ Partial Public Class Form1
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
 
-                    ' Each value passes through Integer. A scaled ratio above Integer range
-                    ' throws, and the empty Catch ends the routine.
-                    For Each k As Integer In MiListSTT
+                    ' Each value is taken as Double, so a very large or infinite scaled ratio
+                    ' is compared as it is.
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
@@ -85,7 +85,7 @@ Partial Public Class Form1
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
 
-                    For Each k As Integer In MiListSTT
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
@@ -151,7 +151,7 @@ Partial Public Class Form1
                     MiListSTT = listSTT
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
-                    For Each k As Integer In MiListSTT
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
@@ -176,7 +176,7 @@ Partial Public Class Form1
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
 
-                    For Each k As Integer In MiListSTT
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
@@ -237,7 +237,7 @@ Partial Public Class Form1
                     MiListSTT = listSTT
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
-                    For Each k As Integer In MiListSTT
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
@@ -261,7 +261,7 @@ Partial Public Class Form1
                     Dim maxx As Double = Double.MinValue
                     Dim minn As Double = Double.MaxValue
 
-                    For Each k As Integer In MiListSTT
+                    For Each k As Double In MiListSTT
                         maxx = Math.Max(maxx, k)
                         minn = Math.Min(minn, k)
                     Next
