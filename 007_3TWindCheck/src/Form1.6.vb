@@ -37,6 +37,7 @@ Partial Public Class Form1
 
         ' The dialog is modal and opens only after both lists are fully built.
         bs.ShowDialog()
+        bs.Dispose()
 
     End Sub
     ''' <summary>
