@@ -174,10 +174,11 @@ Partial Public Class Form1
             File.Copy(duongdan, filnameout, True)
             '---------------------------------------------------
             Dim culture = System.Threading.Thread.CurrentThread.CurrentCulture
-            ' The culture stays en-US until after Excel quits. The Text / 100 conversion below is
+            ' The culture stays en-US until the export ends. The Text / 100 conversion below is
             ' also parsed under en-US.
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
             Dim objXL As Object = CreateObject("Excel.Application")
+            Try
             wb = objXL.Workbooks.Open(filnameout)
             ws = wb.Worksheets(1)
             '--------------------------------------Điền giá trị---------------------------------
@@ -206,8 +207,12 @@ Partial Public Class Form1
             '----------------------------------------------------------------------------
             wb.Save()
             wb.Close()
-            objXL.Quit()
+            wb = Nothing
+            Finally
             System.Threading.Thread.CurrentThread.CurrentCulture = culture
+            If wb IsNot Nothing Then wb.Close(False)
+            objXL.Quit()
+            End Try
             MsgBox(" Đã xuất xong dữ liệu !", MsgBoxStyle.Information, "BELVATRO-Winload")
             ' Passing the file path to explorer opens the saved workbook with its associated
             ' program.
@@ -240,6 +245,7 @@ Partial Public Class Form1
             Dim culture = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
             Dim objXL As Object = CreateObject("Excel.Application")
+            Try
             wb = objXL.Workbooks.Open(filnameout)
             ws = wb.Worksheets(1)
             '--------------------------------------Điền giá trị---------------------------------
@@ -270,8 +276,12 @@ Partial Public Class Form1
             '----------------------------------------------------------------------------
             wb.Save()
             wb.Close()
-            objXL.Quit()
+            wb = Nothing
+            Finally
             System.Threading.Thread.CurrentThread.CurrentCulture = culture
+            If wb IsNot Nothing Then wb.Close(False)
+            objXL.Quit()
+            End Try
             MsgBox(" Đã xuất xong dữ liệu !", MsgBoxStyle.Information, "BELVATRO-Winload")
             System.Diagnostics.Process.Start("explorer.exe", filnameout)
         Catch ex As Exception
