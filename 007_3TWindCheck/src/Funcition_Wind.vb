@@ -123,6 +123,7 @@ Public Module Funcition_Wind
     ''' </summary>
     Public Function HesoDL(e As Double) As Double
         Dulieu_DL()
+        If e <= HSDL(1).es Then Return HSDL(1).cs
         For i = 1 To 10
             If e <= HSDL(i).es Then
                 HesoDL = HSDL(i - 1).cs + ((e - HSDL(i - 1).es) * (HSDL(i).cs - HSDL(i - 1).cs) / (HSDL(i).es - HSDL(i - 1).es))
