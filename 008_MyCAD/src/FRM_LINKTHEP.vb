@@ -18,6 +18,7 @@ Partial Public Class FRM_LINKTHEP
         fr.mD = New Frm_Dangthep.myDel(AddressOf myF)
         fr.mD2 = New Frm_Dangthep.myDel2(AddressOf myF2)
         fr.ShowDialog()
+        fr.Dispose()
 
     End Sub
 
