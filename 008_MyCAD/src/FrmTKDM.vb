@@ -5,8 +5,8 @@ Imports Autodesk.AutoCAD.Geometry
 
 ''' <summary>
 ''' Dialog that reads title-block attributes from the selection set ssetObj through the transaction
-''' acTrans. Both must stay open while the combo boxes fire; acTrans is closed only in the OK
-''' handler's Finally.
+''' acTrans. Both must stay open while the combo boxes fire; acTrans is closed when the dialog
+''' closes (Hủy, the close box or OK) and in the OK handler's Finally.
 ''' </summary>
 Public Class FrmTKDM
     Public ssetObj As Autodesk.AutoCAD.EditorInput.SelectionSet
@@ -15,8 +15,13 @@ Public Class FrmTKDM
 
     End Sub
 
+    Private Sub FrmTKDM_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        acTrans_close()
+    End Sub
+
     Private Sub But_can_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_can.Click
         acEd.WriteMessage(vbLf & "BELVATRO-Trần Văn Bình: Thanks for using ^^")
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Rebuilds the whole grid from the code tag. Row i is paired with the i-th matching attribute
@@ -103,9 +108,10 @@ Public Class FrmTKDM
     End Sub
 
     ''' <summary>
-    ''' Appends one row per name attribute without clearing the grid.
+    ''' Rebuilds the grid with one row per name attribute.
     ''' </summary>
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tenbanve1.SelectedIndexChanged
+        Me.DGDM.Rows.Clear()
         For Each ObjSelect As SelectedObject In ssetObj
             Dim AcadObj As Entity = acTrans.GetObject(ObjSelect.ObjectId, OpenMode.ForRead)
             If TypeOf AcadObj Is BlockReference Then
@@ -124,10 +130,11 @@ Public Class FrmTKDM
     End Sub
 
     ''' <summary>
-    ''' Adds to existing rows starting at row 0, so rows must already exist for every match.
+    ''' Rebuilds the rows from the first name, then adds to them starting at row 0.
     ''' </summary>
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tenbanve2.SelectedIndexChanged
         Dim i As Integer = 0
+        ComboBox2_SelectedIndexChanged(sender, e)
         For Each ObjSelect As SelectedObject In ssetObj
             Dim AcadObj As Entity = acTrans.GetObject(ObjSelect.ObjectId, OpenMode.ForRead)
             If TypeOf AcadObj Is BlockReference Then
@@ -136,7 +143,7 @@ Public Class FrmTKDM
                 Dim objAttCol As AttributeCollection = pBlkRef.AttributeCollection
                 For Each objID As ObjectId In objAttCol
                     Dim dbObj As AttributeReference = TryCast(acTrans.GetObject(objID, OpenMode.ForRead), AttributeReference)
-                    If dbObj.Tag = Tenbanve2.Text Then
+                    If dbObj.Tag = Tenbanve2.Text AndAlso i < DGDM.RowCount - 1 Then
                         DGDM.Rows.Item(i).Cells(1).Value = DGDM.Rows.Item(i).Cells(1).Value & " " & dbObj.TextString
                         i = i + 1
                     End If
@@ -147,6 +154,7 @@ Public Class FrmTKDM
 
     Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tenbanve3.SelectedIndexChanged
         Dim i As Integer = 0
+        ComboBox3_SelectedIndexChanged(sender, e)
         For Each ObjSelect As SelectedObject In ssetObj
             Dim AcadObj As Entity = acTrans.GetObject(ObjSelect.ObjectId, OpenMode.ForRead)
             If TypeOf AcadObj Is BlockReference Then
@@ -155,7 +163,7 @@ Public Class FrmTKDM
                 Dim objAttCol As AttributeCollection = pBlkRef.AttributeCollection
                 For Each objID As ObjectId In objAttCol
                     Dim dbObj As AttributeReference = TryCast(acTrans.GetObject(objID, OpenMode.ForRead), AttributeReference)
-                    If dbObj.Tag = Tenbanve3.Text Then
+                    If dbObj.Tag = Tenbanve3.Text AndAlso i < DGDM.RowCount - 1 Then
                         DGDM.Rows.Item(i).Cells(1).Value = DGDM.Rows.Item(i).Cells(1).Value & " " & dbObj.TextString
                         i = i + 1
                     End If
@@ -191,7 +199,11 @@ Public Class FrmTKDM
                 ChenBL(PTDL, True, Thuoctinh, PointMove, "TKDM_B", Tile, La_Block)
             Next
             Me.Close()
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception : Exit Sub
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            acEd.WriteMessage(vbLf & ex.Message)
+            Exit Sub
+        Catch ex As InvalidCastException
+            acEd.WriteMessage(vbLf & ex.Message)
         Finally
             acEd.WriteMessage(vbLf & "BELVATRO-Trần Văn Bình: Thanks for using ^^")
             acTrans_close()
@@ -212,14 +224,14 @@ Public Class FrmTKDM
             ' "1\tA\r\n2\tB\r\n" becomes three entries, the last one empty, so Length - 1 = 2 rows
             ' are added.
             LinePaste = TextCLipboard.Replace(vbLf, "").Split(vbCr)
-            DGDM.Rows.Add(LinePaste.Length - 1)
+            DGDM.Rows.Add(Math.Max(LinePaste.Length - 1, 1))
             rowPaste = 0
             columnPaste = 0
             For Each TextPaste In LinePaste
                 wordPaste = TextPaste.Split(vbTab)
                 For Each wordCLipboard In wordPaste
                     Console.WriteLine(wordCLipboard)
-                    DGDM(columnPaste, rowPaste).Value = wordCLipboard
+                    If columnPaste < DGDM.ColumnCount Then DGDM(columnPaste, rowPaste).Value = wordCLipboard
                     columnPaste += 1
                 Next
                 rowPaste += 1
