@@ -38,6 +38,7 @@ Public Class Frm_AddZamil
         Dim frm As New Frm_AddZamil
         ' Modal, so the ZM command does not return until the dialog closes.
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
     <Autodesk.AutoCAD.Runtime.CommandMethod("LV")> _
@@ -86,6 +87,7 @@ Public Class Frm_AddZamil
                         ' A=B=100 and C=D=50.
                         If cnhA = cnhB And cnhC = cnhD Then
                             dangDT = "Vuong"
+                            dientich = CDbl(pl.Area.ToString())
 
                         Else
                             dangDT = "Dagiac"
