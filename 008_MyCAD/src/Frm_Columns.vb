@@ -96,6 +96,7 @@ Public Class Frm_Columns
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_draw.Click
         acTrans_open()
+        Try
         Dim pts As Point2dCollection
         Dim ptk As Double
         Dim xx, yy As Double
@@ -105,26 +106,28 @@ Public Class Frm_Columns
         SetLayer(La_NetThay, La_NetThay_mau, True)
         For i = 0 To DGCOT.RowCount - 2
             Dim pts1 As New Point2dCollection
-            ' Every outline uses the current TXT_Htang and TXT_HD rather than the row's own
-            ' values, and the width is a fixed 500. Example: 3000 and 500 give a shaft up to 2500,
+            ' Every outline uses the row's own height and beam depth (TXT_HD when the row has
+            ' none), and the width is a fixed 500. Example: 3000 and 500 give a shaft up to 2500,
             ' notches at 2700 and 2800, and a top at 3000, spanning x from -250 to 750.
+            Dim h As Double = DGCOT.Rows(i).Cells(2).Value
+            Dim hd As Double = If(IsNothing(DGCOT.Rows(i).Cells(8).Value), TXT_HD.Text, DGCOT.Rows(i).Cells(8).Value)
             pts1.Add(New Point2d(xx, yy))
-            ' Option Strict is off, so each text operand converts to Double. Non-numeric text
-            ' throws here, and this handler has no Catch.
-            pts1.Add(New Point2d(xx, yy + TXT_Htang.Text - TXT_HD.Text))
-            pts1.Add(New Point2d(xx - 250, yy + TXT_Htang.Text - TXT_HD.Text))
-            pts1.Add(New Point2d(xx - 250, yy + TXT_Htang.Text - TXT_HD.Text / 2 - 50))
-            pts1.Add(New Point2d(xx - 50 - 250, yy + TXT_Htang.Text - TXT_HD.Text / 2 - 50))
-            pts1.Add(New Point2d(xx + 50 - 250, yy + TXT_Htang.Text - TXT_HD.Text / 2 + 50))
-            pts1.Add(New Point2d(xx - 250, yy + TXT_Htang.Text - TXT_HD.Text / 2 + 50))
-            pts1.Add(New Point2d(xx - 250, yy + TXT_Htang.Text))
-            pts1.Add(New Point2d(xx + 750, yy + TXT_Htang.Text))
-            pts1.Add(New Point2d(xx + 750, yy + TXT_Htang.Text - TXT_HD.Text / 2 + 50))
-            pts1.Add(New Point2d(xx + 750 + 50, yy + TXT_Htang.Text - TXT_HD.Text / 2 + 50))
-            pts1.Add(New Point2d(xx + 750 - 50, yy + TXT_Htang.Text - TXT_HD.Text / 2 - 50))
-            pts1.Add(New Point2d(xx + 750, yy + TXT_Htang.Text - TXT_HD.Text / 2 - 50))
-            pts1.Add(New Point2d(xx + 750, yy + TXT_Htang.Text - TXT_HD.Text))
-            pts1.Add(New Point2d(xx + 750 - 250, yy + TXT_Htang.Text - TXT_HD.Text))
+            ' Option Strict is off, so each operand converts to Double. Non-numeric text
+            ' throws in the conversions above, which the Catch below reports.
+            pts1.Add(New Point2d(xx, yy + h - hd))
+            pts1.Add(New Point2d(xx - 250, yy + h - hd))
+            pts1.Add(New Point2d(xx - 250, yy + h - hd / 2 - 50))
+            pts1.Add(New Point2d(xx - 50 - 250, yy + h - hd / 2 - 50))
+            pts1.Add(New Point2d(xx + 50 - 250, yy + h - hd / 2 + 50))
+            pts1.Add(New Point2d(xx - 250, yy + h - hd / 2 + 50))
+            pts1.Add(New Point2d(xx - 250, yy + h))
+            pts1.Add(New Point2d(xx + 750, yy + h))
+            pts1.Add(New Point2d(xx + 750, yy + h - hd / 2 + 50))
+            pts1.Add(New Point2d(xx + 750 + 50, yy + h - hd / 2 + 50))
+            pts1.Add(New Point2d(xx + 750 - 50, yy + h - hd / 2 - 50))
+            pts1.Add(New Point2d(xx + 750, yy + h - hd / 2 - 50))
+            pts1.Add(New Point2d(xx + 750, yy + h - hd))
+            pts1.Add(New Point2d(xx + 750 - 250, yy + h - hd))
             pts1.Add(New Point2d(xx + 500, yy))
             AddPolyLine(BlockTable_open, pts1, True)
             xx = 0
@@ -156,7 +159,11 @@ Public Class Frm_Columns
                 AddPolyLinearc(BlockTable_open, pts2, 3, 2, False)
             End If
         Next
-        acTrans_close()
+        Catch ex As Exception
+            MsgBox(" Kiểm tra lại số liệu !!", vbOKOnly + vbInformation, "BELVATRO-Soft")
+        Finally
+            acTrans_close()
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
