@@ -71,21 +71,25 @@ Public Class Frm_DamMC
             Pointluudam = GetPoint3d("Hãy chọn điểm vẽ dầm", kq)
             ' A pick at the origin counts as no pick and ends the command before anything is
             ' drawn.
-            If Pointluudam.X = 0 And Pointluudam.Y = 0 Then Exit Sub
-            ' Where the schedule starts, relative to the picked point. Example: B=500, H=500 gives
-            ' X-1340, Y-2000.
-            Xbd = Pointluudam.X + 410 + (CDbl(TeB.Text) / 2) - 2000
-            Ybd = Pointluudam.Y - CDbl(TEH.Text) - 1500
-            Xve = Pointluudam.X
-            Yve = Pointluudam.Y
+            If Pointluudam.X = 0 And Pointluudam.Y = 0 Then
+                Call acTrans_close()
+                Exit Sub
+            End If
 
             If TeB.Text <> "" And TEH.Text <> "" And TEHST.Text <> "" And TEHSP.Text <> "" And TECLS.Text <> "" And TECRS.Text <> "" Then
 
 
             Else
                 MsgBox("Vui lòng điền đủ thông tin tiết diện dầm", MsgBoxStyle.Information, "BELVATRO-Soft")
+                Call acTrans_close()
                 Exit Sub
             End If
+            ' Where the schedule starts, relative to the picked point. Example: B=500, H=500 gives
+            ' X-1340, Y-2000.
+            Xbd = Pointluudam.X + 410 + (CDbl(TeB.Text) / 2) - 2000
+            Ybd = Pointluudam.Y - CDbl(TEH.Text) - 1500
+            Xve = Pointluudam.X
+            Yve = Pointluudam.Y
 
             ' From here on all section sizes are in drawing units, read as millimetres, and the
             ' cover Pdv is applied on every face.
@@ -627,7 +631,7 @@ Public Class Frm_DamMC
 
 
                                 Next
-                                Da_trendam2 = idx - 1
+                                Da_trendam2 = (idx - 2) / 2
 
                         End Select
                     End If
@@ -792,9 +796,9 @@ Public Class Frm_DamMC
                 ' rounds halves to even, so 6100/200 = 30.5 gives 30, then 31 ties.
                 DataGridView2.Rows.Add("D1", Ho - Pdv * 2, B - Pdv * 2, 0, 0, Cog_DKN.Text, Round(Ldam / CDbl(Teg_KCN.Text), 0) + 1, SLdam, 5)
                 If Da_trendam2 <> 0 Then
-                    ' The count per tie position uses the Teg_KCN spacing, multiplied by the
+                    ' The count per tie position uses the Teg_KCT spacing, multiplied by the
                     ' number of inner ties drawn.
-                    DataGridView2.Rows.Add("D2", Ho - Pdv * 2, B - Pdv * 2, 0, 0, Cog_DKT.Text, (Round(Ldam / CDbl(Teg_KCN.Text), 0) + 1) * Da_trendam2, SLdam, 4)
+                    DataGridView2.Rows.Add("D2", Ho - Pdv * 2, B - Pdv * 2, 0, 0, Cog_DKT.Text, (Round(Ldam / CDbl(Teg_KCT.Text), 0) + 1) * Da_trendam2, SLdam, 4)
                 Else
                 End If
                 If Check_COTGIA.Checked = True Then
@@ -916,7 +920,7 @@ Public Class Frm_DamMC
 
             Dim fEndPoint As Point3d = fPtResult2.Value
 
-            If fPtResult2.Status = PromptStatus.Error Then
+            If fPtResult2.Status <> PromptStatus.OK Then
                 Exit Sub
             End If
 
