@@ -13,11 +13,12 @@ Public Class Frm_EditCol
     End Function
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        Dim vFrmColor As New Frm_Dangthep
-        ' The chooser sends its pick back through these two callbacks.
-        vFrmColor.mD = AddressOf myF
-        vFrmColor.mD2 = AddressOf myF2
-        vFrmColor.ShowDialog()
+        Using vFrmColor As New Frm_Dangthep
+            ' The chooser sends its pick back through these two callbacks.
+            vFrmColor.mD = AddressOf myF
+            vFrmColor.mD2 = AddressOf myF2
+            vFrmColor.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
