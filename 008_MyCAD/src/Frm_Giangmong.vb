@@ -312,10 +312,12 @@ Public Class Frm_Giangmong
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim kq As PromptStatus
-        ' Refuses to draw a square stirrup with only one position; Co_Dang's handler only warns
+        ' Refuses to draw a square stirrup with fewer than two positions; Co_Dang's handler only warns
         ' about this.
-        If Len(Me.Teg_vitridaitrong.Text) = 1 And Me.Co_Dang.Text = "[]" Then
+        If (Len(Me.Teg_vitridaitrong.Text) = 1 Or (Len(Me.Teg_vitridaitrong.Text) = 0 And Me.CheckBox1.Checked)) And Me.Co_Dang.Text = "[]" Then
             MsgBox("Đai vuông phải có 2 vị trí đai!", 64, "BELVATRO-Soft")
+        ElseIf Not ViTriDaiHopLe() Then
+            MsgBox("Vị trí đai phải nhỏ hơn số lượng thép dọc!", 64, "BELVATRO-Soft")
         Else
             My.Settings.GBerong = Me.Teg_B.Text
             My.Settings.Gchieucao = Me.Teg_H.Text
@@ -728,6 +730,21 @@ Public Class Frm_Giangmong
             End Using
         End If
     End Sub
+
+    ''' <summary>
+    ''' True when each inner stirrup position the drawing reads maps, by the rule used in
+    ''' Button1_Click, to a bar that exists in both layers.
+    ''' </summary>
+    Private Function ViTriDaiHopLe() As Boolean
+        Dim s As String = Me.Teg_vitridaitrong.Text
+        If Me.CheckBox1.Checked = False Or Len(s) = 0 Then Return True
+        Dim n As Integer = Math.Min(Math.Max(CInt(Me.Teg_SL1.Text), 2), Math.Max(CInt(Me.Teg_SL2.Text), 2))
+        If CInt(Microsoft.VisualBasic.Left(s, 1)) + 1 > n Then Return False
+        If (Len(s) = 2 Or Me.Co_Dang.Text <> "C") And Microsoft.VisualBasic.Right(s, 1) <> Me.Teg_SL1.Text Then
+            If CInt(Microsoft.VisualBasic.Right(s, 1)) + 1 > n Then Return False
+        End If
+        Return True
+    End Function
 
     ''' <summary>
     ''' Switches the preview for the stirrup shape and rechecks the positions against the new shape.
