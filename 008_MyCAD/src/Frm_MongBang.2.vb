@@ -7,8 +7,8 @@ Partial Public Class Frm_MongBang
 
     ''' <summary>
     ''' Draws the footing section at a picked point, then one schedule block per row of
-    ''' DataGridView1. Any exception, including from non-numeric text in the conversions below, is
-    ''' caught with no message, and the command ends.
+    ''' DataGridView1. The text boxes are converted before the Try, so non-numeric text there throws
+    ''' to the caller; any later exception is reported on the command line and the command ends.
     ''' </summary>
     Sub VEMONGBANGGOP()
         Dim BCDB As Double = TB_berongB.Text
@@ -546,8 +546,9 @@ Partial Public Class Frm_MongBang
                 If Not ntTK Is Nothing Then ntTK.Dispose()
             End Try
         Catch ex As Exception
+            acEd.WriteMessage(vbLf & ex.Message & vbLf)
         Finally
-            ' This message prints on every exit, including a cancelled pick or a swallowed error.
+            ' This message prints on every exit, including a cancelled pick or a reported error.
             acEd.WriteMessage(vbLf & "BELVATRO-Tran Minh Khoa: Thanks for using ^^" & vbLf)
             acTrans_close()
         End Try
