@@ -576,6 +576,7 @@ Partial Public Class Frm_MongBang
 
             End Using
         Catch ex As System.Exception
+            acEd.WriteMessage(vbLf & ex.Message & vbLf)
         Finally
             acEd.WriteMessage(vbLf & "BELVATRO-Trần Minh Khoa: Thanks for using ^^" & vbLf)
             acTrans_close()
