@@ -49,7 +49,7 @@ Partial Public Class Frm_MongDon
             Opt_2.BasePoint = pt1
             m_Ketqua2 = acEd.GetPoint(Opt_2)
             pt2 = m_Ketqua2.Value
-            If m_Ketqua2.Status = PromptStatus.Cancel Then Exit Sub
+            If m_Ketqua2.Status <> PromptStatus.OK Then Exit Sub
             x1 = pt1.Coordinate(0)
             y1 = pt1.Coordinate(1)
             x2 = pt2.Coordinate(0)
@@ -85,7 +85,7 @@ Partial Public Class Frm_MongDon
         Dim m_Tenmong, m_Cotoc, m_Cotmatgiang, m_Cotdaymong As String
         Dim m_SLmong As Double
         m_Tenmong = TB_Tenmong.Text
-        m_SLmong = TB_SLMONG.Text
+        Double.TryParse(TB_SLMONG.Text, m_SLmong)
         m_Cotoc = TB_COTNENNHA.Text
         m_Cotmatgiang = TB_COTMATGIANG.Text
         m_Cotdaymong = TB_COTDAYMONG.Text
@@ -331,6 +331,8 @@ Partial Public Class Frm_MongDon
             ' joins matching corners. Reordering either array would make these lines cross.
             GraphicsArea.DrawLine(PENSTART, Point2DN(DH1(T - 1).X1, DH1(T - 1).Y1), Point2DN(DH2(T - 1).X1, DH2(T - 1).Y1))
         Next
+        PENSTART.Dispose()
+        GraphicsArea.Dispose()
 
     End Sub
     ''' <summary>
