@@ -55,6 +55,7 @@ Partial Public Class Frm_MongDon
             ' A pick exactly at the origin is treated as no pick and ends the command before
             ' anything is drawn, so a footing can never start at 0,0.
             If Ptchen.X = 0 And Ptchen.Y = 0 Then
+                acTrans_close()
                 Exit Sub
             End If
 
@@ -300,9 +301,9 @@ Partial Public Class Frm_MongDon
                     Dim socotdauc1 As Double
                     ' The bar count across the span is Int(span / kctx) + 1, and the pitch is then
                     ' span / count, so the dots stay evenly spaced and the last one lands exactly
-                    ' on tdxdauo. Example: span 1460 with kctx 200 gives Int(7.3) + 1 = 8 and a
-                    ' pitch of 182.5. kctx must be greater than zero.
-                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kctx) + 1
+                    ' on tdxdauo. Example: span 1460 with kcty 200 gives Int(7.3) + 1 = 8 and a
+                    ' pitch of 182.5. kcty must be greater than zero.
+                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kcty) + 1
                     khoangcachthepdau1 = Abs(TDD(1).X - tdxdauo) / socotdauc1
 
                     Dim stt As Double
@@ -344,7 +345,7 @@ Partial Public Class Frm_MongDon
                     tdxdauo = tdxkep + bmong - lopbv - 20
                     Dim khoangcachthepdau1 As Double
                     Dim socotdauc1 As Double
-                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kctx) + 1
+                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kcty) + 1
                     khoangcachthepdau1 = Abs(TDD(1).X - tdxdauo) / socotdauc1
                     Dim stt As Double
                     For stt = 2 To socotdauc1 + 1 Step 1
@@ -375,7 +376,7 @@ Partial Public Class Frm_MongDon
                     tdxdauo = tdxkep + bmong - lopbv - 20
                     Dim khoangcachthepdau1 As Double
                     Dim socotdauc1 As Double
-                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kctx) + 1
+                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kcty) + 1
                     khoangcachthepdau1 = Abs(TDD(1).X - tdxdauo) / socotdauc1
                     Dim stt As Double
                     For stt = 2 To socotdauc1 + 1 Step 1
@@ -404,7 +405,7 @@ Partial Public Class Frm_MongDon
                     tdxdauo = tdxkep + bmong - lopbv - 20
                     Dim khoangcachthepdau1 As Double
                     Dim socotdauc1 As Double
-                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kctx) + 1
+                    socotdauc1 = Int(Abs(TDD(1).X - tdxdauo) / kcty) + 1
                     khoangcachthepdau1 = Abs(TDD(1).X - tdxdauo) / socotdauc1
                     Dim stt As Double
                     For stt = 2 To socotdauc1 + 1 Step 1
@@ -491,8 +492,8 @@ Partial Public Class Frm_MongDon
             Dim sttcot As Double
             For sttcot = 0 To n3 - 1 Step 1
                 AddLine(blkTbl, New Point3d(tdxcot, tdycot + 100, 0), New Point3d(tdxkep + kcx + bcot / 2 - lopbv, tdycot + 100, 0))
-                If sttcot = n3 Then
-                    AddLine(blkTbl, New Point3d(tdxcot, n + h1 + h2 - 50, 0), New Point3d(tdxkep + kcx + bcot / 2 - lopbv, n + h1 + h2 - 50, 0))
+                If sttcot = n3 - 1 Then
+                    AddLine(blkTbl, New Point3d(tdxcot, tdykep + n + h1 + h2 - 50, 0), New Point3d(tdxkep + kcx + bcot / 2 - lopbv, tdykep + n + h1 + h2 - 50, 0))
                 End If
                 tdycot = tdycot + 100
             Next
@@ -635,10 +636,10 @@ Partial Public Class Frm_MongDon
 
             Vtris1 = New Point3d(tdx - 200, tdy - daimong - 2000, 0)
             Vtris2 = New Point3d(tdx + bmong, tdy - daimong - 2000, 0)
-            MyEntity.AddLineWithlayer(blkTbl, Vtris1, Vtris2, La_Netmanh & "-Hidden", 67, "CENTER", 5)
+            MyEntity.AddLineWithlayer(blkTbl2, Vtris1, Vtris2, La_Netmanh & "-Hidden", 67, "CENTER", 5)
             Vtris1 = New Point3d(tdx - 200, tdy - daimong - 2000 - Abs(cotmatgiang - cotnennha) * 1000, 0)
             Vtris2 = New Point3d(tdx + bmong, tdy - daimong - 2000 - Abs(cotmatgiang - cotnennha) * 1000, 0)
-            MyEntity.AddLineWithlayer(blkTbl, Vtris1, Vtris2, La_Netmanh & "-Hidden", 67, "CENTER", 5)
+            MyEntity.AddLineWithlayer(blkTbl2, Vtris1, Vtris2, La_Netmanh & "-Hidden", 67, "CENTER", 5)
 
             '___________________________CHI TIET MONG DOC _______________________
             '____________________________________________________________________
