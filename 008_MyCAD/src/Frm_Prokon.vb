@@ -119,7 +119,7 @@ Public Class Frm_Prokon
 
         ' An empty old diameter replaces every bar's diameter; otherwise only bars matching it
         ' change.
-        If TextBox2.Text = "" Then Exit Sub
+        If TextBox2.Text = "" OrElse Not IsNumeric(TextBox2.Text) Then Exit Sub
         If TextBox1.Text = "" Then
             For i As Integer = 0 To DG_1.RowCount - 1
                 If DG_1.Item(0, i).Value = "b" Then
