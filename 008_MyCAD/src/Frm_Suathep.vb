@@ -79,7 +79,10 @@ Partial Public Class Frm_Suathep
             Dim eval As New CalcEngine.CalcEngine
 
             ' Enter replaces an expression with its result, so "2*3" becomes "6".
-            SL.Text = eval.Evaluate(CStr(SL.Text)).ToString
+            Try
+                SL.Text = eval.Evaluate(CStr(SL.Text)).ToString
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 

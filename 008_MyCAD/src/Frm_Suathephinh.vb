@@ -71,7 +71,10 @@ Public Class Frm_Suathephinh
     Private Sub L_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim c As New CalcEngine.CalcEngine
-            L.Text = c.Evaluate(L.Text).ToString
+            Try
+                L.Text = c.Evaluate(L.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
 
@@ -80,7 +83,10 @@ Public Class Frm_Suathephinh
             Dim c As New CalcEngine.CalcEngine
             ' The count is later converted to Integer, so "10/4" gives 2.5 here and then rounds to
             ' 2.
-            SL.Text = c.Evaluate(SL.Text).ToString
+            Try
+                SL.Text = c.Evaluate(SL.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
 

@@ -120,38 +120,56 @@ Public Class Frm_TKTmodifile
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
             ' Enter replaces the expression with its result, for example "3*200" becomes "600". An
-            ' expression CalcEngine cannot evaluate is not caught here.
-            SL.Text = calc.Evaluate(SL.Text).ToString
+            ' expression CalcEngine cannot evaluate is left as typed.
+            Try
+                SL.Text = calc.Evaluate(SL.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
     Private Sub L1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L1.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
-            L1.Text = calc.Evaluate(L1.Text).ToString
+            Try
+                L1.Text = calc.Evaluate(L1.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
     Private Sub L2_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L2.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
-            L2.Text = calc.Evaluate(L2.Text).ToString
+            Try
+                L2.Text = calc.Evaluate(L2.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
     Private Sub L3_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L3.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
-            L3.Text = calc.Evaluate(L3.Text).ToString
+            Try
+                L3.Text = calc.Evaluate(L3.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
     Private Sub L4_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L4.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
-            L4.Text = calc.Evaluate(L4.Text).ToString
+            Try
+                L4.Text = calc.Evaluate(L4.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
     Private Sub L5_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles L5.PreviewKeyDown
         If e.KeyCode = Keys.Enter Then
             Dim calc As New CalcEngine.CalcEngine
-            L5.Text = calc.Evaluate(L5.Text).ToString
+            Try
+                L5.Text = calc.Evaluate(L5.Text).ToString
+            Catch ex As System.Exception
+            End Try
         End If
     End Sub
 End Class
