@@ -31,20 +31,27 @@ Public Class Frm_Suathephinh
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Using acDocLock As DocumentLock = acDoc.LockDocument
             LayBlock("C:\BELVATRO-Soft\Template.dwg", "TT-TEMPLATE")
-            Me.Hide()
             Dim hh As String = SH.Text
-            ' Kthep is set through myF by the shape picker; non-numeric text makes this implicit
-            ' conversion throw.
-            Dim mtep As Integer = Kthep.Text
+            ' Kthep is set through myF by the shape picker; non-numeric text makes the implicit
+            ' conversion below throw, and the form then stays open with a message.
+            Dim mtep As Integer
             Dim ii As Double
-            ' Empty fields become 0 instead of failing the conversion.
-            If L.Text = "" Then ii = 0 Else ii = L.Text
             Dim suack As Integer
-            If SCK.Text = "" Then suack = 0 Else suack = SCK.Text
             Dim su As Integer
-            If SL.Text = "" Then su = 0 Else su = SL.Text
+            Try
+                mtep = Kthep.Text
+                ' Empty fields become 0 instead of failing the conversion.
+                If L.Text = "" Then ii = 0 Else ii = L.Text
+                If SCK.Text = "" Then suack = 0 Else suack = SCK.Text
+                If SL.Text = "" Then su = 0 Else su = SL.Text
+            Catch ex As System.Exception
+                MsgBox("Có lỗi xảy ra, vui lòng kiểm tra lại !", vbInformation, "BELVATRO-Soft")
+                Exit Sub
+            End Try
+            Me.Hide()
 
             Dim acBlkTblRec As BlockTableRecord = BlockTable_open()
+            Try
 
             SetLayer(La_Block, La_Block_mau, True)
 
@@ -59,8 +66,10 @@ Public Class Frm_Suathephinh
             Dim ico As Entity = CType(acTrans.GetObject(IDname, OpenMode.ForWrite), Entity)
             ico.Erase()
             acEd.WriteMessage(vbLf & "BELVATRO-Tran Minh Khoa: Thanks for using ^^" & vbLf)
+            Finally
+                acTrans_close()
+            End Try
         End Using
-        acTrans_close()
     End Sub
     Private Sub Frm_TKTmodifilethephinh_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TLX.Visible = False
