@@ -69,8 +69,8 @@ Public Class Frm_TDC
         Try
 1:          TDC_mangphu.Rows.Clear()
             TDC_DG1.Rows.Clear()
-            ' The dialog is hidden while the user picks in the drawing. It is shown again only at
-            ' the end of a run that completes.
+            ' The dialog is hidden while the user picks in the drawing. It is shown again at the
+            ' end of a run, after an empty selection and after a non-numeric number box.
             Me.Hide()
 
             Dim A(4) As String
@@ -90,6 +90,7 @@ Public Class Frm_TDC
                 sSet = selResult.Value
             Else
                 MsgBox("Bạn chưa chọn đối tượng nào  !", MsgBoxStyle.Information, "BELVATRO-Soft")
+                Me.Show()
                 Exit Sub
             End If
 
@@ -218,8 +219,8 @@ Public Class Frm_TDC
             '%%%%%%%%%%%%%TẠO TÊN CỌC
             For i = 0 To TDC_DG1.RowCount - 2
                 ' The label is prefix, then start plus index, then suffix. Example: "P", 3, "A" at
-                ' index 0 gives "P3A". A non-numeric start number throws an error that the
-                ' AutoCAD-only Catch does not handle.
+                ' index 0 gives "P3A". A non-numeric start number throws a cast error that the
+                ' InvalidCastException Catch handles.
                 TDC_DG1.Rows(i).Cells(0).Value = Te_Tiento.Text & (CDbl(Te_SHC.Text) + i) & Te_Hauto.Text
 
             Next
@@ -261,6 +262,9 @@ Public Class Frm_TDC
             Me.Show()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MyCAD.SentMessage(ex.Message)
+        Catch ex As System.InvalidCastException
+            MyCAD.SentMessage(ex.Message)
+            Me.Show()
         Finally
             MyCAD.acTrans_close()
         End Try
