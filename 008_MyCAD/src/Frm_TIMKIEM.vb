@@ -123,7 +123,7 @@ Public Class FRM_TIMKIEM
 
                 ' Every model-space entity is opened, so run time grows with drawing size.
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is DBText Then
                         Dim dbtxt As DBText = DirectCast(acAcadent, DBText)
                         If Count_Dem(dbtxt.TextString.ToUpper, Gtritimkiem.Text.ToUpper) <> 0 Then
@@ -163,7 +163,7 @@ Public Class FRM_TIMKIEM
                 acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is DBText Then
                         Dim dbtxt As DBText = DirectCast(acAcadent, DBText)
                         If dbtxt.TextString = Gtritimkiem.Text Then
@@ -200,7 +200,7 @@ Public Class FRM_TIMKIEM
                 acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is DBText Then
                         Dim dbtxt As DBText = DirectCast(acAcadent, DBText)
                         If dbtxt.TextString.ToUpper = Gtritimkiem.Text.ToUpper Then
@@ -281,6 +281,7 @@ Public Class FRM_TIMKIEM
                             End If
                         Next
                     Next
+                    ObjId = Array.FindAll(ObjId, Function(id) Not id.IsNull)
                     acEd.SetImpliedSelection(ObjId)
                 End Using
             End Using
@@ -309,13 +310,13 @@ Public Class FRM_TIMKIEM
                 acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is BlockReference Then
                         Dim acBlkRef As BlockReference = acTrans.GetObject(acObjID, OpenMode.ForRead)
                         Dim xAttCol As AttributeCollection = acBlkRef.AttributeCollection
                         Dim xId As ObjectId
                         For Each xId In xAttCol
-                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForWrite)
+                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForRead)
                             Dim acAttRefm As AttributeReference = TryCast(acAttRef, AttributeReference)
                             ' AttributeReference derives from DBText, so the cast exposes
                             ' TextString and Position.
@@ -357,13 +358,13 @@ Public Class FRM_TIMKIEM
                 acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is BlockReference Then
                         Dim acBlkRef As BlockReference = acTrans.GetObject(acObjID, OpenMode.ForRead)
                         Dim xAttCol As AttributeCollection = acBlkRef.AttributeCollection
                         Dim xId As ObjectId
                         For Each xId In xAttCol
-                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForWrite)
+                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForRead)
                             Dim acAttRefm As AttributeReference = TryCast(acAttRef, AttributeReference)
                             If DirectCast(acAttRefm, DBText).TextString.ToUpper = Gtritimkiem.Text.ToUpper Then
                                 DataGridView1.Rows.Add(DirectCast(acAttRefm, DBText).TextString, "BlockAtt", DirectCast(acAttRefm, DBText).Position.Coordinate(0), DirectCast(acAttRefm, DBText).Position.Coordinate(1), acObjID.ToString)
@@ -400,13 +401,13 @@ Public Class FRM_TIMKIEM
                 acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
                 For Each acObjID As ObjectId In acBlkTblRec
-                    acAcadent = acObjID.GetObject(OpenMode.ForWrite)
+                    acAcadent = acObjID.GetObject(OpenMode.ForRead)
                     If TypeOf acAcadent Is BlockReference Then
                         Dim acBlkRef As BlockReference = acTrans.GetObject(acObjID, OpenMode.ForRead)
                         Dim xAttCol As AttributeCollection = acBlkRef.AttributeCollection
                         Dim xId As ObjectId
                         For Each xId In xAttCol
-                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForWrite)
+                            Dim acAttRef As DBObject = acTrans.GetObject(xId, OpenMode.ForRead)
                             Dim acAttRefm As AttributeReference = TryCast(acAttRef, AttributeReference)
                             If Count_Dem(DirectCast(acAttRefm, DBText).TextString.ToUpper, Gtritimkiem.Text.ToUpper) <> 0 Then
                                 DataGridView1.Rows.Add(DirectCast(acAttRefm, DBText).TextString, "BlockAtt", DirectCast(acAttRefm, DBText).Position.Coordinate(0), DirectCast(acAttRefm, DBText).Position.Coordinate(1), acObjID.ToString)

@@ -46,6 +46,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return If(Obj Is Nothing, New Handle(0), Obj.Handle)
             End Get
         End Property
+        Public ReadOnly Property IsNull As Boolean
+            Get
+                Return Obj Is Nothing
+            End Get
+        End Property
         Public Function GetObject(mode As OpenMode) As DBObject
             If Obj Is Nothing Then Throw New Runtime.Exception("eNullObjectId")
             Return Obj
