@@ -44,9 +44,9 @@ Public Class Frm_TKT
                         n2 = 40
                     End If
                     Dim n_Den_100_tinh_tien As Integer
-                    ' l, n_thep and SD_thep are declared outside the loop. A shape code with no
-                    ' matching Case therefore keeps the previous row's values for them, while
-                    ' RowData starts empty.
+                    ' l, n_thep and SD_thep are declared outside the loop. A row whose shape code
+                    ' matches no Case is skipped, so it is not written with the previous row's
+                    ' values.
                     Dim l As Double
                     Dim n_thep As Integer
                     Dim SD_thep As String
@@ -433,7 +433,7 @@ Public Class Frm_TKT
                                 RowData(3) = .Rows(i).Cells(3).Value
                                 RowData(12) = CDMoc(Val(RowData(4)))
                                 RowData(13) = ""
-                                l = 3 * Val(RowData(1)) + 2 * Val(RowData(2)) + Val(RowData(3)) + Val(RowData(4))
+                                l = 3 * Val(RowData(1)) + 2 * Val(RowData(2)) + Val(RowData(3)) + Val(RowData(12))
                                 SD_thep = "TKT_B51"
                             Case 56 ' xuyen cheo
                                 RowData(0) = .Rows(i).Cells(0).Value 'kieu'
@@ -508,6 +508,8 @@ Public Class Frm_TKT
                                 RowData(13) = CDMoc(Val(RowData(4)))
                                 RowData(14) = ""
                                 l = Int(RowData(12) * 2 * RowData(3) + 2 * RowData(13))
+                            Case Else
+                                Continue For
                         End Select
                         ' Slot 7 is column 5 times the count from column 6. Example: 4 and 10 give
                         ' 40.
