@@ -58,6 +58,11 @@ Public Class Frm_TKTmodifile
         Return ""
     End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim oTruong() As String = {DK.Text, L1.Text, L2.Text, L3.Text, L4.Text, L5.Text, SCK.Text, SL.Text}
+        If Not IsNumeric(Kthep.Text) OrElse Array.Exists(oTruong, Function(t) t <> "" AndAlso Not IsNumeric(t)) Then
+            MsgBox(" Hãy kiểm tra thông số đầu vào !!!", MsgBoxStyle.Information, "BELVATRO-Soft")
+            Exit Sub
+        End If
         'Khóa văn bản
         Using acDocLock As DocumentLock = acDoc.LockDocument()
             'Load Block (attach)
@@ -67,12 +72,12 @@ Public Class Frm_TKTmodifile
             '------------------------
             Dim SoheV As String = SH.Text 'So he v
             ' Kthep.Text is converted implicitly, so a bar shape must have been picked first:
-            ' empty or non-numeric text throws here.
+            ' empty or non-numeric text is turned away at the top of this handler.
             Dim DangthepV As Integer = Kthep.Text 'Dang thep v
             Dim A, dL1, dL2, dL3, dL4, dL5 As Double
             Dim SoCK, slK As Integer
-            ' Each empty field falls back to 0; any other non-numeric text throws on the implicit
-            ' conversion.
+            ' Each empty field falls back to 0; any other non-numeric text is turned away at the
+            ' top of this handler.
             If DK.Text = "" Then A = 0 Else A = DK.Text
             If L1.Text = "" Then dL1 = 0 Else dL1 = L1.Text
             If L2.Text = "" Then dL2 = 0 Else dL2 = L2.Text
