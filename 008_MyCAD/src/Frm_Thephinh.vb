@@ -83,11 +83,11 @@ Public Class Frm_Thephinh
                                     MyArr(6) = (((U + 2 * (W1 - D4)) * D4) / 1000000000 * 7850) * Val(MyArr(2))
                                     MyArr(7) = Val(MyArr(6)) * Val(MyArr(4))
                                 Else
-                                    Dim KT_TG As Double = B1
-                                    B1 = B2
-                                    B2 = KT_TG
-                                    MyArr(1) = D1 & B2 & "X" & B1 & "X" & D3 & "X" & D2
-                                    MyArr(6) = (((B1 * B2) - ((B1 - D3) * (B2 - 2 * D2))) * 7850 * Val(MyArr(2))) / 1000000000
+                                    Dim KT_TG As Double = U
+                                    U = W1
+                                    W1 = KT_TG
+                                    MyArr(1) = "C-" & U & "X" & W1 & "X" & D4
+                                    MyArr(6) = (((U + 2 * (W1 - D4)) * D4) / 1000000000 * 7850) * Val(MyArr(2))
                                     MyArr(7) = Val(MyArr(6)) * Val(MyArr(4))
                                 End If
                             Case 506
