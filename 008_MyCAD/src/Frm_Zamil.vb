@@ -11,6 +11,12 @@ Public Class Frm_Zamil
         LocChuoiVanBan(TD_CHANCOT.Text, H_chan, tyle_chan, B_chan, cdtd_chan, 0)
         Dim cdtd_dinh As Double, tyle_dinh As Double, H_dinh As Double, B_dinh As Double
         LocChuoiVanBan(TD_DINHCOT.Text, H_dinh, tyle_dinh, B_dinh, cdtd_dinh, 0)
+        Dim H_cot As Double
+        Try
+            H_cot = CDbl(T_DINHCOT.Text)
+        Catch ex As InvalidCastException
+            Exit Sub
+        End Try
 
         ' Hidden so the drawing is reachable for the pick.
         Me.Hide()
@@ -26,18 +32,18 @@ Public Class Frm_Zamil
 
             SetLayer3(La_ThepChu, La_ThepChu_mau, True)
             PointList.Add(New Point2d(x0, y0))
-            ' T_DINHCOT.Text is converted to Double implicitly, so non-numeric text throws here. A
+            ' H_cot holds T_DINHCOT.Text already converted to Double before the form was hidden. A
             ' pick at (0,0) with 8000 gives a rectangle cdtd_chan wide and 8000 tall.
-            PointList.Add(New Point2d(x0, y0 + T_DINHCOT.Text))
-            PointList.Add(New Point2d(x0 + cdtd_chan, y0 + T_DINHCOT.Text))
+            PointList.Add(New Point2d(x0, y0 + H_cot))
+            PointList.Add(New Point2d(x0 + cdtd_chan, y0 + H_cot))
             PointList.Add(New Point2d(x0 + cdtd_chan, y0))
 
             Dim id As ObjectId = AddPolyLine(BT, PointList, True)
             ' The second outline starts on the first one's right edge.
             PointList.Clear()
             PointList.Add(New Point2d(x0 + cdtd_chan, y0))
-            PointList.Add(New Point2d(x0 + cdtd_chan, y0 + T_DINHCOT.Text))
-            PointList.Add(New Point2d(x0 + cdtd_chan + H_dinh - 2 * cdtd_dinh, y0 + T_DINHCOT.Text))
+            PointList.Add(New Point2d(x0 + cdtd_chan, y0 + H_cot))
+            PointList.Add(New Point2d(x0 + cdtd_chan + H_dinh - 2 * cdtd_dinh, y0 + H_cot))
             PointList.Add(New Point2d(x0 + cdtd_chan + H_chan - 2 * cdtd_chan, y0))
             id = AddPolyLine(BT, PointList, True)
 
