@@ -19,6 +19,7 @@ Public Class Frm_dinhvicoc
             If CDbl(T_Thapphan.Text) > 10 Then
                 MsgBox(" Không nhập quá 10 đơn vị !!.", vbInformation, "BELVATRO-Soft")
                 T_đổiTP.Text = "NOT"
+                Exit Sub
             End If
             If CDbl(T_Thapphan.Text) < 0 Then
                 MsgBox(" Không được nhập số <0", vbInformation, "BELVATRO-Soft")
@@ -59,8 +60,10 @@ Public Class Frm_dinhvicoc
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        My.Settings.CocSoTP = CInt(T_Thapphan.Text)
-        My.Settings.Save()
+        If T_Thapphan.Text <> "" AndAlso CDbl(T_Thapphan.Text) <= 10 Then
+            My.Settings.CocSoTP = CInt(T_Thapphan.Text)
+            My.Settings.Save()
+        End If
         ' Drawing goes on only if KTKO or KIEMTRAUPDATE returns True. Otherwise frmk is shown
         ' and the click ends.
         If _3T_Sec.Updatenew.KTKO() = False Then
@@ -124,7 +127,7 @@ Public Class Frm_dinhvicoc
         Dim Sothapphan As String
         Dim songuyen As Integer
 
-        If T_Thapphan.Text <> "" Then
+        If Val(T_Thapphan.Text) <= 10 Then
             songuyen = Int(T_Thapphan.Text)
         End If
 
