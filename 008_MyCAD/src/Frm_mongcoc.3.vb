@@ -169,7 +169,7 @@ Partial Public Class Frm_mongcoc
                     Next
                     'Sap xep
                     For STT = 0 To DGPhu.RowCount - 2
-                        For STT1 = STT + 1 To DGPhu.RowCount - 3
+                        For STT1 = STT + 1 To DGPhu.RowCount - 2
                             ' Only cell 1 is swapped. Column 0 of DGPhu no longer pairs with its Y
                             ' after sorting, and only column 1 is read afterwards.
                             If TongCode(DGPhu.Rows(STT1).Cells(1).Value) < TongCode(DGPhu.Rows(STT).Cells(1).Value) Then
@@ -214,9 +214,11 @@ Partial Public Class Frm_mongcoc
                     If Phia = 2 Then
                         For STT1 = 0 To DGPhu.RowCount - 2
                             If (STT1 + 1 <= DGPhu.RowCount - 2) Then
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY, 0), New Point3d(toadothepX + dcx + 300, toadotheoY - 100, 0), MyFunction.Ehuong.Phai, 150, Nothing)
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value), 0), New Point3d(toadothepX + dcx + 300, toadotheoY, 0), MyFunction.Ehuong.Phai, 150, Nothing)
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value), 0), New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value) + 100, 0), MyFunction.Ehuong.Phai, 150, Nothing)
+                                If CDbl(DGPhu.Rows(STT1).Cells(1).Value) < CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value) Then
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY, 0), New Point3d(toadothepX + dcx + 300, toadotheoY - 100, 0), MyFunction.Ehuong.Phai, 150, Nothing)
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value), 0), New Point3d(toadothepX + dcx + 300, toadotheoY, 0), MyFunction.Ehuong.Phai, 150, Nothing)
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value), 0), New Point3d(toadothepX + dcx + 300, toadotheoY + CDbl(DGPhu.Rows(STT1 + 1).Cells(1).Value) + 100, 0), MyFunction.Ehuong.Phai, 150, Nothing)
+                                End If
                             End If
                         Next
                     End If
@@ -371,7 +373,7 @@ Partial Public Class Frm_mongcoc
                     Next
                     'Sap xep
                     For STT = 0 To DGPhu.RowCount - 2
-                        For STT1 = STT + 1 To DGPhu.RowCount - 3
+                        For STT1 = STT + 1 To DGPhu.RowCount - 2
                             ' Only cell 0 is swapped here, and only column 0 is read afterwards.
                             If TongCode(DGPhu.Rows(STT1).Cells(0).Value) < TongCode(DGPhu.Rows(STT).Cells(0).Value) Then
                                 tamp = DGPhu.Rows(STT).Cells(0).Value
@@ -411,9 +413,11 @@ Partial Public Class Frm_mongcoc
                     If Phia = 2 Then
                         For STT1 = 0 To DGPhu.RowCount - 2
                             If (STT1 + 1 <= DGPhu.RowCount - 2) Then
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX, toadotheoY + yMax + 300, 0), New Point3d(toadothepX - 100, toadotheoY + yMax + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX, toadotheoY + yMax + 300, 0), New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value), toadotheoY + yMax + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
-                                MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value), toadotheoY + 300, 0), New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value) + 100, toadotheoY + yMax + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
+                                If CDbl(DGPhu.Rows(STT1).Cells(0).Value) < CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value) Then
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX, toadotheoY + dcy + 300, 0), New Point3d(toadothepX - 100, toadotheoY + dcy + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX, toadotheoY + dcy + 300, 0), New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value), toadotheoY + dcy + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
+                                    MyEntity.AddDimRotated(BlockTable, New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value), toadotheoY + dcy + 300, 0), New Point3d(toadothepX + CDbl(DGPhu.Rows(STT1 + 1).Cells(0).Value) + 100, toadotheoY + dcy + 300, 0), MyFunction.Ehuong.Tren, 150, Nothing)
+                                End If
                             End If
                         Next
                     End If
@@ -1012,7 +1016,7 @@ Partial Public Class Frm_mongcoc
                     Next
 
                     For dem = 1 To UBound(TDD)
-                        MyEntity.ChenBL(BlockTable, False, DataGridViewstr, New Point3d(TDD(dem).X, TDD(dem).Y, 0), "BELVATRO-Thepchu", Dk3, La_ThepChu)
+                        MyEntity.ChenBL(BlockTable, False, DataGridViewstr, New Point3d(TDD(dem).X, TDD(dem).Y, 0), "BELVATRO-Thepchu", Dk4, La_ThepChu)
                     Next
 
                     MyLayer.SetLayer(La_Netmanh, La_Netmanh_mau, True)
@@ -1256,9 +1260,9 @@ Partial Public Class Frm_mongcoc
 
             If CB_TCT.Checked Then
                 ' The stirrup body is the inner height less the four bar sizes. The count is a
-                ' grid over the plan: dcx 2000, dcy 1500 and Kc_Gia 300 give (6 - 1) * (5 - 1) =
+                ' grid over the plan: dcx 2000, dcy 1500 and Kc_CT 300 give (6 - 1) * (5 - 1) =
                 ' 20.
-                DataGridView2.Rows.Add("CT", Cao_dai - 100 - 2 * B - Dk1 - Dk3 - Dk2 - Dk4, 200, 200, 0, Dk_CT, (Int(dcx / Kc_Gia) - 1) * (Int(dcy / Kc_Gia) - 1), sobo, 2)
+                DataGridView2.Rows.Add("CT", Cao_dai - 100 - 2 * B - Dk1 - Dk3 - Dk2 - Dk4, 200, 200, 0, Dk_CT, (Int(dcx / Kc_CT) - 1) * (Int(dcy / Kc_CT) - 1), sobo, 2)
             End If
 
             Bl = X_mc + dcx / 2 - 2125
@@ -1312,10 +1316,10 @@ Partial Public Class Frm_mongcoc
             acText.AlignmentPoint = New Point3d(Bl + 125, Bs + ((DataGridView2.RowCount - 1) * 10 * 25) / 2, 0)
 
         Finally
+            acTrans_close()
             If (Not Lock Is Nothing) Then Lock.Dispose()
         End Try
         acEd.WriteMessage(vbLf & "BELVATRO-Tran Van Binh: Thanks for using ^^" & vbLf)
-        acTrans_close()
 
     End Sub
 
