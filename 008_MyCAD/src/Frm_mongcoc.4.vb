@@ -33,6 +33,7 @@ Partial Public Class Frm_mongcoc
         If xoa = True Then bm.Clear(Panel1.BackColor)
         bm.DrawLine(pen1, X1, Y1, X2, Y2)
         bm.Dispose()
+        pen1.Dispose()
     End Sub
     Sub Veline2(ByRef mau As Color, ByRef beday As Double, ByRef pt1 As Point, ByRef pt2 As Point) 'pt1 to pt2 
         Dim pen1 As New Pen(mau, beday)
@@ -40,6 +41,7 @@ Partial Public Class Frm_mongcoc
         bm.SmoothingMode = SmoothingMode.HighQuality
         bm.DrawLine(pen1, pt1, pt2)
         bm.Dispose()
+        pen1.Dispose()
     End Sub
     Sub Veline3(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByRef X2 As Integer, ByRef Y2 As Integer) 'X1, Y1 to X2, Y2 duong net dut
         Dim pen1 As New Pen(mau, beday)
@@ -49,6 +51,7 @@ Partial Public Class Frm_mongcoc
         bm.SmoothingMode = SmoothingMode.HighQuality
         bm.DrawLine(pen1, X1, Y1, X2, Y2)
         bm.Dispose()
+        pen1.Dispose()
     End Sub
     Sub Verectange(ByRef mau As Color, ByRef beday As Double, ByRef berong As Double, ByRef chieudai As Double, ByVal xoa As Boolean) 'hinh chu nhat
         Dim pen1 As New Pen(mau, beday)
@@ -80,12 +83,14 @@ Partial Public Class Frm_mongcoc
         Dim kz = Round(0.2 * DK, 0)
         Dim point2 = New Point(X1 - kz - DK / 2, Y1)
         Dim point3 = New Point(X1 + kz + DK / 2, Y1)
-        bm.DrawLine(New Pen(Color.Blue, 1), point2, point3)
+        bm.DrawLine(Pens.Blue, point2, point3)
 
         Dim point4 = New Point(X1, Y1 - kz - DK / 2)
         Dim point5 = New Point(X1, Y1 + kz + DK / 2)
-        bm.DrawLine(New Pen(Color.Blue, 1), point4, point5)
+        bm.DrawLine(Pens.Blue, point4, point5)
         bm.Dispose()
+        pen1.Dispose()
+        brush1.Dispose()
     End Sub
     Sub Vecot(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef B As Double, ByRef H As Double, Optional ByVal xoa As Boolean = False) 'hinh chu nhat
         Dim brush1 As Brush = New System.Drawing.SolidBrush(mau)
@@ -98,6 +103,7 @@ Partial Public Class Frm_mongcoc
         Dim rectangle = New Rectangle(point, size)
         bm.FillRectangle(brush1, rectangle)
         bm.Dispose()
+        brush1.Dispose()
     End Sub
     Sub Vecottron(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByVal radius As Integer) 'cot tron(o giua cot)
         Dim pen1 As New Pen(mau, beday)
@@ -108,6 +114,8 @@ Partial Public Class Frm_mongcoc
         Dim rect = New Rectangle(X1 - radius / 2, Y1 - radius / 2, radius, radius)
         bm.FillEllipse(brush1, rect)
         bm.Dispose()
+        pen1.Dispose()
+        brush1.Dispose()
     End Sub
     Sub Vecocnhoi(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByVal radius As Integer) 'cot tron(o giua cot) co nhoi
         Dim pen1 As New Pen(mau, beday)
@@ -120,13 +128,15 @@ Partial Public Class Frm_mongcoc
         Dim kz = Round(0.2 * radius, 0)
         Dim point2 = New Point(X1 - kz - radius / 2, Y1)
         Dim point3 = New Point(X1 + kz + radius / 2, Y1)
-        bm.DrawLine(New Pen(Color.Blue, 1), point2, point3)
+        bm.DrawLine(Pens.Blue, point2, point3)
 
         Dim point4 = New Point(X1, Y1 - kz - radius / 2)
         Dim point5 = New Point(X1, Y1 + kz + radius / 2)
-        bm.DrawLine(New Pen(Color.Blue, 1), point4, point5)
+        bm.DrawLine(Pens.Blue, point4, point5)
 
         bm.Dispose()
+        pen1.Dispose()
+        brush1.Dispose()
     End Sub
     Sub Vecoclytam(ByRef mau As Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByVal radius As Integer, ByVal Tle As Double) 'Coc ly tam
         Dim pen1 As New Pen(mau, beday)
@@ -142,13 +152,14 @@ Partial Public Class Frm_mongcoc
         Dim kz = Round(0.2 * radius, 0)
         Dim point2 = New Point(X1 - kz - radius / 2, Y1)
         Dim point3 = New Point(X1 + kz + radius / 2, Y1)
-        bm.DrawLine(New Pen(Color.Blue, 1), point2, point3)
+        bm.DrawLine(Pens.Blue, point2, point3)
 
         Dim point4 = New Point(X1, Y1 - kz - radius / 2)
         Dim point5 = New Point(X1, Y1 + kz + radius / 2)
-        bm.DrawLine(New Pen(Color.Blue, 1), point4, point5)
+        bm.DrawLine(Pens.Blue, point4, point5)
 
         bm.Dispose()
+        pen1.Dispose()
     End Sub
     Sub DrawCircle(ByRef mau As Color, ByRef beday As Double, ByVal centerX As Single, ByVal centerY As Single, _
                    ByVal radius As Single)
@@ -183,6 +194,8 @@ Partial Public Class Frm_mongcoc
         bm.DrawString(TenBL, _
              drawFont1, brush1, X1, Y1)
         bm.Dispose()
+        drawFont1.Dispose()
+        brush1.Dispose()
     End Sub
     Public Function SOnguyen(ByVal X As Object) As Integer
         Try
