@@ -24,6 +24,7 @@ Partial Public Class Frm_mongcoc
 
             'XOA DOI TUONG O "PANEL1"
             g.Clear(Panel1.BackColor)
+            g.Dispose()
             '=====> TINH TI LE DE VE 
             Dim i As Integer
             Dim X1max, Y1max As Integer
@@ -38,7 +39,7 @@ Partial Public Class Frm_mongcoc
             Dim Nup As Integer
             ' Scale so the larger extent fills 300 px. For example, X1max 2000 and Y1max 1000 give
             ' TLe 0.15 and Nup 1. With both maxima 0 the scale is infinite, and any exception that
-            ' follows is swallowed by the empty Catch.
+            ' follows is reported on the command line by the Catch.
             If X1max <= Y1max Then
                 TLe = 300 / Y1max
                 Nup = 0
@@ -200,7 +201,7 @@ Partial Public Class Frm_mongcoc
             End If
 
         Catch ex As Exception
-
+            If Me.Visible Then SentMessage(ex.Message)
         End Try
     End Sub
 
@@ -233,6 +234,11 @@ Partial Public Class Frm_mongcoc
             DoHoa()
         Catch ex As Exception
         End Try
+    End Sub
+
+    Private Sub Frm_mongcoc_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Panel1.Update()
+        DoHoa()
     End Sub
     '===============V====================
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
