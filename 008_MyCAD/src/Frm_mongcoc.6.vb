@@ -81,9 +81,9 @@ Partial Public Class Frm_mongcoc
                 ' relative to the cap origin.
                 PP2.BasePoint = Toado0
                 Prs = acEd.GetPoint(PP2)
-                ' Any status other than OK leaves through Exit Sub, so the closing (0,0) row below
-                ' is added only when the outline returns to its start or the loop ends.
-                If Prs.Status <> PromptStatus.OK Then Exit Sub
+                ' Any status other than OK leaves the loop, so the closing (0,0) row below is
+                ' still added when the outline is ended early, returns to its start or the loop ends.
+                If Prs.Status <> PromptStatus.OK Then Exit For
                 Toadothu = Prs.Value
                 If Prs.Status = PromptStatus.Cancel Then Exit For
                 If Prs.Status = PromptStatus.None Then Exit For
