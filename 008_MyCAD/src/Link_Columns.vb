@@ -52,12 +52,13 @@ Public Module Link_Columns
                     End If
 1:
                 Next
+                acEd.WriteMessage(vbLf & "BELVATRO-Soft: Đã xóa xong liên kết!" & vbLf)
             Else
                 Exit Sub
             End If
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            acEd.WriteMessage(vbLf & "BELVATRO-Soft: " & ex.Message & vbLf)
         Finally
-            acEd.WriteMessage(vbLf & "BELVATRO-Soft: Đã xóa xong liên kết!" & vbLf)
             ' Finally runs on every path, including Exit Sub, so the transaction is always closed.
             acTrans_close()
         End Try
