@@ -22,20 +22,21 @@ Public Class LoadApp
     <CommandMethod(cm_LoadMe)> _
     Public Sub subcm_LoadMe()
 
-        Try
-            ' Get applications key
-            Dim key As RegistryKey
-            Dim keyApp As RegistryKey
+        ' Get applications key
+        Dim key As RegistryKey = Nothing
+        Dim keyApp As RegistryKey = Nothing
+        Dim keyRoot As RegistryKey = Nothing
 
+        Try
             ' Reg key strings
             Dim subkeys As String()
             Dim subkey As String
 
             ' Get the value of registry current user AutoCAD root 
-            keyApp = Registry.CurrentUser.OpenSubKey(MyCAD.RegistyRootKey)
+            keyRoot = Registry.CurrentUser.OpenSubKey(MyCAD.RegistyRootKey)
 
             ' Open the applications key of AutoCAD
-            key = keyApp.OpenSubKey("Applications", True)
+            key = keyRoot.OpenSubKey("Applications", True)
 
             ' Get the subkeys
             subkeys = key.GetSubKeyNames
@@ -73,6 +74,10 @@ Public Class LoadApp
             ' Display exception 
             MsgBox(ex.Message)
 
+        Finally
+            If keyApp IsNot Nothing Then keyApp.Close()
+            If key IsNot Nothing Then key.Close()
+            If keyRoot IsNot Nothing Then keyRoot.Close()
         End Try
 
     End Sub
@@ -83,11 +88,11 @@ Public Class LoadApp
     <CommandMethod(cm_UnLoadMe)> _
     Public Sub subcm_UnLoadMe()
 
-        Try
+        ' Get applications key
+        Dim key As RegistryKey = Nothing
+        Dim keyApp As RegistryKey = Nothing
 
-            ' Get applications key
-            Dim key As RegistryKey
-            Dim keyApp As RegistryKey
+        Try
 
             ' Get the value of registry current user AutoCAD root 
             keyApp = Registry.CurrentUser.OpenSubKey(MyCAD.RegistyRootKey)
@@ -102,6 +107,11 @@ Public Class LoadApp
             key.Close()
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.ArgumentException
+            ' Application is not registered, nothing to remove
+        Finally
+            If key IsNot Nothing Then key.Close()
+            If keyApp IsNot Nothing Then keyApp.Close()
         End Try
 
     End Sub
