@@ -21,6 +21,7 @@ Public Class Module_DoHoa
         graphic.DrawLine(pen, X1, Y1, X2, Y2)
 
         graphic.Dispose()
+        pen.Dispose()
 
     End Sub
     Public Shared Sub Veline2(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef pt1 As Point, ByRef pt2 As Point, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -30,6 +31,7 @@ Public Class Module_DoHoa
         graphic.SmoothingMode = SmoothingMode.HighQuality
         graphic.DrawLine(pen, pt1, pt2)
         graphic.Dispose()
+        pen.Dispose()
 
     End Sub
     Public Shared Sub Veline3(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, ByRef X2 As Integer, ByRef Y2 As Integer, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -41,6 +43,7 @@ Public Class Module_DoHoa
         graphic.SmoothingMode = SmoothingMode.HighQuality
         graphic.DrawLine(pen, X1, Y1, X2, Y2)
         graphic.Dispose()
+        pen.Dispose()
 
     End Sub
     Public Shared Sub Verectange(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef berong As Double, ByRef chieudai As Double, ByVal xoa As Boolean, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -55,6 +58,7 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(top_left, size)
         graphic.DrawRectangle(pen, create_rect)
         graphic.Dispose()
+        pen.Dispose()
 
     End Sub
     Public Shared Sub Vecoc(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef DK As Double, ByVal xoa As Boolean, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -70,6 +74,8 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(top_left, size)
         graphic.FillRectangle(brush, create_rect)
         graphic.Dispose()
+        brush.Dispose()
+        pen.Dispose()
 
     End Sub
     Public Shared Sub Vecot(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Double, ByRef Y1 As Double, ByRef B As Double, ByRef H As Double, ByVal xoa As Boolean, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -83,6 +89,7 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(top_left, size)
         graphic.FillRectangle(brush, create_rect)
         graphic.Dispose()
+        brush.Dispose()
 
     End Sub
     Public Shared Sub Vecocnhoi(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Integer, _
@@ -94,6 +101,8 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(CInt(X1 - radius / 2), CInt(Y1 - radius / 2), radius, radius)
         graphic.FillEllipse(brush, create_rect)
         graphic.Dispose()
+        brush.Dispose()
+        pen.Dispose()
     End Sub
     Public Shared Sub Vecoclytam(ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Integer, _
                          ByRef Y1 As Integer, ByVal radius As Integer, ByVal Tle As Double, ByVal Panel1 As System.Windows.Forms.Panel)
@@ -106,6 +115,7 @@ Public Class Module_DoHoa
         graphic.DrawEllipse(pen, create_rect)
         graphic.DrawEllipse(pen, create_rect2)
         graphic.Dispose()
+        pen.Dispose()
     End Sub
     Public Shared Function SOnguyen(X As Object) As Integer
         Try
@@ -149,6 +159,8 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(CInt(X1 - radius / 2), CInt(Y1 - radius / 2), radius, radius)
         graphic.DrawEllipse(pen, create_rect)
         graphic.Dispose()
+        brush.Dispose()
+        pen.Dispose()
     End Sub
     Public Shared Function Vedohoacottron(ByVal panel1 As System.Windows.Forms.Panel, ByRef mau As System.Drawing.Color, ByRef beday As Double, ByRef X1 As Integer, ByRef Y1 As Integer, _
                                    ByVal radius As Integer) As Object
@@ -160,6 +172,8 @@ Public Class Module_DoHoa
         Dim create_rect As New Rectangle(X1, Y1, radius, radius)
         graphic.DrawEllipse(pen, create_rect)
         graphic.Dispose()
+        brush.Dispose()
+        pen.Dispose()
     End Function
 
 End Class
