@@ -60,7 +60,7 @@ Public Module Module_Giangmong
                         ' If the "Thanh" data has no string entry, value stays 0.
                         value = 0
                         Dim rb As ResultBuffer = BR.GetXDataForApplication("Thanh")
-                        For Each TV As TypedValue In rb
+                        For Each TV As TypedValue In If(rb, New ResultBuffer())
                             ' Only ASCII string entries are kept, and each one overwrites the
                             ' last, so the form shows the final string in the "Thanh" data.
                             If (TV.TypeCode = CInt(DxfCode.ExtendedDataAsciiString)) Then
@@ -76,7 +76,7 @@ Public Module Module_Giangmong
                         ' Takes the text between "BEKE" and "SHAPE" and drops the one character
                         ' just before "SHAPE". For example, with BEKE at 5 and SHAPE at 12, it
                         ' reads from 9 for 12-1-5-4 = 2 characters.
-                        frm1.BEKE.Text = Mid(value, viTriBeke + 4, viTriShape - 1 - viTriBeke - 4)
+                        If viTriBeke > 0 And viTriShape >= viTriBeke + 5 Then frm1.BEKE.Text = Mid(value, viTriBeke + 4, viTriShape - 1 - viTriBeke - 4)
                         Dim viTriGach As Integer
                         viTriGach = InStr(value, "-")
                         If viTriGach <> 0 Then
@@ -129,12 +129,13 @@ Public Module Module_Giangmong
             If BlkDef.Name = "00.TT-Title" Then
                 Exit For
             End If
+            acTrans_close()
             Exit Sub
         Next
         Dim HandleText, TieuDe, NoiDung As String
 1:
-        ' HandleText ends up holding the handle of the last selected block, and every form opened
-        ' below gets that handle.
+        ' HandleText starts with the handle of the last selected block; each form opened
+        ' below gets the handle of its own block.
         For Each ObjID As SelectedObject In acSSet
             Dim BRs As BlockReference = CType(acTrans.GetObject(ObjID.ObjectId, OpenMode.ForRead), BlockReference)
             HandleText = BRs.Handle.ToString
@@ -142,6 +143,7 @@ Public Module Module_Giangmong
         Try
             For Each ObjID As SelectedObject In acSSet
                 Dim BR As BlockReference = CType(acTrans.GetObject(ObjID.ObjectId, OpenMode.ForRead), BlockReference)
+                HandleText = BR.Handle.ToString
                 Dim BlkDef As BlockTableRecord = CType(acTrans.GetObject(BR.BlockTableRecord, OpenMode.ForRead), BlockTableRecord)
                 Dim BlkDef1 As BlockTableRecord = CType(acTrans.GetObject(BR.DynamicBlockTableRecord, OpenMode.ForRead), BlockTableRecord)
                 Dim AttColl As AttributeCollection
@@ -156,7 +158,7 @@ Public Module Module_Giangmong
                     End If
                 Next
                 ' The first three characters of the title are dropped.
-                TieuDe = Right(TieuDe, Len(TieuDe) - 3)
+                If Len(TieuDe) >= 3 Then TieuDe = Right(TieuDe, Len(TieuDe) - 3)
                 Dim viTriL, viTriSL As Double
                 Dim ChieuDai, SoLuong As String
                 viTriL = InStr(NoiDung, "L=")
@@ -171,7 +173,7 @@ Public Module Module_Giangmong
                     frm_T.HA.Text = HandleText
                     frm_T.Show()
                 Else
-                    ChieuDai = Mid(NoiDung, viTriL + 2, viTriSL - 6)
+                    ChieuDai = Mid(NoiDung, viTriL + 2, Math.Max(0, viTriSL - viTriL - 4))
                     ' Everything after "SL=" is taken, then ")" is removed. For example, "L=1200
                     ' SL=4)" has SL= at 8 and length 12, so Right(…, 2) gives "4)" and then "4".
                     SoLuong = Right(NoiDung, Len(NoiDung) - viTriSL - 2)
