@@ -310,7 +310,7 @@ Public Module Module_System
             ' Windows paths ignore case, so this reads the same folder that was checked above as
             ' "BELVATRO-soft".
             Dim lines() As String = IO.File.ReadAllLines("C:\BELVATRO-Soft\BELVATRO-soft.lsp")
-            For i = 0 To UBound(lines) - 1
+            For i = 0 To UBound(lines)
                 ' Contains matches substrings, so a command name that contains another must be
                 ' tested first: SUATHEPTHANH and SUATHEPHINH come before SUATHEP, and TONGHOPTHEP2
                 ' before TONGHOPTHEP. Only the first match on each line is used.
@@ -440,7 +440,7 @@ Public Module Module_System
                 My.Settings.optruefalse = True
                 My.Settings.Save()
             End If
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
         End Try
     End Sub
     Public Sub subTestMatcat()
@@ -579,6 +579,7 @@ Public Module Module_System
             MyEntity.Delete(Idline)
 
         Catch oEx As Autodesk.AutoCAD.Runtime.Exception
+            SentMessage(oEx.Message)
         Finally
             acTrans_close()
         End Try
@@ -614,14 +615,14 @@ Public Module Module_System
                     ' Get insertion point
                     Dim insertionPoint As Point3d = New Autodesk.AutoCAD.Geometry.Point3d(XAxis(3), YAxis(3), ZAxis(3))
                     'Get insertion angle
-                    Dim insertionAngle As Double = Math.Atan((YAxis(0) / XAxis(0)))
+                    Dim insertionAngle As Double = Math.Atan2(YAxis(0), XAxis(0))
                     'Get insertion Scale
                     Dim insertionScaleX As Double = (XAxis(0) / Math.Cos(insertionAngle))
                     ' For a block rotated 30 degrees with scale 2, row 0 starts with 2cos30 =
-                    ' 1.732 and row 1 with 2sin30 = 1. Atan(1/1.732) gives 30 degrees and
+                    ' 1.732 and row 1 with 2sin30 = 1. Atan2(1, 1.732) gives 30 degrees and
                     ' 1.732/cos30 gives an X scale of 2. YAxis(1) is also 2cos30, so the Y scale
-                    ' divides by the same cosine. Math.Atan only returns angles from -90 to 90
-                    ' degrees.
+                    ' divides by the same cosine. Math.Atan2 uses both signs, so it returns
+                    ' angles over the full circle.
                     Dim insertionScaleY As Double = (YAxis(1) / Math.Cos(insertionAngle))
                     ' For a block rotated only in its own plane, this entry is untouched by the
                     ' rotation and is the Z scale as is.
