@@ -34,9 +34,10 @@ Public Module Module_TKS
                     propAllowedValues = pDynamicBlockReferenceProperty.GetAllowedValues()
                     If pDynamicBlockReferenceProperty.PropertyName = "Visibility" _
                          And pDynamicBlockReferenceProperty.ReadOnly = False Then
-                        ' Only the first value switches to the second. Any other state goes back
-                        ' to the first, so at least two allowed values are needed.
-                        If pDynamicBlockReferenceProperty.Value.ToString = propAllowedValues(0).ToString Then
+                        ' Only the first value switches to the second, when a second exists. Any other
+                        ' state goes back to the first.
+                        If pDynamicBlockReferenceProperty.Value.ToString = propAllowedValues(0).ToString _
+                             AndAlso propAllowedValues.Length > 1 Then
                             pDynamicBlockReferenceProperty.Value = propAllowedValues(1)
                             MsgBox(pDynamicBlockReferenceProperty.Value)
                         Else
