@@ -44,9 +44,7 @@ Public Class Frm_Layer
                 ' A missing or unreadable file throws here, which sends control to the catch that
                 ' opens the file for manual editing.
                 Dim MauLspMoi() As String = System.IO.File.ReadAllLines("C:\BELVATRO-Soft\BELVATRO-soft.lsp") ' Đọc file Lsp
-                ' The bound stops one short of the last index, so the last line of the file is
-                ' never matched and a command defined there keeps its old short name.
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     ' The search includes the surrounding quotes, so "BELVATRO-SUATHEP" does not
                     ' also match "BELVATRO-SUATHEPTHANH" or "BELVATRO-SUATHEPHINH". Binary compare
                     ' makes the match case-sensitive. InStr returns 0 when there is no match and a
@@ -60,49 +58,49 @@ Public Class Frm_Layer
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VECOT""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VC.Text & "() (command ""BELVATRO-VECOT""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VEDAICOC""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VMC.Text & "() (command ""BELVATRO-VEDAICOC""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VEGIANGMONG""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VG.Text & "() (command ""BELVATRO-VEGIANGMONG""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-SUABLOCKGIANG""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.SG.Text & "() (command ""BELVATRO-SUABLOCKGIANG""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-THONGKEGIANGMONG""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.TKG.Text & "() (command ""BELVATRO-THONGKEGIANGMONG""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-LINKTHEPCOT""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.LMC.Text & "() (command ""BELVATRO-LINKTHEPCOT""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
 
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VEMONGBANG""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
@@ -110,56 +108,56 @@ Public Class Frm_Layer
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VEMONGDON""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VMD.Text & "() (command ""BELVATRO-VEMONGDON""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-IN""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.INAN.Text & "() (command ""BELVATRO-IN""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-NETBO""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.NETBO.Text & "() (command ""BELVATRO-NETBO""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-SUATHEPTHANH""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.QD.Text & "() (command ""BELVATRO-SUATHEPTHANH""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-SUATHEP""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.QE.Text & "() (command ""BELVATRO-SUATHEP""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-SUATHEPHINH""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.QG.Text & "() (command ""BELVATRO-SUATHEPHINH""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-TINHTONGTHEP""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.QF.Text & "() (command ""BELVATRO-TINHTONGTHEP""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     ' "BELVATRO-TONGHOPTHEP" with its closing quote does not match lines for
                     ' "BELVATRO-TONGHOPTHEP2", so the two loops never overwrite each other's line.
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-TONGHOPTHEP""", vbBinaryCompare) 'Tìm châu có trên file lsp k
@@ -168,56 +166,56 @@ Public Class Frm_Layer
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-TONGHOPTHEP2""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.THT2.Text & "() (command ""BELVATRO-TONGHOPTHEP2""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-XACLAPTHONGKE""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.XLTK.Text & "() (command ""BELVATRO-XACLAPTHONGKE""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VEVACH""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VV.Text & "() (command ""BELVATRO-VEVACH""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-DANHSOCOC""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.DSC.Text & "() (command ""BELVATRO-DANHSOCOC""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-DINHVICOC""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.DVC.Text & "() (command ""BELVATRO-DINHVICOC""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-VELANHTO""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.VLT.Text & "() (command ""BELVATRO-VELANHTO""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-THONGKELANHTO""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.TKLT.Text & "() (command ""BELVATRO-THONGKELANHTO""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     ' Because the compare is binary, this mixed-case name must appear in the file
                     ' exactly as written here.
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-DinhViprokon""", vbBinaryCompare) 'Tìm châu có trên file lsp k
@@ -226,21 +224,21 @@ Public Class Frm_Layer
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-THONGKESAN""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.TKS.Text & "() (command ""BELVATRO-THONGKESAN""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-THONGKECAUKIEN""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.TKCK.Text & "() (command ""BELVATRO-THONGKECAUKIEN""))"
                         MauLspMoi(I) = ChuoiMoiThay
                     End If
                 Next
-                For I = 0 To UBound(MauLspMoi) - 1
+                For I = 0 To UBound(MauLspMoi)
                     Dim chuoi As Double = InStr(MauLspMoi(I), """BELVATRO-THONGKEDANHMUC""", vbBinaryCompare) 'Tìm châu có trên file lsp k
                     If chuoi <> 0 Then
                         Dim ChuoiMoiThay As String = "(defun c:" & Me.TKDM.Text & "() (command ""BELVATRO-THONGKEDANHMUC""))"

@@ -51,7 +51,6 @@ Public Module Module_layer
             frm.DGV_LAYER.Rows.Add("Layer Block Bảng", "TT-BlockKhung", 7)
             frm.DGV_LAYER.Rows.Add("Layer Hatch", "TT-Hatch", 8)
             frm.DGV_LAYER.Rows.Add("Layer Không In", "TT-NotPrint", 7)
-            Autodesk.AutoCAD.ApplicationServices.Application.ShowModelessDialog(frm)
         End If
 
         Dim Kiemtratxt2 As Boolean = Kiemtratxt("C:\BELVATRO-soft\", "BELVATRO-soft.lsp")
@@ -59,7 +58,7 @@ Public Module Module_layer
             Dim File1 As String() = IO.File.ReadAllLines("C:\BELVATRO-Soft\BELVATRO-soft.lsp") 'Đọc dữ liệu
             ' Each line sets at most one button label, taken from the first name in this chain
             ' that it contains.
-            For j As Integer = 0 To UBound(File1) - 1 'Đọc theo hàng
+            For j As Integer = 0 To UBound(File1) 'Đọc theo hàng
                 If File1(j).Contains("BELVATRO-VECOCOT") = True Then
                     frm.VCC.Text = loclenhtat(File1(j))
                 ElseIf File1(j).Contains("BELVATRO-VECOT") = True Then
