@@ -32,12 +32,11 @@ Partial Public Class MyEntity
             Next
             ' mo hay dong
             If close Then PLine.Closed = True
-            ' The entity enters the database here, so a later failure returns ObjectId.Null while
-            ' the polyline stays in the drawing.
+            ' The entity enters the database here, so a later failure erases it and returns
+            ' ObjectId.Null.
             AddPolyLinearcN2 = rec.AppendEntity(PLine)
             ' Works inside acTrans, which this method neither starts nor commits.
             acTrans.AddNewlyCreatedDBObject(PLine, True)
-            PLine.LinetypeScale = tyle
             If dang = 1 Then
                 bd = UBound(vitri)
                 For i As Integer = 0 To UBound(vitri)
@@ -59,10 +58,11 @@ Partial Public Class MyEntity
                     PLine.SetBulgeAt(vitri(i), -0.41421356237309515)  'vong ngoai
                 Next i
             End If
-            ' This is the scale that stays on the entity, since it comes after the tyle
-            ' assignment. Example: LTSCALE 50 gives 200 / 50 = 4.
-            PLine.LinetypeScale = 200 / acCurDB.Ltscale
+            ' Dividing by LTSCALE keeps the dash scale on screen at tyle. Example: tyle 200 with
+            ' LTSCALE 50 gives 200 / 50 = 4.
+            PLine.LinetypeScale = tyle / acCurDB.Ltscale
         Catch ex As Exception
+            XoaDoiTuongDo(AddPolyLinearcN2)
             Return Nothing
         End Try
     End Function
@@ -85,15 +85,14 @@ Partial Public Class MyEntity
             If close Then PLine.Closed = True
             AddPolyLine_hidden = rec.AppendEntity(PLine)
             acTrans.AddNewlyCreatedDBObject(PLine, True)
-            PLine.LinetypeScale = tyle
-            ' This overwrites the line above, so the final scale is always 200 / LTSCALE.
-            PLine.LinetypeScale = 200 / acCurDB.Ltscale
+            PLine.LinetypeScale = tyle / acCurDB.Ltscale
         Catch ex As Exception
             Return Nothing
         End Try
     End Function
 
     Public Shared Function AddPolyLinearcNHa(ByVal rec As BlockTableRecord, ByVal lidiem As Point2dCollection, ByVal vitri() As Integer, ByVal dang As Integer, Optional ByVal close As Boolean = False) As String
+        Dim idPLine As ObjectId
         Try
             If rec Is Nothing Then
                 rec = BlockTable_open()
@@ -109,7 +108,6 @@ Partial Public Class MyEntity
             Next
             ' mo hay dong
             If close Then PLine.Closed = True
-            Dim idPLine As ObjectId
             idPLine = rec.AppendEntity(PLine)
             Dim Ha As Handle
             ' The handle exists as soon as AppendEntity returns, so it can be read before the
@@ -121,7 +119,7 @@ Partial Public Class MyEntity
                 bd = UBound(vitri)
                 For i As Integer = 0 To UBound(vitri)
                     ' Same bulge rules as AddPolyLinearcN2: 1 and 3 are the only special dang
-                    ' values. A failure leaves the polyline appended but returns Nothing.
+                    ' values. A failure erases the polyline and returns Nothing.
                     PLine.SetBulgeAt(vitri(i), 0.41421356237309515) ' (vong ngoai vong tron)
                 Next i
             ElseIf dang = 3 Then
@@ -136,6 +134,7 @@ Partial Public Class MyEntity
                 Next i
             End If
         Catch ex As Exception
+            XoaDoiTuongDo(idPLine)
             Return Nothing
         End Try
     End Function
@@ -158,10 +157,11 @@ Partial Public Class MyEntity
             If close Then PLine.Closed = True
             AddPolyLine_Pro = rec.AppendEntity(PLine)
             acTrans.AddNewlyCreatedDBObject(PLine, True)
-            ' Width applies only to segment 0, from vertex 0 to vertex 1. The other segments keep
-            ' width 0.
-            PLine.SetStartWidthAt(0, LW)
-            PLine.SetEndWidthAt(0, LW)
+            ' Every segment gets width LW.
+            For i As Integer = 0 To PLine.NumberOfVertices - 1
+                PLine.SetStartWidthAt(i, LW)
+                PLine.SetEndWidthAt(i, LW)
+            Next
             ' If layer La does not exist this throws, and the polyline is left appended with
             ' Nothing returned.
             PLine.Layer = La
@@ -201,7 +201,7 @@ Partial Public Class MyEntity
             End If
 
             ' Fails into Nothing when id is null, erased or not an Entity.
-            Dim ent As Entity = acTrans.GetObject(id, OpenMode.ForWrite)
+            Dim ent As Entity = acTrans.GetObject(id, OpenMode.ForRead)
             ConverIDtoHa = ent.Handle.ToString()
         Catch ex As Exception
             Return Nothing
@@ -227,11 +227,12 @@ Partial Public Class MyEntity
     End Function
 
     Public Shared Function AddText_Pro(ByVal rec As BlockTableRecord, ByVal point As Point3d, ByVal str As String, ByVal La As String, ByVal Mau As Integer, ByVal Gocxoay As Double, ByVal kieuchu As ObjectId, ByVal Berong As Double, Optional ByVal chieucao As Double = 0.0) As DBText
+        Dim acDBtext As DBText = Nothing
         Try
             If rec Is Nothing Then
                 rec = BlockTable_open()
             End If
-            Dim acDBtext As New DBText()
+            acDBtext = New DBText()
             acDBtext.Position = point
             If chieucao > 0.0 Then acDBtext.Height = chieucao
             ' Font truyen vao hop thoai
@@ -251,6 +252,7 @@ Partial Public Class MyEntity
             acDBtext.AlignmentPoint = point
             AddText_Pro = acDBtext
         Catch ex As Exception
+            If acDBtext IsNot Nothing Then XoaDoiTuongDo(acDBtext.ObjectId)
         End Try
     End Function
 
@@ -447,12 +449,13 @@ Partial Public Class MyEntity
     End Function
 
     Public Shared Function AddHatch(ByVal rec As BlockTableRecord, ByVal objids As ObjectIdCollection, Optional ByVal tenhacth As String = "ANSI31", Optional ByVal scale As Double = 0.0) As Hatch
+        Dim acHatch As Hatch = Nothing
         Try
             If rec Is Nothing Then
                 rec = BlockTable_open()
             End If
             ' Create the hatch object and append it to the block table record
-            Dim acHatch As New Hatch()
+            acHatch = New Hatch()
             Dim vec As New Vector3d(0.0, 0.0, 1.0)
             acHatch.Normal = vec
             ' The scale is set before SetHatchPattern so the pattern is built at that scale. Zero
@@ -465,8 +468,8 @@ Partial Public Class MyEntity
             ' Associative must be set after the hatch object is appended to the 
             ' block table record and before AppendLoop
             acHatch.Associative = True
-            ' The objects in objids must enclose a closed area. A failure here is swallowed, and
-            ' the hatch stays appended without a boundary.
+            ' The objects in objids must enclose a closed area. A failure here erases the hatch
+            ' and Nothing is returned.
             acHatch.AppendLoop( _
             HatchLoopTypes.Outermost, _
             objids)
@@ -474,8 +477,15 @@ Partial Public Class MyEntity
             acHatch.EvaluateHatch(True)
             AddHatch = acHatch
         Catch ex As Exception
+            If acHatch IsNot Nothing Then XoaDoiTuongDo(acHatch.ObjectId)
         End Try
     End Function
+
+    Private Shared Sub XoaDoiTuongDo(ByVal id As ObjectId)
+        ' Erases an entity that was appended before a later step failed.
+        If id.IsNull OrElse acTrans Is Nothing Then Return
+        acTrans.GetObject(id, OpenMode.ForWrite, False, True).Erase()
+    End Sub
 #End Region
 #End Region
 

@@ -38,10 +38,9 @@ Partial Public Class MyEntity
                 Using vd As Line = New Line(diem1, diem2)
                     btr.AppendEntity(vd)
                     acTrans.AddNewlyCreatedDBObject(vd, True)
-                    vd.LinetypeScale = tyle
-                    ' The effective dash scale is entity scale times LTSCALE. With LTSCALE 10 the
-                    ' line gets 20, so the product stays 200.
-                    vd.LinetypeScale = 200 / MyCAD.acCurDb.Ltscale
+                    ' The effective dash scale is entity scale times LTSCALE. With tyle 200 and
+                    ' LTSCALE 10 the line gets 20, so the product stays 200.
+                    vd.LinetypeScale = tyle / MyCAD.acCurDb.Ltscale
                 End Using
                 acTrans.Commit()
             End Using

@@ -112,7 +112,7 @@ Public Class BeamColumnTests
         p.velanhto_3t()
         Assert.Equal({"2", "150", "2d12", "2d10", "d6a200", "50"}, {Settings.Lanhto_Type, Settings.Lanhto_L2, Settings.Lanhto_SH1, Settings.Lanhto_SH2, Settings.Lanhto_SH3, Settings.TLBVlintel})
         Dim es = Drawn(AddressOf p.Velanhto1, "0,0", "@1000,0")
-        Assert.Equal({"Polyline closed (-100,0)w70 (1150,0)", "DBText (525,0,0) h 150 ""LT-"" Thanh|1250-L1:100-L2:150-BR:220-H:100-A:d6a200-B:2d12-TYPE:2"}, es)
+        Assert.Equal({"Polyline closed (-100,0)w70 (1150,0)w70", "DBText (525,0,0) h 150 ""LT-"" Thanh|1250-L1:100-L2:150-BR:220-H:100-A:d6a200-B:2d12-TYPE:2"}, es)
     End Sub
 
     <Fact>
