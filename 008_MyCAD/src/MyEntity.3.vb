@@ -171,7 +171,7 @@ Partial Public Class MyEntity
                                         dem = dem + 1
                                         blockref.SetDatabaseDefaults()
                                         blockref.ScaleFactors = New Scale3d(Tle, Tle, Tle)
-                                        blockref.Layer = 0
+                                        blockref.Layer = layer
                                     End Using
                                 End If
                             End If
@@ -254,7 +254,7 @@ Partial Public Class MyEntity
                                         dem = dem + 1
                                         blockref.SetDatabaseDefaults()
                                         blockref.ScaleFactors = New Scale3d(Tle, Tle, Tle)
-                                        blockref.Layer = 0
+                                        blockref.Layer = layer
                                     End Using
                                 End If
                             End If
@@ -426,19 +426,16 @@ Partial Public Class MyEntity
                                         blockref.SetDatabaseDefaults()
                                         blockref.ScaleFactors = New Scale3d(Tle, Tle, Tle)
                                         blockref.Layer = 0
-                                        ' The handle is read inside the attribute loop, after
-                                        ' AppendEntity has given the reference one, so it is a
-                                        ' valid value. SetXData therefore runs once per
-                                        ' non-constant attribute. It never runs when CoGT is False
-                                        ' or the block has no such attributes.
-                                        h = blockref.Handle
-                                        ft = h.ToString
-                                        MyProperty.SetXData(rec, ft, Dlieu)
                                     End Using
                                 End If
                             End If
                         Next
                     End If
+                    ' The handle is read after AppendEntity has given the reference one, so it
+                    ' is a valid value. SetXData runs once per insert.
+                    h = blockref.Handle
+                    ft = h.ToString
+                    MyProperty.SetXData(rec, ft, Dlieu)
                 End Using
 
                 'Commit the transaction

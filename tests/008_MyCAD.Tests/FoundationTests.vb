@@ -52,10 +52,10 @@ Public Class FoundationTests
                 "Polyline [TT-NetThay] closed (1000,-2000) (1000,-1200) (1400,-1200) (1400,0) (1700,0) (1700,-1200) (2100,-1200) (2100,-2000)",
                 "BlockReference [0] ""TT-SS-PIPE"" at (1250,-2000,0) scale 1.5",
                 "DBText [TT-Text] (2200,260,0) h 62.5 ""XEM CHI TIẾT THÉP CHỜ CỘT""",
-                "BlockReference [0] ""TT-Level Symbol-L"" at (500,-1200,0) scale 25 CAODO=""-1.2""",
-                "BlockReference [0] ""TT-Level Symbol-L"" at (500,0,0) scale 25 CAODO=""+0.000""",
-                "BlockReference [0] ""00.TT-Title"" at (1550,3600,0) scale 25 00.TILE1=""%%UĐÀI CỌC DC1"" 00.TILE2=""(Sl= 2)""",
-                "BlockReference [0] ""TKT_TD"" at (-575,-3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
+                "BlockReference [TT-BlockKhung] ""TT-Level Symbol-L"" at (500,-1200,0) scale 25 CAODO=""-1.2""",
+                "BlockReference [TT-BlockKhung] ""TT-Level Symbol-L"" at (500,0,0) scale 25 CAODO=""+0.000""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1550,3600,0) scale 25 00.TILE1=""%%UĐÀI CỌC DC1"" 00.TILE2=""(Sl= 2)""",
+                "BlockReference [TT-BlockKhung] ""TKT_TD"" at (-575,-3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
                 "DBText [0] (-450,-4250,0) h 75 ""%%UDC1""")
             Assert.Equal(7, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu"" at (") AndAlso l.Contains(",-1850,0)")).Count())
             Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B2""") AndAlso l.Contains("L1=""1040"" L2=""300"" L3=""300"" DK=""14""") AndAlso l.Contains("SL=""6"" TSL=""12""")).Count())
@@ -88,9 +88,9 @@ Public Class FoundationTests
             f.TB_Tenmong.Text = "MĐ7" : f.TB_BMONG.Text = "1800" : f.TB_COTDAYMONG.Text = "-1.650"
             Dim es = Drawn(AddressOf f.Button10.PerformClick, "1000,2000")
             Has(es, "Polyline [TT-NetThay] closed (1000,2000) (2800,2000) (2800,500) (1000,500)",
-                "BlockReference [0] ""00.TT-Title"" at (1900,2500,0) scale 25 00.TILE1=""%%UMÓNG MĐ7"" 00.TILE2=""(Sl= 1)""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1900,2500,0) scale 25 00.TILE1=""%%UMÓNG MĐ7"" 00.TILE2=""(Sl= 1)""",
                 "RotatedDimension [TT-Dim] (1000,250,0) (2800,250,0) (1900,100,0) measures 1800",
-                "BlockReference [0] ""TKT_TD"" at (-225,-4650,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
+                "BlockReference [TT-BlockKhung] ""TKT_TD"" at (-225,-4650,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
                 "DBText [0] (-100,-5400,0) h 75 ""%%UMÓNG MĐ7""")
             Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B1""")).Count())
         End Using
@@ -114,11 +114,11 @@ Public Class FoundationTests
             f.CB_Thepbosung.Checked = True : f.CB_Thepso3.Text = "Uốn lên" : f.CHECKB_GOPMONG.Checked = False
             Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
             Assert.Equal(2, es.Where(Function(l) l.StartsWith("Polyline [TT-NetThay] closed")).Count())
-            Has(es, "BlockReference [0] ""00.TT-Title"" at (4010,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""",
+            Has(es, "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (4010,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""",
                 "Polyline [TT-NetThay] closed (3500,1400) (3500,1600) (3850,1800) (3850,2000) (4170,2000) (4170,1800) (4520,1600) (4520,1400)",
                 "Polyline [TT-ThepDai] (1030,1570) (1030,1450)b0.414 (1050,1430) (1970,1430)b0.414 (1990,1450) (1990,1570)",
-                "BlockReference [0] ""BELVATRO-KHT"" at (1870,1800,0) scale 25 SH=""G"" DK=""2%%c12"" KC=""""",
-                "BlockReference [0] ""TT-Level Symbol-L"" at (500,2000,0) scale 25 CAODO=""-0.500""",
+                "BlockReference [TT-BlockKhung] ""BELVATRO-KHT"" at (1870,1800,0) scale 25 SH=""G"" DK=""2%%c12"" KC=""""",
+                "BlockReference [TT-BlockKhung] ""TT-Level Symbol-L"" at (500,2000,0) scale 25 CAODO=""-0.500""",
                 "RotatedDimension [TT-Dim] (1350,1050,0) (1670,1050,0) (950,900,0) measures 320",
                 "DBText [0] (-490,-4725,0) h 75 ""%%UM2""")
             Assert.Equal(14, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).Count())
@@ -131,8 +131,8 @@ Public Class FoundationTests
             f.CHECKB_GOPMONG.Checked = True
             Dim es = Drawn(AddressOf f.Button1.PerformClick, "1000,2000")
             Assert.Equal(1, es.Where(Function(l) l.StartsWith("Polyline [TT-NetThay] closed")).Count())
-            Has(es, "BlockReference [0] ""00.TT-Title"" at (1510,2750,0) scale 25 00.TILE1=""%%UMÓNG M1"" 00.TILE2=""(L=6000; SL=2)""",
-                "BlockReference [0] ""00.TT-Title"" at (1510,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""")
+            Has(es, "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1510,2750,0) scale 25 00.TILE1=""%%UMÓNG M1"" 00.TILE2=""(L=6000; SL=2)""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1510,2400,0) scale 25 00.TILE1=""%%UMÓNG M2"" 00.TILE2=""(L=3460; SL=1)""")
             Assert.Equal(14, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B")).Count())
         End Using
     End Sub
@@ -146,12 +146,12 @@ Public Class FoundationTests
             Assert.Equal({"frmk"}, d.Shown)
             Dim es = Drawn(AddressOf f.VE_CO_COT, "1000,2000")
             Has(es, "Polyline [TT-NetThay] closed (1000,2000) (2000,2000) (2000,2700) (1610,2700) (1610,3400) (1390,3400) (1390,2700) (1000,2700)",
-                "BlockReference [0] ""00.TT-Title"" at (1500,4300,0) scale 25 00.TILE1=""%%UTHÉP CHỜ CỔ CỘT"" 00.TILE2=""""",
-                "BlockReference [0] ""00.TT-Title"" at (3110,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC1 (SL=1)""",
-                "BlockReference [0] ""00.TT-Title"" at (4870,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC2 (SL=2)""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1500,4300,0) scale 25 00.TILE1=""%%UTHÉP CHỜ CỔ CỘT"" 00.TILE2=""""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (3110,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC1 (SL=1)""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (4870,3600,0) scale 25 00.TILE1=""%%UMẶT CẮT A-A"" 00.TILE2=""CC2 (SL=2)""",
                 "Polyline [TT-NetThay] closed (4720,3000) (5020,3000) (5020,2600) (4720,2600)",
-                "BlockReference [0] ""BELVATRO-KHT"" at (5270,3150,0) scale 25 SH=""1"" DK=""6%%C20"" KC=""""",
-                "BlockReference [0] ""TKT_TD"" at (6520,3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""")
+                "BlockReference [TT-BlockKhung] ""BELVATRO-KHT"" at (5270,3150,0) scale 25 SH=""1"" DK=""6%%C20"" KC=""""",
+                "BlockReference [TT-BlockKhung] ""TKT_TD"" at (6520,3500,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""")
             Assert.Contains(es, Function(l) l.StartsWith("DBText [0]") AndAlso l.EndsWith("""%%UCC2"""))
             Assert.Equal(4 + 6, es.Where(Function(l) l.StartsWith("BlockReference [TT-ThepChu] ""BELVATRO-Thepchu""")).Count())
         End Using
@@ -170,8 +170,8 @@ Public Class FoundationTests
                 "Polyline [TT-ThepDai] closed (2745,2125)b-0.414 (2725,2145) (2725,2555)b-0.414 (2745,2575) (2955,2575)b-0.414 (2975,2555) (2975,2145)b-0.414 (2955,2125) Thanh=G2-DAINGOAI",
                 "BlockReference [0] ""BELVATRO-KHT"" at (3200,2700,0) scale 25 SH=""1"" DK=""3%%c18"" KC="""" Thanh=G2-TOP-BEKE200-SHAPE2",
                 "RotatedDimension [TT-Dim] (2700,1800,0) (3000,1800,0) (2650,1650,0) measures 300",
-                "BlockReference [0] ""TT-Level Symbol-L"" at (2310,2600,0) scale 25 CAODO=""+0.000""",
-                "BlockReference [0] ""00.TT-Title"" at (1250,3000,0) scale 25 00.TILE1=""%%UG1"" 00.TILE2=""(L=6000; SL=2)""")
+                "BlockReference [TT-BlockKhung] ""TT-Level Symbol-L"" at (2310,2600,0) scale 25 CAODO=""+0.000""",
+                "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1250,3000,0) scale 25 00.TILE1=""%%UG1"" 00.TILE2=""(L=6000; SL=2)""")
             Assert.Equal(12, es.Where(Function(l) l.Contains("""BELVATRO-Thepchu""")).Count())
         End Using
         Using f As New Frm_Giangmong
