@@ -161,16 +161,16 @@ Partial Public Class MyEntity
                                 acBlkRef.SetDatabaseDefaults()
                                 acBlkRef.ScaleFactors = New Scale3d(Tle, Tle, Tle)
                                 acBlkRef.Layer = 0
-                                ' Tạo đối tượng thuật toán 
-                                Dim pDD As Point3d = New Point3d(Dchen.X, Dchen.Y + 100, 0)
-                                Dim line_MIROR As Line3d = New Line3d(Dchen, pDD)
-                                ' The reference is mirrored after its attribute has been appended.
-                                acBlkRef.TransformBy(Matrix3d.Mirroring(line_MIROR))
-                                ' End như vậy cho đối tượng đối xứng
                             End Using
                         End If
                     Next
                 End If
+                ' Tạo đối tượng thuật toán 
+                Dim pDD As Point3d = New Point3d(Dchen.X, Dchen.Y + 100, 0)
+                Dim line_MIROR As Line3d = New Line3d(Dchen, pDD)
+                ' The reference is mirrored once, after its attributes have been appended.
+                acBlkRef.TransformBy(Matrix3d.Mirroring(line_MIROR))
+                ' End như vậy cho đối tượng đối xứng
 
             Finally
                 ' Giải phóng tài nguyên của Block nếu nó được tạo ra mà gặp lỗi không chèn được
@@ -293,7 +293,7 @@ Partial Public Class MyEntity
 
                     plc.Add(New Point2d(x1, y1 + Round(l / 6.0, 0) - l / 2.0 - Round(l / 3.0, 0)))
                     plc.Add(New Point2d(x1, y1 + Round(l / 6.0, 0) - l / 2.0 - Round(l / 3.0, 0) - l / 2.0))
-                    AddPolyLine(rec, plc, False)
+                    Return AddPolyLine(rec, plc, False)
                 Else
                     ' For l >= 250 the overshoot and zigzag are a fixed 40 wide. Example with l =
                     ' 300: the line runs from y1+40, the zigzag goes from (x1-40, y1-110) to
@@ -307,7 +307,7 @@ Partial Public Class MyEntity
 
                     plc.Add(New Point2d(x1, y1 - l / 2.0 - 40.0))
                     plc.Add(New Point2d(x1, y1 - l - 40.0))
-                    AddPolyLine(rec, plc, False)
+                    Return AddPolyLine(rec, plc, False)
                 End If
             Else
                 Dim l As Double
@@ -321,7 +321,7 @@ Partial Public Class MyEntity
                     plc.Add(New Point2d(x1 - Round(l / 6.0, 0) + l / 2.0 + Round(l / 3.0, 0), y1 - Round(l / 6.0, 0)))
                     plc.Add(New Point2d(x1 - Round(l / 6.0, 0) + l / 2.0 + Round(l / 3.0, 0), y1))
                     plc.Add(New Point2d(x1 + l + Round(l / 6.0, 0), y1))
-                    AddPolyLine(rec, plc, False)
+                    Return AddPolyLine(rec, plc, False)
                 Else
                     Dim plc As New Point2dCollection
                     plc.Add(New Point2d(x1 - 40.0, y1))
@@ -331,7 +331,7 @@ Partial Public Class MyEntity
                     plc.Add(New Point2d(x1 + l / 2.0 + 40.0, y1 - 40.0))
                     plc.Add(New Point2d(x1 + l / 2.0 + 40.0, y1))
                     plc.Add(New Point2d(x1 + l + 40.0, y1))
-                    AddPolyLine(rec, plc, False)
+                    Return AddPolyLine(rec, plc, False)
                 End If
             End If
         Catch ex As System.Exception
@@ -401,6 +401,7 @@ Partial Public Class MyEntity
                 Else
                     MyProperty.SetXDataLINE(rec, Polyline, Xdata)
                 End If
+                Return Polyline
 
             End Using
         Catch ex As System.Exception
