@@ -15,8 +15,8 @@ Imports Microsoft.VisualBasic
 Partial Public Class MyEntity
   ''' <summary>
   ''' Draws a closed-stirrup rectangular section with y1 as the top edge, then places the top and
-  ''' bottom bars, dimensions, leaders and labels. Any error is caught, and both paths return the
-  ''' default ObjectId.
+  ''' bottom bars, dimensions, leaders and labels. Any error is passed on to the caller; on success
+  ''' the default ObjectId is returned.
   ''' </summary>
   Shared Function VEMC_HCN_DaiKin(ByVal rec As BlockTableRecord, ByVal x1 As Double, ByVal y1 As Double, ByVal B As Double, ByVal H As Double, ByVal abv As Double, _
                       ByVal SL_theptren As Double, ByVal DK_theptren As Double, ByVal SL_thepduoi As Double, ByVal DK_thepduoi As Double, ByVal DK_thepdai As Double, ByVal kc_thepdai As Double) As ObjectId
@@ -134,7 +134,7 @@ Partial Public Class MyEntity
       dayso(0) = "D" : dayso(1) = "%%c" & DK_thepdai : dayso(2) = "a" & kc_thepdai
       ChenBL(rec, True, dayso, New Point3d(TDT(3).X + 300, TDT(3).Y + H / 2 - 20 - abv, 0), "BELVATRO-KHT", 25, La_Block)
     Catch ex As System.Exception
-      Return Nothing
+      Throw
     End Try
   End Function
 
