@@ -17,8 +17,8 @@ Public Class MyMenu
                     Return objMenu
                 End If
             Next
-            ' The position is taken before Add, as the group's menu count plus one.
-            Dim vt As Integer = Menus.Menus.Count + 1
+            ' Unless the caller gives a position, it is taken before Add, as the group's menu count plus one.
+            Dim vt As Integer = If(vitri <> 0, vitri, Menus.Menus.Count + 1)
             objMenu = Menus.Menus.Add(strName)
             objMenu.InsertInMenuBar(vt)
             Return objMenu
