@@ -52,13 +52,13 @@ Public Class MyProperty
             Dim kq As Object = 0
             Using tr As Transaction = db.TransactionManager.StartTransaction()
                 Dim bt As BlockTable = DirectCast(tr.GetObject(db.BlockTableId, OpenMode.ForRead), BlockTable)
-                Dim rec1 As BlockTableRecord = DirectCast(tr.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite), BlockTableRecord)
+                Dim rec1 As BlockTableRecord = DirectCast(tr.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForRead), BlockTableRecord)
                 Dim cnt = 0
                 For Each id As ObjectId In rec1
                     If id.Handle.ToString() = ha Then
 
-                        Dim obj As DBObject = tr.GetObject(id, OpenMode.ForWrite)
-                        Dim result As ResultBuffer = obj.GetXDataForApplication(ChuoiXdata)
+                        Dim obj As DBObject = tr.GetObject(id, OpenMode.ForRead)
+                        Using result As ResultBuffer = obj.GetXDataForApplication(ChuoiXdata)
                         ' Objects with no xdata under this name give Nothing and are skipped.
                         If Not result Is Nothing Then
 
@@ -71,6 +71,7 @@ Public Class MyProperty
                                 End If
                             Loop
                         End If
+                        End Using
                     Else
                     End If
                 Next
