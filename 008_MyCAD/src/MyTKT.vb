@@ -339,7 +339,7 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
         KT = 0
         For i = 1 To Len(ChuoiVanBan)
             A = Asc(Mid(ChuoiVanBan, i, 1))
-            If (A < 47 Or A > 58) And A <> 46 Then
+            If (A < 48 Or A > 57) And A <> 46 Then
                 KT = i : Exit For
             End If
         Next
@@ -1356,12 +1356,12 @@ L0:     MsgBox("Kiểm tra lại định dạng thép ", vbInformation, "BELVATR
                     ThongTinThep(1) = Chuoi & b & "X" & Wd
                     ThongTinThep(6) = ((b + Math.Abs(b - Wd)) * Wd * 7850 * Val(ThongTinThep(2))) / (10 ^ 9)
                     ThongTinThep(7) = Val(ThongTinThep(6)) * Val(ThongTinThep(4))
-                ' The area is first × second minus (first − third) × (second − 2 × fourth). For
+                ' The area is first × second minus (second − third) × (first − 2 × fourth). For
                 ' example, H-300X300X10X12 with L 1000 gives 90000 − 290 × 276 = 9960 mm², which
                 ' is 78.19 kg.
                 Case 502 : Tenblk = "TKH_B2" : LocChuoiVanBanI(ThongTinThep(1), Chuoi, b, Q, c, Wd)
                     ThongTinThep(1) = Chuoi & b & "X" & Q & "X" & c & "X" & Wd
-                    ThongTinThep(6) = ((b * Q - (b - c) * (Q - 2 * Wd)) * 7850 * Val(ThongTinThep(2))) / (10 ^ 9)
+                    ThongTinThep(6) = ((b * Q - (Q - c) * (b - 2 * Wd)) * 7850 * Val(ThongTinThep(2))) / (10 ^ 9)
                     ThongTinThep(7) = Val(ThongTinThep(6)) * Val(ThongTinThep(4))
                 ' For example, L-100X63X6 gives (100 + 57) × 6 = 942 mm², so L 1000 gives 7.39 kg.
                 Case 503 : Tenblk = "TKH_B3" : KhoiLuong1mThepHinhL1(ThongTinThep(1), Chuoi, b, Q, Wd)
