@@ -47,8 +47,6 @@ Partial Public Class MyEntity
 				Point2dCollection1.Add(New Point2d(x55, y55))
 				Point2dCollection1.Add(New Point2d(x66, y66))
 
-				Point2dCollection1.Add(New Point2d(x77, y77))
-				Point2dCollection1.Add(New Point2d(x88, y88))
 				' Indices 1 and 3 are the two 40-long segments, from the second to the third
 				' vertex and from the fourth to the fifth, where the spine turns into the tails.
 				ReDim iArray(1)
@@ -245,6 +243,7 @@ Partial Public Class MyEntity
 						End If
 					End If
 				End If
+				Return oid
 			End Using
 		Catch ex As Exception
 
