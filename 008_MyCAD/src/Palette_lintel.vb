@@ -454,6 +454,7 @@ Public Class Palette_lintel
         ' This rounds to the nearest 10 in the same way as Velanhto1, for example 705 becomes 700.
         Dim l1 As Double = Math.Round((((X4 - X3) ^ 2 + (Y4 - Y3) ^ 2) ^ (1 / 2)) / 10, 0) * 10
 
+        Try
         Using acDoc.LockDocument
             acTrans_open()
 
@@ -522,8 +523,9 @@ Public Class Palette_lintel
             ' The parameters are stored on the label text through its handle.
             SetXData(acBlkTbl, handlename, j)
         End Using
-
-        acTrans_close()
+        Finally
+            acTrans_close()
+        End Try
     End Sub
 
     <Autodesk.AutoCAD.Runtime.CommandMethod("BELVATRO-VELANHTO1")> _
@@ -573,6 +575,7 @@ Public Class Palette_lintel
             Y1 = P.Y
             X2 = P2.X
             Y2 = P2.Y
+            If X1 = X2 And Y1 = Y2 Then Return
 
             ' The command reads every value from My.Settings, not from the palette boxes. It
             ' therefore draws with whatever was last saved, including when it is typed at the
