@@ -217,8 +217,10 @@ Public Class Prokon_V1
             frm_P.ShowDialog()
             ED.WriteMessage(vbLf & "BELVATRO-Trần Văn Bình: Thank for Using! ")
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            MsgBox(ex.Message, vbCritical, "BELVATRO-Soft")
         Finally
             ' Runs on every exit path, including the early Exit Sub lines.
+            If frm_P IsNot Nothing Then frm_P.Dispose()
             acEd.WriteMessage(vbLf & "BELVATRO-Trần Văn Bình: Thanks for using ^^")
             acTrans_close()
         End Try
