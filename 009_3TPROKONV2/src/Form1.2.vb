@@ -63,7 +63,7 @@ Partial Public Class Form1
 
                         ' A pair is listed only when row i is the Top row and row i + 1 is the
                         ' Bottom row of the same pier.
-                        If i + 2 < NumRowdnCD Then
+                        If i + 1 < NumRowdnCD Then
                             If B = A And d = "Top" And e = "Bottom" Then
                                 ' stt also gives the index of the row just added, because DGEX is
                                 ' cleared at the start.

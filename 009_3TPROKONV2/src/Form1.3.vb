@@ -83,7 +83,7 @@ Partial Public Class Form1
                     Next
 
                     ' Row dong must be the Top result and row dong + 1 its Bottom result.
-                    If dong + 2 < dong_bang_tim_tung Then
+                    If dong + 1 < dong_bang_tim_tung Then
                         If ten = tenpier And KC = "Top" And Mdautr = "Bottom" Then
 
                             stt = stt + 1

@@ -22,7 +22,7 @@ Partial Public Class Form1
         Else
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Value = 0
-            ToolStripProgressBar1.Maximum = DG1.RowCount - 2
+            ToolStripProgressBar1.Maximum = Math.Max(0, DG1.RowCount - 2)
             ToolStripLabel1.Text = 0
             Dim SE, SE1 As String
             SE = Endstory.Text
@@ -69,7 +69,7 @@ Partial Public Class Form1
                             Next
 
 qui:
-                            If i1 + 2 < tmax Then
+                            If i1 + 1 < tmax Then
                                 ' A segment row is written only when this DG1 row is the pier's
                                 ' Top and the next row is its Bottom, so both ends come from
                                 ' consecutive rows.
@@ -146,7 +146,7 @@ qui:
                                 End If
                             Next
 qui2:
-                            If i1 + 2 < tmax Then
+                            If i1 + 1 < tmax Then
                                 If Diem1i = Diem1j And Diem2i = "Top" And Diem2j = "Bottom" Then
                                     sttnow = sttnow + 1
                                     DGEX.Rows.Add(sttnow)
