@@ -55,8 +55,8 @@ Partial Public Class Form1
         ReDim giatri(0)
         i = 0
 
-        ' Starts at row 1, so row 0 is never read, and runs to the grid's last row.
-        For iLoopCounter = 1 To floorTextSize - 1
+        ' Starts at row 0 and runs to the grid's last row.
+        For iLoopCounter = 0 To floorTextSize - 1
             If DG.Rows(iLoopCounter).Cells(Cotvao).Value IsNot Nothing Then
                 ' While giatri holds no entries this loop does not run, and ktra keeps its
                 ' starting False, so the first value is always added.
