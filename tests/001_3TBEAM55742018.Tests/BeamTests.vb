@@ -96,6 +96,13 @@ Public Class BeamTests
         For i = 0 To 1
             Assert.Equal(Row(i), g.DataGridView1.Rows(i).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray())
         Next
+        ' A cancelled Open keeps the title, and opening the file again replaces the rows.
+        D.Answer(DialogResult.Cancel)
+        g.ToolStripButton1.PerformClick()
+        Assert.Equal("BELVATRO-Beam| " & file, g.Text)
+        D.Answer(file)
+        g.ToolStripButton1.PerformClick()
+        Assert.Equal(3, g.DataGridView1.RowCount)
         D.Answer(DialogResult.Cancel)
         g.Close()
         Assert.True(g.Visible)
