@@ -119,6 +119,10 @@ Public Class ProkoncolumnsTests
         Assert.Equal({"1", "[STORY3]-[C2]-[DEAD]", "621", "-17", "-23", "-17", "-23"}, Row(f.DGEX, 0))
         Assert.Equal({"6", "[STORY1]-[C2]-[LIVE]", "222", "-7", "-9", "-7", "-9"}, Row(f.DGEX, 5))
         Assert.Equal(1, f.Tab1.SelectedIndex)
+        ' An empty force table gives an empty result, not an error.
+        CType(f.DG1.DataSource, DataTable).Rows.Clear()
+        f.ToolStripButton3.PerformClick()
+        Assert.Empty(Column(f.DGEX, 0))
     End Sub
 
     ' The story range keeps the stories from BeginStory up to Endstory (9.7.4: Story Data's elevations; 2018 on:

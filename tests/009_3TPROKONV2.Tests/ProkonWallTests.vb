@@ -116,6 +116,10 @@ Public Class ProkonWallTests
         Assert.Equal({"1 [STORY2]-[P1]-[DEAD] 216 21.1 -41.1 22.1 -42.1", "2 [STORY2]-[P1]-[LIVE] 217 21.2 -41.2 22.2 -42.2",
                       "3 [STORY1]-[P1]-[DEAD] 116 11.1 -21.1 12.1 -22.1", "4 [STORY1]-[P1]-[LIVE] 117 11.2 -21.2 12.2 -22.2"},
                      Enumerable.Range(0, f.DGEX.RowCount - 1).Select(AddressOf Row))
+        ' An empty force table gives no rows, not an error.
+        CType(f.DG1.DataSource, DataTable).Rows.Clear()
+        f.xulyetab2018()
+        Assert.Equal(1, f.DGEX.RowCount)
     End Sub
 
     <Fact>
