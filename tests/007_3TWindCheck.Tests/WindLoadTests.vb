@@ -88,6 +88,22 @@ Public Class WindLoadTests
         Assert.All(Column(f.DGGD, 10), Sub(v) Assert.True(CDbl(v) > 0))
     End Sub
 
+    ' A mode with no Y participation at all is still named, and so are the modes after it.
+    <Fact>
+    Public Sub APureTranslationModeIsStillLabelled()
+        f.ETABS.Text = "9.7.4"
+        Dim t As New DataTable
+        For Each c In {"Mode", "Period", "UX", "UY"}
+            t.Columns.Add(c, GetType(Double))
+        Next
+        t.Rows.Add(1, 0.9, 70, 0)
+        t.Rows.Add(2, 0.6, 0.1, 60)
+        t.Rows.Add(3, 0.4, 5, 5)
+        f.DGMoldal.DataSource = t
+        f.TTdaodong()
+        Assert.Equal({"X1", "Y1", Nothing}, Column(f.DGDD, 6))
+    End Sub
+
     ' A file without 007's tables fails with Jet and again with ACE: the retry's own handler ends it
     ' with one message, not an exception.
     <Fact>
@@ -264,8 +280,9 @@ Public Class WindLoadTests
         Assert.Equal(k, Funcition_Wind.hesok(terrain, z), 6)
     End Sub
 
-    ' ξ of ε (δ = 0.3): interpolated, and the last value beyond ε = 0.2.
+    ' ξ of ε (δ = 0.3): the first value at ε = 0, interpolated, and the last value beyond ε = 0.2.
     <Theory>
+    <InlineData(0.0, 1.2)>
     <InlineData(0.05, 1.575)>
     <InlineData(0.3, 2.15)>
     Public Sub XiFollowsTheCurve(eps As Double, xi As Double)
