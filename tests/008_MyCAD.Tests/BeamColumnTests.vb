@@ -51,6 +51,14 @@ Public Class BeamColumnTests
             Assert.Contains("DBText (-215,-1000,0) h 75 ""1""", es)
             Assert.Contains("DBText (-215,-2000,0) h 75 ""D2""", es)
         End Using
+        ' With 8 bars top and bottom there are three inner ties: (6000 / 300 + 1) x 3.
+        Using g As New Frm_DamMC
+            g.Show()
+            g.Te_SLT1.Text = "8" : g.Te_SLD1.Text = "8"
+            g.DataGridView1.Rows(0).Cells(1).Value = 6000
+            Drawn(AddressOf g.VEMATCAT, "1000,2000")
+            Assert.Contains(g.DataGridView2.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "D2" AndAlso CDbl(r.Cells(6).Value) = 63)
+        End Using
     End Sub
 
     <Fact>

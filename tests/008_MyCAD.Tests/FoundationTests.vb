@@ -85,7 +85,7 @@ Public Class FoundationTests
     Public Sub PadFootingDrawSavesItsSettingsAndDraws()
         Using d As New Dialogs, f As New Frm_MongDon
             f.Show()
-            f.TB_Tenmong.Text = "MĐ7" : f.TB_BMONG.Text = "1800" : f.TB_COTDAYMONG.Text = "-1.650"
+            f.TB_Tenmong.Text = "MĐ7" : f.TB_BMONG.Text = "1800" : f.TB_COTDAYMONG.Text = "-1.650" : f.TB_KCTY.Text = "300"
             Dim es = Drawn(AddressOf f.Button10.PerformClick, "1000,2000")
             Has(es, "Polyline [TT-NetThay] closed (1000,2000) (2800,2000) (2800,500) (1000,500)",
                 "BlockReference [TT-BlockKhung] ""00.TT-Title"" at (1900,2500,0) scale 25 00.TILE1=""%%UMÓNG MĐ7"" 00.TILE2=""(Sl= 1)""",
@@ -93,6 +93,8 @@ Public Class FoundationTests
                 "BlockReference [TT-BlockKhung] ""TKT_TD"" at (-225,-4650,0) scale 25 TIEUDE=""%%UBẢNG THỐNG KÊ CỐT THÉP""",
                 "DBText [0] (-100,-5400,0) h 75 ""%%UMÓNG MĐ7""")
             Assert.Equal(2, es.Where(Function(l) l.StartsWith("BlockReference [0] ""TKT_B1""")).Count())
+            ' Bar 2 is spaced by the y spacing, as its schedule row counts it: 1800 at 300 gives 7 dots.
+            Assert.Equal(7, es.Where(Function(l) l.StartsWith("BlockReference [TT-ThepChu] ""BELVATRO-Thepchu""")).Count())
         End Using
         Using g As New Frm_MongDon
             g.Show()

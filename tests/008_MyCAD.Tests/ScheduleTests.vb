@@ -173,6 +173,22 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
+    Public Sub RebarTotalsAddTheHookForShape55()
+        Laps("30", "40")
+        Dim h = BarRow(-10500, 51, 100, 200, 300, 16, 1, 1)
+        SetXData(BlockTable_open(), h, "55")
+        acTrans_close()
+        Typed(h)
+        Module_Suathep.Tinhtongthep()
+        Using d As New Dialogs
+            OpenForm(Of Frm_TKT)().But_OK.PerformClick()
+            Assert.Empty(d.Shown)
+        End Using
+        ' 3 x 100 + 2 x 200 + 300 and the d16 hook of 130.
+        Assert.StartsWith("0,-10500 1|100|200|300|16|1130|1|1|1.13|", Atts(h))
+    End Sub
+
+    <Fact>
     Public Sub ScheduleLapsFollowTheDiameterAndWeightsGoToTheirClass()
         Laps("30", "40")
         Dim h = {BarRow(-11000, 1, 12000, 0, 0, 20, 1, 1), BarRow(-11010, 1, 12000, 0, 0, 18, 1, 1), BarRow(-11020, 1, 12000, 0, 0, 12, 1, 1),
@@ -254,6 +270,9 @@ Public Class ScheduleTests
         f.Button1.PerformClick()
         Assert.Empty(Rows("", h))
         Assert.Equal("0,-15000 7|TR-20X100| |4|8| |0.247|1.973", Atts(LastHandle()))
+        ' An H section weighs by its depth and flange width: H-300X200X8X12 is 55.013 kg a metre.
+        Function_SUAThephinh(BlockTable_open(), 502, "3", "H-300X200X8X12", 1000, 1, 1, New Point3d(0, -16000, 0), 1)
+        Assert.Equal("0,-16000 3|H-300X200X8X12|1000|1|1|1|55.013|55.013", Atts(LastHandle()))
     End Sub
 
     <Fact>
@@ -308,5 +327,16 @@ Public Class ScheduleTests
         f = OpenForm(Of Frm_tilte)()
         Assert.Equal({"GM2", "4500", "3", h(0)}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text, f.HA.Text})
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TieBeamTitleEditGivesEachSelectedTitleItsOwnHandle()
+        Dim h = Insert("00.TT-Title", Nothing, {"%%UGM#", "(L=3000; SL=2)"}, 0, -20000, 0, -21000)
+        Typed(String.Join(" ", h))
+        Module_Giangmong.Suablockgiang()
+        Dim forms = System.Windows.Forms.Application.OpenForms.OfType(Of Frm_tilte)().ToList()
+        Dim last2 = forms.Skip(forms.Count - 2).ToList()
+        Assert.Equal(h, last2.Select(Function(f) f.HA.Text).ToArray())
+        last2.ForEach(Sub(f) f.Close())
     End Sub
 End Class
