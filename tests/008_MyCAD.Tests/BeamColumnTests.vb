@@ -5,7 +5,7 @@ Imports Autodesk.AutoCAD.Geometry
 Imports MyCAD
 Imports MyCAD.MyCAD
 
-''' <summary>Issue 11 a–f: beam sections, beam from Excel, column elevation, lintel, pile coordinates and numbering.</summary>
+''' <summary>Beam sections, beam from Excel, column elevation, lintel, pile coordinates and numbering.</summary>
 Public Class BeamColumnTests
     Public Sub New()
         ' The jobs open C:\BELVATRO-Soft\..., the repo's folder through the C: link.

@@ -5,7 +5,7 @@ Imports MyCAD
 Imports MyCAD.MyCAD
 Imports MyCAD.MyEntity
 
-''' <summary>Issue 10: pile cap, pad and strip footings, column neck, tie beams, and the dimension directions they rest on.</summary>
+''' <summary>Pile cap, pad and strip footings, column neck, tie beams, and the dimension directions they rest on.</summary>
 Public Class FoundationTests
     Public Sub New()
         ' Jobs read C:\BELVATRO-Soft\ from the repo root, on the layers Initialize loads.

@@ -8,7 +8,7 @@ Imports MyCAD.MyCAD
 ' One drawing, one console and one set of open windows serve the whole test process.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Issue 11 g–l: section to PROKON, rebar link, search, setup, lap settings, small commands.</summary>
+''' <summary>Section to PROKON, rebar link, search, setup, lap settings, small commands.</summary>
 Public Class LinkSearchSetupTests
     Public Sub New()
         Directory.SetCurrentDirectory(Root)

@@ -8,7 +8,7 @@ Imports MyCAD.MyEntity
 Imports MyCAD.MyTKT
 Imports MyCAD.MyProperty
 
-''' <summary>Issue 12: plot, component and drawing lists, rebar and section schedules, their edits and pickers.</summary>
+''' <summary>Plot, component and drawing lists, rebar and section schedules, their edits and pickers.</summary>
 Public Class ScheduleTests
     ''' <summary>The jobs open C:\BELVATRO-Soft\…: the runner starts in the test's folder, the code from the repo root.</summary>
     Public Sub New()
