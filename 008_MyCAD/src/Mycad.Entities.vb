@@ -24,7 +24,7 @@ Partial Public Class MyEntity
 			Point2dCollection1 = New Point2dCollection
 			Using lock = acDoc.LockDocument
 				SetLayer3(La_ThepDai, La_ThepDai_mau, True)
-				Dim x11, y11, x22, y22, x33, y33, x44, y44, x55, y55, x66, y66, x77, y77, x88, y88 As Double
+				Dim x11, y11, x22, y22, x33, y33, x44, y44, x55, y55, x66, y66 As Double
 				If Ngang Then
 					x11 = x1 + abv + 20 + 50 : y11 = y1 - 20
 					x22 = x1 + abv + 20 : y22 = y1 - 20
