@@ -62,7 +62,7 @@ Partial Public Class MyEntity
             ' LTSCALE 50 gives 200 / 50 = 4.
             PLine.LinetypeScale = tyle / acCurDB.Ltscale
         Catch ex As Exception
-            XoaDoiTuongDo(AddPolyLinearcN2)
+            Delete(AddPolyLinearcN2)
             Return Nothing
         End Try
     End Function
@@ -134,7 +134,7 @@ Partial Public Class MyEntity
                 Next i
             End If
         Catch ex As Exception
-            XoaDoiTuongDo(idPLine)
+            Delete(idPLine)
             Return Nothing
         End Try
     End Function
@@ -252,7 +252,7 @@ Partial Public Class MyEntity
             acDBtext.AlignmentPoint = point
             AddText_Pro = acDBtext
         Catch ex As Exception
-            If acDBtext IsNot Nothing Then XoaDoiTuongDo(acDBtext.ObjectId)
+            If acDBtext IsNot Nothing Then Delete(acDBtext.ObjectId)
         End Try
     End Function
 
@@ -477,15 +477,10 @@ Partial Public Class MyEntity
             acHatch.EvaluateHatch(True)
             AddHatch = acHatch
         Catch ex As Exception
-            If acHatch IsNot Nothing Then XoaDoiTuongDo(acHatch.ObjectId)
+            If acHatch IsNot Nothing Then Delete(acHatch.ObjectId)
         End Try
     End Function
 
-    Private Shared Sub XoaDoiTuongDo(ByVal id As ObjectId)
-        ' Erases an entity that was appended before a later step failed.
-        If id.IsNull OrElse acTrans Is Nothing Then Return
-        acTrans.GetObject(id, OpenMode.ForWrite, False, True).Erase()
-    End Sub
 #End Region
 #End Region
 

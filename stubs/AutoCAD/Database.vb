@@ -331,9 +331,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean) As DBObject
             Return id.GetObject(mode)
         End Function
-        Public Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean, forceOpenOnLockedLayer As Boolean) As DBObject
-            Return id.GetObject(mode)
-        End Function
         Public Sub AddNewlyCreatedDBObject(obj As DBObject, add As Boolean)
         End Sub
         Public Sub Commit()
