@@ -88,6 +88,8 @@ Partial Public Class Form1
             ' at 1.
             HSK = 1
         End If
+        ' A height or mean width outside the table leaves HSK at 0, and the loads below come out 0.
+        If HSK = 0 Then MsgBox(" Vui lòng kiểm tra lại !", MsgBoxStyle.Information, "BELVATRO-Winload")
 
         ' Ghi giá trị hệ số KẾT CẤU.
         For i = 0 To DGPHIY.RowCount - 1

@@ -222,7 +222,7 @@ DenCcmphiy3:
             HSKKG()
             TinhWindloaddong()
         Catch ex As Exception
-
+            MsgBox(" Vui lòng kiểm tra lại !", MsgBoxStyle.Information, "BELVATRO-Winload")
         End Try
 
     End Sub

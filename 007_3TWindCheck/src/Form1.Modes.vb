@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' Copies each mode row of DGMoldal into DGDD with the period, the two following values, their
     ''' ratio and the frequency, then labels each full group of three consecutive modes. DGDD must
     ''' start empty, because rows are filled by the index they were added at. Any exception ends the
-    ''' routine silently and leaves the rows written so far.
+    ''' routine with a message and leaves the rows written so far.
     ''' </summary>
     Sub TTdaodong()
         Try
@@ -278,6 +278,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
+            MsgBox(" Vui lòng kiểm tra lại !", MsgBoxStyle.Information, "BELVATRO-Winload")
         End Try
 
     End Sub

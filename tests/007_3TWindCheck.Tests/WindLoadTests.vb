@@ -104,6 +104,32 @@ Public Class WindLoadTests
         Assert.Equal({"X1", "Y1", Nothing}, Column(f.DGDD, 6))
     End Sub
 
+    ' Mode values that are not numbers end the labelling with a message.
+    <Fact>
+    Public Sub AModeTableThatIsNotNumbersIsReported()
+        f.ETABS.Text = "9.7.4"
+        Dim t As New DataTable
+        For Each c In {"Mode", "Period", "UX", "UY"}
+            t.Columns.Add(c)
+        Next
+        t.Rows.Add(1, "x", 70, 0)
+        t.Rows.Add(2, 0.6, 0.1, 60)
+        f.DGMoldal.DataSource = t
+        f.TTdaodong()
+        Assert.Equal({" Vui lòng kiểm tra lại !"}, d.Captions)
+    End Sub
+
+    ' A dynamic run whose input is not a number (the ground offset) ends with a message after the
+    ' static step's own.
+    <Fact>
+    Public Sub ADynamicRunThatFailsIsReported()
+        Import974()
+        f.Goctoado.Text = "x"
+        f.Phuong.SelectedIndex = 0
+        f.DangDD.SelectedIndex = 0
+        Assert.Equal({"Open", "Import dữ liệu thành công !", "Vui lòng kiểm tra lại dữ liệu đầu vào", " Vui lòng kiểm tra lại !"}, d.Captions)
+    End Sub
+
     ' A file without 007's tables fails with Jet and again with ACE: the retry's own handler ends it
     ' with one message, not an exception.
     <Fact>
@@ -301,5 +327,16 @@ Public Class WindLoadTests
         f.DGPHIY.Rows.Add("S")
         f.HSKKG()
         Assert.Equal(nu, CStr(f.DGPHIY.Rows(0).Cells(2).Value))
+    End Sub
+
+    ' A building taller than the table's 350 m has no ν: a message, not loads of 0 in silence.
+    <Fact>
+    Public Sub NuOutsideTheCorrelationTableIsReported()
+        f.Phuong.SelectedIndex = 0
+        f.DangDD.Text = "Dạng 1"
+        f.DG_Start.Rows.Add("S", 400, 0, 20)
+        f.DGPHIY.Rows.Add("S")
+        f.HSKKG()
+        Assert.Equal({" Vui lòng kiểm tra lại !"}, d.Captions)
     End Sub
 End Class
