@@ -43,6 +43,7 @@ Partial Public Class Frm_MongDon
         Dim matbang As New Point2dCollection
 
         'xuat ban ve
+        Try
         Using acLckDoc As DocumentLock = acDoc.LockDocument()
             Dim blkTbl As BlockTableRecord = BlockTable_open() ' get active space
 
@@ -714,6 +715,10 @@ Partial Public Class Frm_MongDon
         End Using
 
         acEd.WriteMessage(vbLf & "BELVATRO-Tran Minh Khoa: Thanks for using ^^" & vbLf)
+        Catch ex As System.Exception
+            acEd.WriteMessage(vbLf & ex.Message & vbLf)
+        Finally
         acTrans_close()
+        End Try
     End Sub
 End Class

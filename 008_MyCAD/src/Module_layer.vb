@@ -174,10 +174,10 @@ Public Module Module_layer
             Dim vt2 As Integer
             vt1 = InStr(chuoi, "()", CompareMethod.Binary)
             vt2 = InStr(chuoi, "c:", CompareMethod.Binary)
-            ' The line must hold "c:" before the first "()". A space before "()" stays in the
-            ' name.
+            ' The line must hold "c:" before the first "()", or the name is left empty. A space
+            ' before "()" stays in the name.
             Return Mid(chuoi, vt2 + 2, vt1 - vt2 - 2)
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
 
         End Try
     End Function

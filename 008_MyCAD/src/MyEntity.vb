@@ -19,7 +19,7 @@ Partial Public Class MyEntity
                 Dim bt As BlockTable = DirectCast(acTrans.GetObject(db.BlockTableId, OpenMode.ForRead), BlockTable)
                 Dim btr As BlockTableRecord = DirectCast(acTrans.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite), BlockTableRecord)
                 Using vd As Line = New Line(diem1, diem2)
-                    btr.AppendEntity(vd)
+                    AddlineN = btr.AppendEntity(vd)
                     acTrans.AddNewlyCreatedDBObject(vd, True)
                 End Using
                 acTrans.Commit()
@@ -36,7 +36,7 @@ Partial Public Class MyEntity
                 Dim bt As BlockTable = DirectCast(acTrans.GetObject(db.BlockTableId, OpenMode.ForRead), BlockTable)
                 Dim btr As BlockTableRecord = DirectCast(acTrans.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite), BlockTableRecord)
                 Using vd As Line = New Line(diem1, diem2)
-                    btr.AppendEntity(vd)
+                    AddlineN_Hidden = btr.AppendEntity(vd)
                     acTrans.AddNewlyCreatedDBObject(vd, True)
                     ' The effective dash scale is entity scale times LTSCALE. With tyle 200 and
                     ' LTSCALE 10 the line gets 20, so the product stays 200.
@@ -72,6 +72,7 @@ Partial Public Class MyEntity
             ' Dividing by LTSCALE keeps the on-screen dash scale at TYLE. For example, TYLE 100
             ' with LTSCALE 50 stores 2.
             dt.LinetypeScale = TYLE / MyCAD.acCurDb.Ltscale
+            Return oid
         Catch ex As System.Exception
         End Try
     End Function
@@ -171,6 +172,7 @@ Partial Public Class MyEntity
             '' Save the new object to the database
             acTrans.Commit()
         End Using
+        Return id
     End Function
     ''' <summary> hàm add circle trên bản vẽ có tham số truyền vào là layer,điểm,đường kính và mẫu tô,cũng như tầng suất name</summary>
     Public Shared Function Addciclewithhatch(ByVal rec As BlockTableRecord, ByVal point As Point3d, ByVal D_kinh As Double, ByVal hatch As String, ByVal scale As Double, ByVal layer As String) As ObjectId
@@ -191,7 +193,7 @@ Partial Public Class MyEntity
             acCirc.Center = point
             acCirc.Radius = D_kinh
             '' Add the new object to the block table record and the transaction
-            acBlkTblRec.AppendEntity(acCirc)
+            Addciclewithhatch = acBlkTblRec.AppendEntity(acCirc)
             acTrans.AddNewlyCreatedDBObject(acCirc, True)
             Dim hatchObjIds As New ObjectIdCollection()
             hatchObjIds.Add(acCirc.ObjectId)

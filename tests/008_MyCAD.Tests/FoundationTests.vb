@@ -102,6 +102,23 @@ Public Class FoundationTests
         End Using
     End Sub
 
+    ' A level that is not a number ends the drawing at that step, and its transaction is closed, not
+    ' left open for the next command.
+    <Fact>
+    Public Sub PadFootingWithALevelThatIsNotANumberClosesItsTransaction()
+        Dim saved = Settings.MD_COTGIANG
+        Using d As New Dialogs, f As New Frm_MongDon
+            f.Show()
+            f.TB_COTMATGIANG.Text = "x"
+            Try
+                Drawn(AddressOf f.Button10.PerformClick, "1000,2000")
+            Finally
+                Settings.MD_COTGIANG = saved : Settings.Save()
+            End Try
+            Assert.False(isOpen_acTrans)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub StripFootingDrawSavesItsSettingsDrawsAndMeasures()
         Using d As New Dialogs, f As New Frm_MongBang

@@ -214,6 +214,8 @@ Public Class LinkSearchSetupTests
                 Dim line = lines.Single(Function(l) l.Contains("""BELVATRO-LINKTHEPCOT"""))
                 Assert.Equal("(defun c:LKG() (command ""BELVATRO-LINKTHEPCOT""))", line)
                 Assert.Equal("LKG", Module_layer.loclenhtat(line))
+                ' A line written by hand with arguments has no "()": no name, and no exception.
+                Assert.Null(Module_layer.loclenhtat("(defun c:LKG (/ a) (command ""BELVATRO-LINKTHEPCOT""))"))
                 Assert.Contains("(defun c:DV() (command ""BELVATRO-DinhViprokon""))", lines)
                 Assert.Single(s.Shown)
             Finally

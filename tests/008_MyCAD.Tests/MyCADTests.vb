@@ -49,6 +49,18 @@ Public Class MyCADTests
         Assert.Contains("30000", o)
     End Sub
 
+    ' The drawing helpers give back the id of what they drew.
+    <Fact>
+    Public Sub DrawingHelpersReturnTheIdOfTheirEntity()
+        Dim p0 As New Point3d(0, 0, 0), p1 As New Point3d(100, 0, 0)
+        Dim ids = {MyEntity.AddlineN(p0, p1), MyEntity.AddlineN_Hidden(p0, p1, 5), MyEntity.AddLineWithlayer(Nothing, p0, p1, "TT-Test-Hidden", 67, "CENTER", 5),
+                   MyEntity.Addcicle(Nothing, p0, 50), MyEntity.Addciclewithhatch(Nothing, p0, 50, "SOLID", 20, "0")}
+        acTrans_close()
+        Using tr = Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
+            Assert.Equal({"Line", "Line", "Line", "Circle", "Circle"}, ids.Select(Function(id) tr.GetObject(id, OpenMode.ForRead).GetType().Name))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AButtonThatThrowsIsReportedAndTheHostReadsTheNextLine()
         Directory.SetCurrentDirectory(Root)
