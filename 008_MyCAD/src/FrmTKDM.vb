@@ -210,8 +210,7 @@ Public Class FrmTKDM
         End Try
     End Sub
     ''' <summary>
-    ''' Pastes tab-separated spreadsheet text into the grid, writing from cell (0, 0) downward over
-    ''' any existing rows.
+    ''' Pastes tab-separated spreadsheet text into the grid, in rows added below any existing rows.
     ''' </summary>
     Private Sub Paste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Paste.Click
         Try
@@ -225,7 +224,7 @@ Public Class FrmTKDM
             ' are added.
             LinePaste = TextCLipboard.Replace(vbLf, "").Split(vbCr)
             DGDM.Rows.Add(Math.Max(LinePaste.Length - 1, 1))
-            rowPaste = 0
+            rowPaste = DGDM.RowCount - 1 - Math.Max(LinePaste.Length - 1, 1)
             columnPaste = 0
             For Each TextPaste In LinePaste
                 wordPaste = TextPaste.Split(vbTab)

@@ -27,6 +27,9 @@ Public Class Frm_Printer_new
         Dim X, Y As Point3d
         Dim Huong As String
         Try
+            ' Each pick lists the frames afresh, and the band buffer starts empty.
+            Me.DG1.Rows.Clear()
+            Me.TD_mangphu.Rows.Clear()
             Dim ent As Entity
             Dim btRecord As BlockTableRecord = BlockTable_open()
 
@@ -261,13 +264,17 @@ Public Class Frm_Printer_new
 
         Dim Tong As Integer = DG1.RowCount
         tl = MsgBox("Bạn đã chọn in " & Tong & " Bản vẽ " & vbCrLf & "Chọn Yes để in, No để hủy bỏ", MsgBoxStyle.YesNo, "Thông báo in !")
-        ' MsgBox returns 7 for No.
-        If tl = 7 Then Exit Sub
+        ' MsgBox returns 7 for No. No, or a copy count that is not a number, plots nothing and puts
+        ' BACKGROUNDPLOT back.
+        If tl = 7 Or Not IsNumeric(Me.SLBV.Text) Then
+            Autodesk.AutoCAD.ApplicationServices.Application.SetSystemVariable("BACKGROUNDPLOT", CInt(BGPL))
+            MyCAD.acTrans_close()
+            Exit Sub
+        End If
         Me.Hide()
         Dim X1, X2, Y1, Y2 As Double
         Dim Huong As String
-        ' Non-numeric text here throws. Copies are collated: with 2, the whole sheet list is
-        ' plotted once, then again.
+        ' Copies are collated: with 2, the whole sheet list is plotted once, then again.
         Dim SoLuong As Double = Me.SLBV.Text
         For u = 1 To SoLuong
             For d = 0 To DG1.RowCount - 1
@@ -296,10 +303,10 @@ Public Class Frm_Printer_new
     ''' shifts every later answer.
     ''' </summary>
     Public Sub Command_Plot(ByVal X1 As Double, ByVal X2 As Double, ByVal Y1 As Double, ByVal Y2 As Double, ByVal Huong As String)
-        ' Points are typed as "x,y", for example X1=0, Y1=0 gives "0,0". The window is given as
-        ' the two opposite corners read from the grid.
-        Dim point1 As String = CStr(X1) + "," + CStr(Y1)
-        Dim point2 As String = CStr(X2) + "," + CStr(Y2)
+        ' Points are typed as "x,y", for example X1=0, Y1=0 gives "0,0", with a decimal point
+        ' whatever the culture. The window is given as the two opposite corners read from the grid.
+        Dim point1 As String = X1.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + Y1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim point2 As String = X2.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + Y2.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         Dim corner1(2) As Double
         Dim corner2(2) As Double

@@ -63,7 +63,8 @@ Public Class Frm_TKCK
             ' 1 rows hold the data.
             Dim GTTT() As String = t8.Split(vbCr) ' CẮT ĐOẠN VĂN BẢN THÀNH DÃY CÁC DÒNG VĂN BẢN.
             DGTKCK.Rows.Add(GTTT.Length - 1) 'DÒNG
-            Dim i As Integer = 0, j As Integer = 0
+            ' Writing starts at the first added row, below the rows already in the grid.
+            Dim i As Integer = 0, j As Integer = DGTKCK.RowCount - GTTT.Length
             For Each line1 As String In GTTT ' DUYỆT TỪNG DÒNG
                 Dim line As String = line1
                 For Each cell As String In line.Split(vbTab) ' CẮT NHỎ VÀ DUYỆT TỪNG Ô TRONG DÒNG

@@ -34,8 +34,8 @@ Public Class Frm_TKT
                 With DGTHEPTHANH
                     Dim n1, n2 As Long
                     ' Both settings must be non-empty, otherwise both fall back to 30 and 40.
-                    ' Non-numeric text makes CLng fail, which ends the run silently through the
-                    ' Err 13 branch. n1 applies from 10 mm up to under 18 mm, n2 from 18 mm up.
+                    ' Non-numeric text makes CLng fail, which ends the run with the Catch's
+                    ' message. n1 applies from 10 mm up to under 18 mm, n2 from 18 mm up.
                     If Not My.Settings.n1d = "" And Not My.Settings.n2d = "" Then
                         n1 = CLng(My.Settings.n1d)
                         n2 = CLng(My.Settings.n2d)
@@ -55,7 +55,7 @@ Public Class Frm_TKT
                     For i = 0 To .RowCount - 1
                         ' CInt of an empty cell (Nothing) gives 0, which is the straight-bar case.
                         ' Non-numeric text raises a cast error, which the Catch sees as Err 13 and
-                        ' ignores, so every remaining row is skipped.
+                        ' reports, and every remaining row is skipped.
                         n_Den_100_tinh_tien = CInt(.Rows(i).Cells(9).Value)
 
                         ' Declaring the array inside the loop gives each row a fresh 17-slot
@@ -591,12 +591,12 @@ Public Class Frm_TKT
                 End With
             End Using
         Catch ex As Exception
-            ' VB fills Err from the caught exception. This code gets the first message, 13 and
-            ' -2147467259 are dropped with no message, and any other code asks the user to check
-            ' the schedule block.
+            ' VB fills Err from the caught exception. This code gets the first message,
+            ' -2147467259 is dropped with no message, and any other code, such as 13 for text that
+            ' is not a number, asks the user to check the schedule block.
             If Err.Number = -2145386476 Then
                 MsgBox(" Hãy Xác Lập Đầy Đủ!", MsgBoxStyle.Information, "BELVATRO-Soft")
-            ElseIf Err.Number = 13 Or Err.Number = -2147467259 Then
+            ElseIf Err.Number = -2147467259 Then
 
             Else
                 MsgBox(" Hãy kiểm tra lại block thống kê thép !!!", MsgBoxStyle.Information, "BELVATRO-Soft")

@@ -115,6 +115,37 @@ Public Class ScheduleTests
         s.Clear()
     End Sub
 
+    ' A second pick lists the frames once more, not twice; a count that is not a number plots nothing
+    ' and puts BACKGROUNDPLOT back; under a comma-decimal culture the corners still type as x,y.
+    <Fact>
+    Public Sub PlotListsEachPickAfreshAndTypesPointsWithADecimalPoint()
+        Dim f = PlotList("Trên -> Dưới,Trái -> Phải", 0.5, 0)
+        f.ComboBox1.SelectedItem = "TEN"
+        f.ComboBox1.SelectedItem = "SO"
+        Assert.Equal({"1,0.5,0,420.5,297,L"}, f.DG1.Rows.Cast(Of DataGridViewRow).Select(AddressOf Cells))
+        f.Mayin.Text = "None" : f.Khogiay.Text = "A3" : f.Netin.Text = "monochrome.ctb"
+        Autodesk.AutoCAD.ApplicationServices.Application.SetSystemVariable("BACKGROUNDPLOT", 2)
+        Sent().Clear()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Using d As New Dialogs
+                f.SLBV.Text = "x"
+                f.Button1.PerformClick()
+                Assert.Empty(Sent())
+                Assert.Equal(2, CInt(Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("BACKGROUNDPLOT")))
+                Assert.False(isOpen_acTrans)
+                f.SLBV.Text = "1"
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+                f.Button1.PerformClick()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim s = Sent()
+        Assert.Equal({"0.5,0", "420.5,297"}, s.Skip(s.IndexOf("Window") + 1).Take(2))
+        s.Clear()
+    End Sub
+
     <Fact>
     Public Sub PlotOrderLeftToRightTakesColumnsTopDown()
         Dim f = PlotList("Trái -> Phải,Trên -> Dưới", 500, 1400, 0, 1400, 0, 1000)
@@ -128,6 +159,9 @@ Public Class ScheduleTests
         Dim f = OpenForm(Of Frm_TKCK)()
         Clipboard.SetText("Dầm D1" & vbTab & "d1" & vbTab & "2" & vbTab & "gối" & vbCrLf & "Cột C1" & vbTab & "c1" & vbTab & "4" & vbTab & vbCrLf)
         f.SapXep.PerformClick()
+        ' A second paste goes below the first.
+        Clipboard.SetText("Sàn S1" & vbTab & "s1" & vbTab & "1" & vbTab & vbCrLf)
+        f.SapXep.PerformClick()
         f.TLBV.Text = "50"
         Dim before = Rows("TKCK_B1").Count
         Typed("1000,2000")
@@ -135,7 +169,7 @@ Public Class ScheduleTests
             f.VBTK.PerformClick()
             Assert.Empty(d.Shown)
         End Using
-        Assert.Equal({"1000,1000 Dầm D1|D1|2|gối", "1000,500 Cột C1|C1|4|"}, Rows("TKCK_B1").Skip(before))
+        Assert.Equal({"1000,1000 Dầm D1|D1|2|gối", "1000,500 Cột C1|C1|4|", "1000,0 Sàn S1|S1|1|"}, Rows("TKCK_B1").Skip(before))
         Assert.Contains("1000,2000 ", Rows("TKCK_DM1"))
     End Sub
 
@@ -149,11 +183,14 @@ Public Class ScheduleTests
         f.Tenbanve2.SelectedItem = "TEN2"
         f.Kyhieubanve.SelectedItem = "KH"
         Assert.Equal({"1,MẶT BẰNG MÓNG 1,KC-01", "2,MẶT BẰNG MÓNG 2,KC-02"}, f.DGDM.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(AddressOf Cells))
+        ' A row pasted from Excel goes below the listed ones.
+        Clipboard.SetText("3" & vbTab & "CHI TIẾT" & vbTab & "KC-03" & vbCrLf)
+        f.Paste.PerformClick()
         f.TLBV.Text = "100"
         Dim before = Rows("TKDM_B").Count
         Typed("0,-5000")
         f.But_OK.PerformClick()
-        Assert.Equal({"0,-7000 1|MẶT BẰNG MÓNG 1|KC-01", "0,-8000 2|MẶT BẰNG MÓNG 2|KC-02"}, Rows("TKDM_B").Skip(before))
+        Assert.Equal({"0,-7000 1|MẶT BẰNG MÓNG 1|KC-01", "0,-8000 2|MẶT BẰNG MÓNG 2|KC-02", "0,-9000 3|CHI TIẾT|KC-03"}, Rows("TKDM_B").Skip(before))
     End Sub
 
     <Fact>
@@ -170,6 +207,15 @@ Public Class ScheduleTests
             Assert.Empty(d.Shown)
         End Using
         Assert.Equal("0,-10000 1|25000|||16|25960|4|40|1038.40| |1638.94| ||", Atts(h))
+        ' A count that is not a number is reported, not dropped in silence.
+        Typed(h)
+        Module_Suathep.Tinhtongthep()
+        f = OpenForm(Of Frm_TKT)()
+        f.DGTHEPTHANH.Rows(0).Cells(6).Value = "x"
+        Using d As New Dialogs
+            f.But_OK.PerformClick()
+            Assert.Equal({" Hãy kiểm tra lại block thống kê thép !!!"}, d.Shown)
+        End Using
     End Sub
 
     <Fact>
