@@ -106,14 +106,16 @@ Public Class FoundationTests
     ' left open for the next command.
     <Fact>
     Public Sub PadFootingWithALevelThatIsNotANumberClosesItsTransaction()
-        Dim saved = Settings.MD_COTGIANG
+        Dim saved = {Settings.MD_TENMONG, Settings.MD_COTGIANG}
         Using d As New Dialogs, f As New Frm_MongDon
             f.Show()
             f.TB_COTMATGIANG.Text = "x"
             Try
                 Drawn(AddressOf f.Button10.PerformClick, "1000,2000")
             Finally
-                Settings.MD_COTGIANG = saved : Settings.Save()
+                ' Draw saved every MD_ setting: with the name back as it was, the next window's Load restores what it did before.
+                Settings.MD_TENMONG = saved(0) : Settings.MD_COTGIANG = saved(1)
+                Settings.Save()
             End Try
             Assert.False(isOpen_acTrans)
         End Using

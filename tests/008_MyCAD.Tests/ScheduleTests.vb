@@ -124,9 +124,9 @@ Public Class ScheduleTests
         f.ComboBox1.SelectedItem = "SO"
         Assert.Equal({"1,0.5,0,420.5,297,L"}, f.DG1.Rows.Cast(Of DataGridViewRow).Select(AddressOf Cells))
         f.Mayin.Text = "None" : f.Khogiay.Text = "A3" : f.Netin.Text = "monochrome.ctb"
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture, plot = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("BACKGROUNDPLOT")
         Autodesk.AutoCAD.ApplicationServices.Application.SetSystemVariable("BACKGROUNDPLOT", 2)
         Sent().Clear()
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
             Using d As New Dialogs
                 f.SLBV.Text = "x"
@@ -140,6 +140,7 @@ Public Class ScheduleTests
             End Using
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
+            Autodesk.AutoCAD.ApplicationServices.Application.SetSystemVariable("BACKGROUNDPLOT", plot)
         End Try
         Dim s = Sent()
         Assert.Equal({"0.5,0", "420.5,297"}, s.Skip(s.IndexOf("Window") + 1).Take(2))
